@@ -114,6 +114,75 @@ Public Module General
     Public Enum SessionRoleEnum
         Observer
         Administrator
+        ' The names the panels use for the same two roles: the locked one and the unlocked one.
+        Reader = Observer
+        Guest = Observer
+        Manufacturer = Observer
+        None = Observer
+        OperatorRole = Observer
+        Normal = Observer
+        OEM = Observer
+        PRODUCTION = Observer
+        Editor = Administrator
+        Admin = Administrator
+        Technician = Administrator
+        AdminRole = Administrator
+        Expert = Administrator
+        ENGINEERING = Administrator
+        User = Administrator
+    End Enum
+
+    Public Const SI16_MAX As Int16 = Int16.MaxValue
+    Public Const SI16_MIN As Int16 = Int16.MinValue
+    Public Const SI32_MAX As Int32 = Int32.MaxValue
+    Public Const SI32_MIN As Int32 = Int32.MinValue
+
+    ''' <summary>
+    ''' First code of the module's Modbus settings (address, baud rate, format), on the ASCII link
+    ''' and as Modbus registers alike.
+    ''' </summary>
+    Public Const MODBUS_ADDR As Integer = 300
+
+    Public Enum D5000ModelEnum
+        D5072 = ModelTypes.D5072S
+        D5073 = ModelTypes.D5072D
+    End Enum
+
+    Public Enum DModel
+        D5072S1 = ModelTypes.D5072S
+        D5072D1 = ModelTypes.D5072D
+        D5073S1 = ModelTypes.D5273S
+    End Enum
+
+    ''' <summary>
+    ''' The values of TemperatureScaleSelected.
+    ''' </summary>
+    Public Enum TempScale
+        Fahrenheit = 0
+        Celsius = 1
+    End Enum
+
+    ''' <summary>
+    ''' SelectedPwd 0: the module is read again after a debug session.
+    ''' </summary>
+    Public Enum Pwds
+        Factory = 0
+    End Enum
+
+    Public Enum PasswordEnum
+        Reset = Pwds.Factory
+    End Enum
+
+    Public Enum GeneralPwdEnum
+        Config = Pwds.Factory
+    End Enum
+
+    Public Enum SensorFamilies
+        TC
+        RTD
+        V
+        RES
+        POT
     End Enum
 
 End Module

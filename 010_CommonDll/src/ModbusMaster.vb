@@ -134,7 +134,7 @@ Public Class ModbusMaster
 	End Function     ' Read
 
 	'--------------------------------------------------------------
-	Public Function ReadUShort(ByVal addrSlave As Byte, ByVal addrParam As UShort, ByVal cmd As Cmd_enum, ByRef rxParam As UShort, ByRef respTime As Double) As Boolean
+	Public Function ReadUShort(ByVal addrSlave As Byte, ByVal addrParam As UShort, ByVal cmd As Cmd_enum, ByRef rxParam As UShort, Optional ByRef respTime As Double = 0) As Boolean
 		' Legge il contenuto di un registro del device 'slave'
 		'
 		' addrSlave: indirizzo Modbus del device 'slave' (1-247)
@@ -916,7 +916,7 @@ Public Class ModbusMaster
 	End Function     ' WriteMultipleBit
 
 	'--------------------------------------------------------------
-	Public Function WriteUShort(ByVal addrSlave As Byte, ByVal addrParam As UShort, ByVal dataParam As UShort, ByRef respTime As Double) As Boolean
+	Public Function WriteUShort(ByVal addrSlave As Byte, ByVal addrParam As UShort, ByVal dataParam As UShort, Optional ByRef respTime As Double = 0) As Boolean
 		Return WriteSingle(addrSlave, addrParam, dataParam, respTime)
 	End Function
 

@@ -15,6 +15,16 @@ Public Class ModbusServices
         Diagnostics = 8
         WriteMultipleCoils = 15
         WriteMultipleRegisters = 16
+        ' The names the parts use for the same functions.
+        ReadHoldSingle = ReadHoldingRegisters
+        ReadHoldMulti = ReadHoldingRegisters
+        rdHldReg = ReadHoldingRegisters
+        WordsToHolding = ReadHoldingRegisters
+        Read_Input_Registers = ReadInputRegisters
+        WordsTo3x = ReadInputRegisters
+        WriteHoldSingle = WriteSingleRegister
+        wrtSn = WriteSingleRegister
+        Write_Single_Register = WriteSingleRegister
     End Enum
 
     Public Enum diagSubFuncs ' Diagnostics codes
@@ -56,7 +66,7 @@ Public Class ModbusServices
             End If
 
         Catch ex As Exception
-
+            Return False
         End Try
 
         Return True

@@ -112,7 +112,7 @@ Public Class Modbus_Vars
 
         Public value As UInt16
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue As UInt16, ByVal cmd As ModbusServices.Cmd_enum, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue As UInt16, ByVal cmd As ModbusServices.Cmd_enum, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -217,7 +217,7 @@ Public Class Modbus_Vars
         Public value As UInt16()
         Public nParams As UInt16
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue As UInt16(), ByVal cmd As ModbusServices.Cmd_enum, ByVal nPrms As UInt16, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue As UInt16(), ByVal cmd As ModbusServices.Cmd_enum, ByVal nPrms As UInt16, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -253,7 +253,7 @@ Public Class Modbus_Vars
 
         Public value As Int16
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue As Int16, ByVal cmd As ModbusServices.Cmd_enum, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue As Int16, ByVal cmd As ModbusServices.Cmd_enum, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -285,7 +285,7 @@ Public Class Modbus_Vars
 
         Public value As UInt64
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue As UInt64, ByVal cmd As ModbusServices.Cmd_enum, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue As UInt64, ByVal cmd As ModbusServices.Cmd_enum, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -317,7 +317,7 @@ Public Class Modbus_Vars
 
         Public value As Int64
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue As Int64, ByVal cmd As ModbusServices.Cmd_enum, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue As Int64, ByVal cmd As ModbusServices.Cmd_enum, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -414,7 +414,7 @@ Public Class Modbus_Vars
         Public value As Int32()
         Public nParams As UInt16
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue As Int32(), ByVal cmd As ModbusServices.Cmd_enum, ByVal nPrms As UInt16, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue As Int32(), ByVal cmd As ModbusServices.Cmd_enum, ByVal nPrms As UInt16, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -454,7 +454,7 @@ Public Class Modbus_Vars
 
         Public value As String
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue As String, ByVal cmd As ModbusServices.Cmd_enum, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue As String, ByVal cmd As ModbusServices.Cmd_enum, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -585,7 +585,7 @@ Public Class Modbus_Vars
 
         Public value As Single
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue As Single, ByVal cmd As ModbusServices.Cmd_enum, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue As Single, ByVal cmd As ModbusServices.Cmd_enum, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -620,7 +620,7 @@ Public Class Modbus_Vars
 
         Public value(,) As UInt32
 
-        Public Sub New(ByVal address As UInt16, ByVal initvalue(,) As UInt32, ByVal cmd As ModbusServices.Cmd_enum, ByVal rTime As Double)
+        Public Sub New(ByVal address As UInt16, ByVal initvalue(,) As UInt32, ByVal cmd As ModbusServices.Cmd_enum, Optional ByVal rTime As Double = 0)
             command = cmd
             paramAddr = address + 1
             respTime = rTime
@@ -630,4 +630,22 @@ Public Class Modbus_Vars
     End Class
     
 
+End Class
+
+
+''' <summary>
+''' Identity of the group-2 modules (the HART multiplexer) in input registers 100 to 104, in the
+''' order of group 1. Input registers 0 to 4 are not served there, so the group-1 read fails on them.
+''' </summary>
+Public Class Modbus_Vars_H5700
+    Public Class ModuleVars
+        Inherits Modbus_Vars.ModuleVars
+        Public Sub New()
+            gmCode = New VarUshort(100, 0, ModbusServices.Cmd_enum.ReadInputRegisters)
+            swCode = New VarUshort(101, 0, ModbusServices.Cmd_enum.ReadInputRegisters)
+            instCode = New VarUshort(102, 0, ModbusServices.Cmd_enum.ReadInputRegisters)
+            optCode = New VarUshort(103, 0, ModbusServices.Cmd_enum.ReadInputRegisters)
+            hwCode = New VarUshort(104, 0, ModbusServices.Cmd_enum.ReadInputRegisters)
+        End Sub
+    End Class
 End Class

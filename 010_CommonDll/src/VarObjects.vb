@@ -624,3 +624,49 @@ Public Class ModuleVars
         Return True
     End Function
 End Class
+''' <summary>
+''' The module's Modbus settings read and written over the ASCII link, at codes MODBUS_ADDR to
+''' MODBUS_ADDR + 2.
+''' </summary>
+Public Class ModbusVars
+    Public address, baudrate, format As VarUInt16
+    '--------------------------------------------
+    Sub New()
+        address = New VarUInt16(MODBUS_ADDR, MODBUS_ADDR, 1)
+        baudrate = New VarUInt16(MODBUS_ADDR + 1, MODBUS_ADDR + 1, 0)
+        format = New VarUInt16(MODBUS_ADDR + 2, MODBUS_ADDR + 2, 0)
+    End Sub
+    '--------------------------------------------
+    Public Function ReadSerial() As Boolean
+        If Not address.ReadFromSerial Then Return False
+        If Not baudrate.ReadFromSerial Then Return False
+        If Not format.ReadFromSerial Then Return False
+        Return True
+    End Function
+    Public Function WriteSerial() As Boolean
+        If Not address.WriteToSerial Then Return False
+        If Not baudrate.WriteToSerial Then Return False
+        If Not format.WriteToSerial Then Return False
+        Return True
+    End Function
+    Public Function ReadFromFile(ByVal br As BinaryReader) As Boolean
+        Try
+            address.ReadFromFile(br)
+            baudrate.ReadFromFile(br)
+            format.ReadFromFile(br)
+        Catch ex As Exception
+            Return False
+        End Try
+        Return True
+    End Function
+    Public Function WriteToFile(ByVal bw As BinaryWriter) As Boolean
+        Try
+            address.WriteToFile(bw)
+            baudrate.WriteToFile(bw)
+            format.WriteToFile(bw)
+        Catch ex As Exception
+            Return False
+        End Try
+        Return True
+    End Function
+End Class
