@@ -6,7 +6,7 @@ Public Class ASCII_MenuItems
         ' user declines the reset.
         CommonDll.General.Star = False
         CommonDll.General.AnyChange = False
-        If OffLine_Cfg("D5072S\D6072S", sender, CommonDll.General.ModelTypes.D5072S, New D5072_73_Rev1.Pnl_5072_Rev1(FormMain), 2) Then
+        If OffLine_Cfg("D5072S\D6072S", sender, CommonDll.General.ModelTypes.D5072S, New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain), 2) Then
             General.CurrentPanel.Load_ModuleD5072S()
             CommonDll.General.ReadModule = True
             FormMain.ModuleInfo_Standard(CommonDll.General.ModelTypes.D5072S, 2, 0, 2)
@@ -31,7 +31,7 @@ Public Class ASCII_MenuItems
 
         CommonDll.General.Star = False
         CommonDll.General.AnyChange = False
-        If OffLine_Cfg("D5072D\D6072D", sender, CommonDll.General.ModelTypes.D5072D, New D5072_73_Rev1.Pnl_5072_Rev1(FormMain), 2) Then
+        If OffLine_Cfg("D5072D\D6072D", sender, CommonDll.General.ModelTypes.D5072D, New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain), 2) Then
             General.CurrentPanel.Load_ModuleD5072D()
             CommonDll.General.ReadModule = True
             FormMain.ModuleInfo_Standard(CommonDll.General.ModelTypes.D5072D, 2, 0, 2)
@@ -51,7 +51,7 @@ Public Class ASCII_MenuItems
 
         CommonDll.General.Star = False
         CommonDll.General.AnyChange = False
-        If OffLine_Cfg("D5273S\D6273S", sender, CommonDll.General.ModelTypes.D5273S, New D5072_73_Rev1.Pnl_5072_Rev1(FormMain), 2) Then
+        If OffLine_Cfg("D5273S\D6273S", sender, CommonDll.General.ModelTypes.D5273S, New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain), 2) Then
             General.CurrentPanel.Load_ModuleD5273S()
             CommonDll.General.ReadModule = True
             FormMain.ModuleInfo_Standard(CommonDll.General.ModelTypes.D5273S, 2, 0, 2)
@@ -189,7 +189,7 @@ Public Class ASCII_MenuItems
 
     Public Sub ASCII_D5212Q(ByVal sender As Object)
 
-        If OffLine_Cfg("D5212Q\D6212Q", sender, CommonDll.General.ModelTypes.D5212Q, New D5212Q_Rev2.Pnl_D5212Q_Rev2(FormMain), 1) Then
+        If OffLine_Cfg("D5212Q\D6212Q", sender, CommonDll.General.ModelTypes.D5212Q, New D5212Q_Rev1.Pnl_D5212Q_Rev1(FormMain), 1) Then
             General.CurrentPanel._Load()
             FormMain.ModuleInfo_Standard(CommonDll.General.ModelTypes.D5212Q, 0, 0, 1)
             General.Option_Code = 0
@@ -811,7 +811,7 @@ Public Class ASCII_MenuItems
 
         General.CurrentPanel.PNL_MAINTENANCE.BringToFront()
         General.CurrentPanel.PNL_MAINTENANCE.visible = True
-        General.CurrentPanel.PNL_MAINTENANCE.DELME()
+        General.CurrentPanel.PNL_MAINTENANCE._LOAD()
         ' While the maintenance panel is shown, the main menu and the Read and Write buttons are
         ' disabled. Nothing in this handler enables them again.
         FormMain.MN_Main.Enabled = False

@@ -119,29 +119,28 @@ Public Class ASCII_Panels
         If ModuleInfo.optcode.value = 0 Then
             BarrierModel = "D5072S\D6072S"
             If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 0 Then
-                CurrentPanel = New D5072_73_Rev0.Pnl_5072(FormMain)
+                CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
             End If
-            ' Revisions 1 and 2 share the Rev1 panel. Each test also requires CurrentPanel to be
+            ' Every revision opens the Rev3 panel. Each test also requires CurrentPanel to be
             ' Nothing, so the first match wins and at most one panel is created.
             If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 1 Then
-                CurrentPanel = New D5072_73_Rev1.Pnl_5072_Rev1(FormMain)
+                CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
             End If
             If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 2 Then
-                CurrentPanel = New D5072_73_Rev1.Pnl_5072_Rev1(FormMain)
+                CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
             End If
 
             If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 3 Then
-                CurrentPanel = New D5072_73_Rev2.Pnl_5072_Rev2(FormMain)
+                CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
             End If
         Else
             BarrierModel = "D5072S-087"
-            ' The 087 panels are numbered one below the firmware revision: softcode 1 uses Rev0
-            ' and softcode 2 uses Rev1.
+            ' Softcodes 1 and 2 open the -087 Rev3 panel.
             If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 1 Then
-                CurrentPanel = New D5072S_087_Rev0.Pnl_5072S_087_Rev0(FormMain)
+                CurrentPanel = New D5072SD_087_Rev3.Pnl_D5072SD_087_Rev3(FormMain)
             End If
             If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 2 Then
-                CurrentPanel = New D5072S_087_Rev1.Pnl_5072S_087_Rev1(FormMain)
+                CurrentPanel = New D5072SD_087_Rev3.Pnl_D5072SD_087_Rev3(FormMain)
             End If
         End If
         If Not CurrentPanel.ToString().Contains("Pnl_5072S_087_Rev0") And Not CurrentPanel.ToString().Contains("Pnl_5072S_087_Rev1") Then
@@ -159,20 +158,19 @@ Public Class ASCII_Panels
     End Sub
 
     Private Sub D5072D_Panel(ByVal ReadFrom As String)
-        ' This uses the same revision mapping as the standard D5072S: 0 to Rev0, 1 and 2 to Rev1,
-        ' 3 to Rev2.
+        ' This uses the same revision mapping as the standard D5072S: 0 to 3 open the Rev3 panel.
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 0 Then
-            CurrentPanel = New D5072_73_Rev0.Pnl_5072(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 1 Then
-            CurrentPanel = New D5072_73_Rev1.Pnl_5072_Rev1(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 2 Then
-            CurrentPanel = New D5072_73_Rev1.Pnl_5072_Rev1(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
 
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 3 Then
-            CurrentPanel = New D5072_73_Rev2.Pnl_5072_Rev2(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
 
         FormMain.ResizeFunction(CurrentPanel)
@@ -188,17 +186,17 @@ Public Class ASCII_Panels
     Private Sub D5273S_Panel(ByVal ReadFrom As String) ' NO PCB  FILE FOR THIS REV04 MODULE USED REV03 PCBs
         ' This uses the same D5072_73 panel set and revision mapping as D5072S and D5072D.
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 0 Then
-            CurrentPanel = New D5072_73_Rev0.Pnl_5072(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 1 Then
-            CurrentPanel = New D5072_73_Rev1.Pnl_5072_Rev1(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 2 Then
-            CurrentPanel = New D5072_73_Rev1.Pnl_5072_Rev1(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
 
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 3 Then
-            CurrentPanel = New D5072_73_Rev2.Pnl_5072_Rev2(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
 
 
@@ -214,12 +212,12 @@ Public Class ASCII_Panels
 
     Private Sub D5212Q_Panel(ByVal ReadFrom As String)
 
-        ' Firmware revision 0 opens the Rev1 panel and revision 1 opens the Rev2 panel.
+        ' Firmware revisions 0 and 1 open the Rev1 panel.
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 0 Then
             CurrentPanel = New D5212Q_Rev1.Pnl_D5212Q_Rev1(FormMain)
         End If
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 1 Then
-            CurrentPanel = New D5212Q_Rev2.Pnl_D5212Q_Rev2(FormMain)
+            CurrentPanel = New D5212Q_Rev1.Pnl_D5212Q_Rev1(FormMain)
         End If
 
         FormMain.Controls.Add(CurrentPanel)
@@ -314,12 +312,12 @@ Public Class ASCII_Panels
 
     Private Sub D5264S_Panel(ByVal ReadFrom As String)
 
-        ' Revisions 0 and 2 share the Rev1 panel. Revision 3 uses Rev1_2.
+        ' Revisions 0, 2 and 3 open the Rev1_2 panel.
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 0 Then
-            CurrentPanel = New D5264S_Rev1.Pnl_5264_Rev1(FormMain)
+            CurrentPanel = New D5264S_Rev1_2.Pnl_5264_Rev1_2(FormMain)
         End If
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 2 Then
-            CurrentPanel = New D5264S_Rev1.Pnl_5264_Rev1(FormMain)
+            CurrentPanel = New D5264S_Rev1_2.Pnl_5264_Rev1_2(FormMain)
         End If
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 3 Then
             CurrentPanel = New D5264S_Rev1_2.Pnl_5264_Rev1_2(FormMain)

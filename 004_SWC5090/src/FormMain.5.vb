@@ -155,28 +155,19 @@ Partial Public Class FormMain
                         FromSource = False
                         Exit Function
                     End If
-                    If Not General.CurrentPanel.ReadFromFile Then
-                        FromSource = False
-                        Exit Function
-                    End If
+                    General.CurrentPanel.ReadFromFile()
                 Case General.CommunicationEnum.ModBus_Group1
                     If Not General.MODBUS_Communication.ReadconfigurationFromFile(General.CurrentPanel) Then
                         FromSource = False
                         Exit Function
                     End If
-                    If Not General.CurrentPanel.ReadFromFile Then
-                        FromSource = False
-                        Exit Function
-                    End If
+                    General.CurrentPanel.ReadFromFile()
                 Case General.CommunicationEnum.ModBus_Group2
                     If Not General.MODBUS_Communication.ReadconfigurationFromFile(General.CurrentPanel) Then
                         FromSource = False
                         Exit Function
                     End If
-                    If Not General.CurrentPanel.ReadFromFile Then
-                        FromSource = False
-                        Exit Function
-                    End If
+                    General.CurrentPanel.ReadFromFile()
             End Select
 
         End If

@@ -320,7 +320,7 @@ Public Class FormModbus
                 ' The register address is the module base address plus the format offset.
                 mod_addr = CommonDll.General.MODBUS_ADDR + DeviceCmd_Modbus.Modbus_Format
 
-                If Not General.CurrentPanel.ModBusWriteToSerial(mod_addr, CommonDll.General.ModbusInfo.format.value) Then
+                If Not General.CurrentPanel.ModBusWriteToSerial() Then
                     CommonDll.ASCII.MsgError(MSG_ERROR.COMMUNICATION_ERROR)
                     Exit Sub
                 End If
@@ -336,9 +336,9 @@ Public Class FormModbus
                 If CommonDll.General.MainComPort Is Nothing Then
                     Exit Sub
                 End If
-                ' The ModBus_Group1 branch writes ModbusCfg.format at its own register and makes
-                ' no store call.
-                If Not General.CurrentPanel.ModBusWriteToSerial(CommonDll.Devices.CfgModbus_Addr + CommonDll.General.MODBUS_ADDR, CommonDll.General.ModbusCfg.format.value) Then
+                ' The ModBus_Group1 branch writes ModbusCfg (address, baud rate, format) through the
+                ' panel and makes no store call.
+                If Not General.CurrentPanel.ModBusWriteToSerial() Then
                     CommonDll.ASCII.MsgError(MSG_ERROR.COMMUNICATION_ERROR)
                     Exit Sub
                 End If
@@ -357,7 +357,7 @@ Public Class FormModbus
                     Exit Sub
                 End If
             Case General.CommunicationEnum.ModBus_Group1
-                If Not General.CurrentPanel.MBus_initializtion(params) Then
+                If Not General.CurrentPanel.MBus_initializtion() Then
                     CommonDll.ASCII.MsgError(MSG_ERROR.COMMUNICATION_ERROR)
                     Exit Sub
                 End If

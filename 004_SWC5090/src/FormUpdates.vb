@@ -25,7 +25,7 @@ Public Class FormUpdates
         LB_AvaliableVersion.Visible = True
         TX_CurrentVersion.Visible = True
         TX_AvaliableVersion.Visible = True
-        TX_CurrentVersion.Text = General.CurrentVersion
+        TX_CurrentVersion.Text = CommonDll.General.CurrentVersion
         '
         If newVersion <> -1 Then
             If newVersion.Length <= 3 Then
@@ -35,7 +35,7 @@ Public Class FormUpdates
             End If
         End If
         '
-        If newVersion > General.AvailableVersion Then
+        If newVersion > CommonDll.General.AvailableVersion Then
             BT_Download.Enabled = True
             TX_Download.Text = "A new version is available" & vbCr & "Push button <Update> and log in to our website to download the latest version."
         Else

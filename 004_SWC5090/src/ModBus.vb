@@ -21,10 +21,13 @@ Public Class ModBus
             ' This read moves the reader past the next stored string. Its value is not used, but
             ' removing it would misalign every read below.
             Buffer = RDR.ReadString
-            ' The blocks must be read in the order they were stored: Group1 stores the info block
-            ' and then the config block, Group2 stores only the info block. Any other type reads
-            ' nothing here.
+            ' The blocks must be read in the order they were stored: ASCII and Group1 store the
+            ' info block and then the Modbus settings block, Group2 stores only the info block.
             Select Case CommunicationType
+                Case CommunicationEnum.ASCII
+                    ModuleInfo.ReadFromFile(RDR)
+                    ModbusInfo.ReadFromFile(RDR)
+                    CurrentSoftCode = ModuleInfo.softcode.value
                 Case CommunicationEnum.ModBus_Group1
                     ModbusInfo2.ReadFromFile(RDR)
                     ModbusCfg.ReadFromFile(RDR)
@@ -204,6 +207,12 @@ Public Class ModBus
         FormMain.WritingPanel.Visible = True
         FormMain.WritingPanel.Refresh()
         Select Case CommunicationType
+            Case CommunicationEnum.ASCII
+                If Not ASCII_Panel.Pnl_Write("Module") Then
+                    FormMain.WritingPanel.Visible = False
+                    CurrentPanel.Enabled = True
+                    Exit Sub
+                End If
             Case CommunicationEnum.ModBus_Group1
                 If Not MODBUS_Panel.Pnl_Write_Group1("Module") Then
                     FormMain.WritingPanel.Visible = False

@@ -302,8 +302,8 @@ Public Class ModBus_Panels
         BarrierModel = "D5072D\D6072D, D5072D-099\D6072D-099"
 
         ' Each check also needs CurrentPanel to be Nothing, so the first matching swCode builds
-        ' the panel and the later checks are skipped. swCode 3 gives Rev3, 4 gives Rev8 and 5
-        ' gives Rev11. Any other swCode builds nothing.
+        ' the panel and the later checks are skipped. swCode 3, 4 and 5 give Rev3. Any other
+        ' swCode builds nothing.
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 3 Then
 
             CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
@@ -312,13 +312,13 @@ Public Class ModBus_Panels
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 4 Then
 
-            CurrentPanel = New D5072_73_Rev8.Pnl_D5072_Rev8(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
 
         End If
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 5 Then
 
-            CurrentPanel = New D5072_73_Rev11.Pnl_D5072_Rev11(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
 
         End If
 
@@ -342,7 +342,7 @@ Public Class ModBus_Panels
 
         BarrierModel = "D5072D-087\D6072D-087"
 
-        ' swCode 3, 4 and 5 map to the -087 Rev3, Rev4 and Rev5 panels. Any other swCode builds
+        ' swCode 3, 4 and 5 map to the -087 Rev3 panel. Any other swCode builds
         ' nothing.
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 3 Then
 
@@ -352,13 +352,13 @@ Public Class ModBus_Panels
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 4 Then
 
-            CurrentPanel = New D5072SD_087_Rev4.Pnl_D5072SD_087_Rev4(FormMain)
+            CurrentPanel = New D5072SD_087_Rev3.Pnl_D5072SD_087_Rev3(FormMain)
 
         End If
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 5 Then
 
-            CurrentPanel = New D5072SD_087_Rev5.Pnl_D5072SD_087_Rev5(FormMain)
+            CurrentPanel = New D5072SD_087_Rev3.Pnl_D5072SD_087_Rev3(FormMain)
 
         End If
 
@@ -382,17 +382,17 @@ Public Class ModBus_Panels
 
         BarrierModel = "D5072D-096\D6072D-096"
 
-        ' swCode 3, 4 and 5 map to the -096 Rev3, Rev4 and Rev5 panels. Any other swCode builds
+        ' swCode 3, 4 and 5 map to the -096 Rev5 panel. Any other swCode builds
         ' nothing.
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 3 Then
 
-            CurrentPanel = New D5072SD_096_Rev3.Pnl_D5072SD_096_Rev3(FormMain)
+            CurrentPanel = New D5072SD_096_Rev5.Pnl_D5072SD_096_Rev5(FormMain)
 
         End If
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 4 Then
 
-            CurrentPanel = New D5072SD_096_Rev4.Pnl_D5072SD_096_Rev4(FormMain)
+            CurrentPanel = New D5072SD_096_Rev5.Pnl_D5072SD_096_Rev5(FormMain)
 
         End If
 
@@ -429,13 +429,13 @@ Public Class ModBus_Panels
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 4 Then
 
-            CurrentPanel = New D5072_73_Rev8.Pnl_D5072_Rev8(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
 
         End If
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 5 Then
 
-            CurrentPanel = New D5072_73_Rev11.Pnl_D5072_Rev11(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
 
         End If
 
@@ -465,13 +465,13 @@ Public Class ModBus_Panels
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 4 Then
 
-            CurrentPanel = New D5072SD_087_Rev4.Pnl_D5072SD_087_Rev4(FormMain)
+            CurrentPanel = New D5072SD_087_Rev3.Pnl_D5072SD_087_Rev3(FormMain)
 
         End If
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 5 Then
 
-            CurrentPanel = New D5072SD_087_Rev5.Pnl_D5072SD_087_Rev5(FormMain)
+            CurrentPanel = New D5072SD_087_Rev3.Pnl_D5072SD_087_Rev3(FormMain)
 
         End If
 
@@ -495,13 +495,13 @@ Public Class ModBus_Panels
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 3 Then
 
-            CurrentPanel = New D5072SD_096_Rev3.Pnl_D5072SD_096_Rev3(FormMain)
+            CurrentPanel = New D5072SD_096_Rev5.Pnl_D5072SD_096_Rev5(FormMain)
 
         End If
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 4 Then
 
-            CurrentPanel = New D5072SD_096_Rev4.Pnl_D5072SD_096_Rev4(FormMain)
+            CurrentPanel = New D5072SD_096_Rev5.Pnl_D5072SD_096_Rev5(FormMain)
 
         End If
 
@@ -596,17 +596,16 @@ Public Class ModBus_Panels
 
         BarrierModel = "D5273S\D6273S"
 
-        ' swCode 3 has no panel here, unlike D5072S. Codes 4 and 5 reuse the D5072 Rev8 and Rev11
-        ' panels.
+        ' swCode 3 has no panel here, unlike D5072S. Codes 4 and 5 reuse the D5072 Rev3 panel.
         If ModbusInfo2.swCode.value = 4 AndAlso CurrentPanel Is Nothing Then
 
-            CurrentPanel = New D5072_73_Rev8.Pnl_D5072_Rev8(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
 
         End If
 
         If ModbusInfo2.swCode.value = 5 AndAlso CurrentPanel Is Nothing Then
 
-            CurrentPanel = New D5072_73_Rev11.Pnl_D5072_Rev11(FormMain)
+            CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
 
         End If
 
@@ -629,22 +628,22 @@ Public Class ModBus_Panels
 
         BarrierModel = "D5274S"
 
-        ' swCode 0, 1 and 2 all open the same Rev4 panel.
+        ' swCode 0, 1 and 2 all open the same Rev3 panel.
         If ModbusInfo2.swCode.value = 0 AndAlso CurrentPanel Is Nothing Then
 
-            CurrentPanel = New D5274S_Rev4.Pnl_D5274S_Rev4(FormMain)
+            CurrentPanel = New D5274S_Rev3.Pnl_D5274S_Rev3(FormMain)
 
         End If
 
         If ModbusInfo2.swCode.value = 1 AndAlso CurrentPanel Is Nothing Then
 
-            CurrentPanel = New D5274S_Rev4.Pnl_D5274S_Rev4(FormMain)
+            CurrentPanel = New D5274S_Rev3.Pnl_D5274S_Rev3(FormMain)
 
         End If
 
         If ModbusInfo2.swCode.value = 2 AndAlso CurrentPanel Is Nothing Then
 
-            CurrentPanel = New D5274S_Rev4.Pnl_D5274S_Rev4(FormMain)
+            CurrentPanel = New D5274S_Rev3.Pnl_D5274S_Rev3(FormMain)
 
         End If
 
@@ -689,16 +688,16 @@ Public Class ModBus_Panels
     ''' </summary>
     Private Sub D5231E_Panel(ReadFrom As String)
 
-        ' swCode 1 and 2 both open the same Rev7 panel.
+        ' swCode 1 and 2 both open the same D5231E panel.
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 1 Then
 
-            CurrentPanel = New D5231_Rev7.Pnl_5231_Rev7(FormMain)
+            CurrentPanel = New D5231_Rev6.Pnl_5231(FormMain)
 
         End If
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 2 Then
 
-            CurrentPanel = New D5231_Rev7.Pnl_5231_Rev7(FormMain)
+            CurrentPanel = New D5231_Rev6.Pnl_5231(FormMain)
 
         End If
 
@@ -727,7 +726,7 @@ Public Class ModBus_Panels
 
         If CurrentPanel Is Nothing And ModbusInfo2.swCode.value = 0 Then
 
-            CurrentPanel = New D5232Q_Rev0.Pnl_5232Q_Rev0(FormMain)
+            CurrentPanel = New D5233Q_Rev0.Pnl_5233Q_Rev0(FormMain)
 
         End If
 
