@@ -6,7 +6,7 @@ Friend Class byteArr
 
 	Friend Sub AddByte(ByVal byt As Byte)
 		' Aggiunge un byte al messaggio
-		If bArr Is Nothing Then ReDim bArr(0) : Else : ReDim Preserve bArr(bArr.Length)
+		If bArr Is Nothing Then ReDim bArr(0) Else ReDim Preserve bArr(bArr.Length)
 		bArr(bArr.Length - 1) = byt
 	End Sub
 
@@ -95,7 +95,7 @@ Friend Class byteArr
 
 	Friend Function ItemByte(ByVal id As Integer) As Byte
 		' Restituisce l'ennesimo byte del messaggio
-		If id < bArr.Length - 1 Then ItemByte = bArr(id) : Else : ItemByte = 0
+		If id < bArr.Length - 1 Then ItemByte = bArr(id) Else ItemByte = 0
 	End Function
 
 	''' <summary>
@@ -104,7 +104,7 @@ Friend Class byteArr
 	''' </summary>
 	Friend Function ItemUshort(ByVal id As Integer) As UShort
 		' Restituisce l'ennesimo UShort del messaggio
-		If id < bArr.Length - 2 Then ItemUshort = bArr(id + 1) + 256 * bArr(id) : Else : ItemUshort = 0
+		If id < bArr.Length - 2 Then ItemUshort = bArr(id + 1) + 256 * bArr(id) Else ItemUshort = 0
 	End Function
 
 	Friend ReadOnly Property getValue() As Byte()
