@@ -42,29 +42,27 @@ Public Class StandInTests
     End Sub
 
     <Fact>
-    Public Sub ModbusGroup2IdentityOnlyAtInputRegister100()
-        Using m As New StandIn("modbus2", inst:=13, opt:=2, sw:=1, hw:=4)
-            m.OpenModbus(500)
-            Assert.False(New Modbus_Vars.ModuleVars().ReadSerial())
-            Dim id As New Modbus_Vars_H5700.ModuleVars
-            Assert.True(id.ReadSerial())
-            Assert.Equal({18253US, 13US, 2US, 4US, 1US}, {id.gmCode.value, id.instCode.value, id.optCode.value, id.hwCode.value, id.swCode.value})
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub PortScansFindTheModule()
         Dim setup As New FormComSetup
         Using m As New StandIn("ascii", inst:=12)
             Assert.True(setup.ASCII_InitializeComPort())
             Assert.Equal(m.Port, MainComName)
         End Using
-        For Each protocol In {"modbus1", "modbus2"}
-            Using m As New StandIn(protocol, inst:=13)
-                Assert.True(setup.ModBus_InitializeComPort(0))
-                Assert.Equal(m.Port, MainComName)
-            End Using
-        Next
+        Using m As New StandIn("modbus1", inst:=20)
+            Assert.True(setup.ModBus_InitializeComPort(0))
+            Assert.Equal(m.Port, MainComName)
+        End Using
+        ' The HART multiplexer, as SWC5090's start meets it: the group-1 identity read fails there,
+        ' the second scan finds it again and the group-2 identity is read.
+        Using m As New StandIn("modbus2", inst:=13, opt:=2, sw:=1, hw:=4)
+            Assert.True(setup.ModBus_InitializeComPort(0))
+            Assert.False(New Modbus_Vars.ModuleVars().ReadSerial())
+            Assert.True(setup.ModBus_InitializeComPort(0))
+            Dim id As New Modbus_Vars_H5700.ModuleVars
+            Assert.True(id.ReadSerial())
+            Assert.Equal(m.Port, MainComName)
+            Assert.Equal({18253US, 13US, 2US, 4US, 1US}, {id.gmCode.value, id.instCode.value, id.optCode.value, id.hwCode.value, id.swCode.value})
+        End Using
     End Sub
 
     <Fact>
