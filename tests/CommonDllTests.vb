@@ -26,9 +26,9 @@ Public Class CommonDllTests
             v.FromStringFormat(c.Item1, c.Item2, c.Item3)
             Assert.Equal(c.Item4, v.value)
         Next
-        For Each c In {(12345L, "12.34"), (12355L, "12.36"), (-5L, "-0.05")}
+        For Each c In {(12345L, 1, "12.34"), (12355L, 1, "12.36"), (-5L, 0, "-0.05")}
             v.value = c.Item1
-            Assert.Equal(c.Item2, v.ToStringFormat(If(c.Item1 = -5, 0, 1), 2))
+            Assert.Equal(c.Item3, v.ToStringFormat(c.Item2, 2))
         Next
     End Sub
 
