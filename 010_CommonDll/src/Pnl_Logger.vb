@@ -26,8 +26,13 @@ Public Class Pnl_Logger
     Public Sub delme()
     End Sub
 
+    ''' <summary>
+    ''' Starts or stops logging. The panels call Data_Registration only while DataRegCompleted is
+    ''' False, and set the caption back to "Start" when their timer stops.
+    ''' </summary>
     Private Sub Btn_StartLogger_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_StartLogger.Click
-        StartLogger = Not StartLogger
+        StartLogger = Btn_StartLogger.Text = "Start"
+        DataRegCompleted = Not StartLogger
         Btn_StartLogger.Text = If(StartLogger, "Stop", "Start")
     End Sub
 
