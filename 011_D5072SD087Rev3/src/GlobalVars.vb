@@ -1,6 +1,6 @@
 Imports System.Math
 
-Module GlobalVars
+Public Module GlobalVars
     Public Enum FamilyEnum
         TC
         RTD

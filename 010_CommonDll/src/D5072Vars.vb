@@ -3,6 +3,14 @@ Imports CommonDll.Modbus_Vars
 Imports CommonDll.ModbusServices
 
 ''' <summary>
+''' The slave address D5072Vars talks to (moved here from the D5072 parts' GlobalVars, where it
+''' is 1 and nothing changes it).
+''' </summary>
+Friend Module GlobalVars
+    Friend addrSlave As UInt16 = 1
+End Module
+
+''' <summary>
 ''' Groups the register maps of one device. Every Read and Write in the nested classes addresses
 ''' GlobalVars.addrSlave as it stands at the moment of the call, so changing that value between
 ''' calls sends the next call to another slave.
@@ -13,12 +21,12 @@ Public Class D5072Vars
     ''' Each group is created once together with its D5072Vars and lives as long as it does, so
     ''' every caller of this D5072Vars shares the same group instances.
     ''' </summary>
-    Friend CalibInfo As New CalibData
-    Friend ConfigInfo As New ConfigData
-    Friend DebugInfo As New DebugData
-    Friend InputInfo As New InputData
-    Friend ModuleInfo As New ModuleData
-    Friend EepromStore As New ModuleStore
+    Public CalibInfo As New CalibData
+    Public ConfigInfo As New ConfigData
+    Public DebugInfo As New DebugData
+    Public InputInfo As New InputData
+    Public ModuleInfo As New ModuleData
+    Public EepromStore As New ModuleStore
 
 #Region "Modbus_Classes"
 
@@ -28,7 +36,7 @@ Public Class D5072Vars
     ''' channel 1 layout 100 registers higher: RES_Std_Calib_Measured_Low_1 at 1316 becomes
     ''' RES_Std_Calib_Measured_Low_2 at 1416.
     ''' </summary>
-    Friend Class CalibData
+    Public Class CalibData
 
         '*************CHANNEL #1**************
 
@@ -208,7 +216,7 @@ Public Class D5072Vars
     ''' Diagnostic registers. The 16-bit VarUshort fields take one register and the 32-bit
     ''' fields take two.
     ''' </summary>
-    Friend Class DebugData
+    Public Class DebugData
 
         Public value() As Byte
 
@@ -402,7 +410,7 @@ Public Class D5072Vars
     ''' Configuration registers. VarUshort fields step by 1 and the 32-bit VarSLong, VarULong
     ''' and VarFloat fields step by 2. Channel 2 blocks sit 100 registers above channel 1.
     ''' </summary>
-    Friend Class ConfigData
+    Public Class ConfigData
 
         Public Configurator As New VarUshort(200, 0, Cmd_enum.ReadHoldSingle)
         Public FltOnBus As New VarUshort(202, 0, Cmd_enum.ReadHoldSingle)
@@ -410,8 +418,8 @@ Public Class D5072Vars
         ''' Ch2Tag starts 8 registers after Ch1Tag, so Ch1Tag can span 700 to 707 at most
         ''' without running into Ch2Tag.
         ''' </summary>
-        Public Ch1Tag As New VarTag(700, 0, Cmd_enum.ReadHoldSingle)
-        Public Ch2Tag As New VarTag(708, 0, Cmd_enum.ReadHoldSingle)
+        Public Ch1Tag As New Modbus_Vars.VarTag(700, 0, Cmd_enum.ReadHoldSingle)
+        Public Ch2Tag As New Modbus_Vars.VarTag(708, 0, Cmd_enum.ReadHoldSingle)
         ''' <summary>
         ''' Five consecutive single registers, 800 to 804.
         ''' </summary>
@@ -769,7 +777,7 @@ Public Class D5072Vars
     ''' Live input values, read only, with no Write. Channel 1 uses 1500 to 1507 and channel 2
     ''' uses 1600 to 1607.
     ''' </summary>
-    Friend Class InputData
+    Public Class InputData
 
 
         Public Ch1_SensValue As New VarSLong(1500, 0, Cmd_enum.ReadHoldSingle)
@@ -840,17 +848,19 @@ Public Class D5072Vars
     ''' </summary>
     Public Class ModuleStore
 
-        Friend All_EpWrite As New VarUshort(100, 10, Cmd_enum.WriteHoldSingle)
-        Friend Head1_SensTmpReset As New VarUshort(100, 15, Cmd_enum.WriteHoldSingle)
-        Friend Head2_SensTmpReset As New VarUshort(100, 16, Cmd_enum.WriteHoldSingle)
-        Friend ZeroOut1_EpWrite As New VarUshort(100, 17, Cmd_enum.WriteHoldSingle)
-        Friend ZeroOut2_EpWrite As New VarUshort(100, 18, Cmd_enum.WriteHoldSingle)
-        Friend SpanOut1_EpWrite As New VarUshort(100, 19, Cmd_enum.WriteHoldSingle)
-        Friend SpanOut2_EpWrite As New VarUshort(100, 20, Cmd_enum.WriteHoldSingle)
-        Friend Out1_Load_FS_EpWrite As New VarUshort(100, 21, Cmd_enum.WriteHoldSingle)
-        Friend Out2_Load_FS_EpWrite As New VarUshort(100, 22, Cmd_enum.WriteHoldSingle)
-        Friend Out1_Store_FS_EpWrite As New VarUshort(100, 23, Cmd_enum.WriteHoldSingle)
-        Friend Out2_Store_FS_EpWrite As New VarUshort(100, 24, Cmd_enum.WriteHoldSingle)
+        Public All_EpWrite As New VarUshort(100, 10, Cmd_enum.WriteHoldSingle)
+        Public Head1_SensTmpReset As New VarUshort(100, 15, Cmd_enum.WriteHoldSingle)
+        Public Head2_SensTmpReset As New VarUshort(100, 16, Cmd_enum.WriteHoldSingle)
+        Public ZeroOut1_EpWrite As New VarUshort(100, 17, Cmd_enum.WriteHoldSingle)
+        Public ZeroOut2_EpWrite As New VarUshort(100, 18, Cmd_enum.WriteHoldSingle)
+        Public SpanOut1_EpWrite As New VarUshort(100, 19, Cmd_enum.WriteHoldSingle)
+        Public SpanOut2_EpWrite As New VarUshort(100, 20, Cmd_enum.WriteHoldSingle)
+        Public Out1_Load_FS_EpWrite As New VarUshort(100, 21, Cmd_enum.WriteHoldSingle)
+        Public Out2_Load_FS_EpWrite As New VarUshort(100, 22, Cmd_enum.WriteHoldSingle)
+        Public Out1_Store_FS_EpWrite As New VarUshort(100, 23, Cmd_enum.WriteHoldSingle)
+        Public Out2_Store_FS_EpWrite As New VarUshort(100, 24, Cmd_enum.WriteHoldSingle)
+        ' Code 13 applies new Modbus settings, as in the D5264S command set (003 Collections.vb).
+        Public ModbusReset As New VarUshort(100, 13, Cmd_enum.WriteHoldSingle)
 
         ''' <summary>
         ''' Only code 10 is sent. This call does not write the values of the other groups.
@@ -877,6 +887,20 @@ Public Class D5072Vars
 
             Return True
 
+        End Function
+
+        ''' <summary>
+        ''' One head at a time, for the monitor's reset buttons: code 15 or code 16.
+        ''' </summary>
+        Public Function Head1_Reset() As Boolean
+            Return Head1_SensTmpReset.Write(GlobalVars.addrSlave)
+        End Function
+        Public Function Head2_Reset() As Boolean
+            Return Head2_SensTmpReset.Write(GlobalVars.addrSlave)
+        End Function
+
+        Public Function MBus_Reset() As Boolean
+            Return ModbusReset.Write(GlobalVars.addrSlave)
         End Function
 
         ''' <summary>
