@@ -59,7 +59,7 @@ Partial Public Class Pnl_D5072_Rev3
             ' Bits are split by channel. Temp1/Value1 read the even bits 0, 2, … 10, and
             ' Temp2/Value2 read the odd bits 1, 3, … 11. For example, FltMask = &H5 (bits 0 and 2)
             ' prints Internal fault and Burnout for Temp1 but nothing for Temp2.
-            Select Case strType.AO_Function
+            Select Case strType.AlrmFunction
                 Case "Temp1", "Value1"
                     If ((strType.FltMask >> 0) And &H1) Then
                         TextLinePrint(gr, font, "Internal fault", "Active", top)

@@ -344,6 +344,16 @@ Partial Public Class Pnl_D5072_Rev3
 
     End Sub
 
+    Public Sub Load_ModuleD5273S()
+
+        D5000ModelIndex = 5
+        ModuleFileName = ""
+        ReadModule = True
+        ClickCloseBtn = False
+        Star = True
+
+    End Sub
+
     ''' <summary>
     ''' No return type is declared, so the Boolean comes back as Object. Reads run in this order and
     ''' stop at the first failure, so later blocks keep their previous values.

@@ -200,7 +200,7 @@ Partial Public Class Pnl_D5072_Rev3
         VarsFromScreen_D5072D()
     End Sub
 
-    Private Sub VarsToScreen()
+    Public Sub VarsToScreen()
         Select Case CommonDll.General.D5000ModelIndex
             Case 3 ' D5073
                 VarsToScreen_D5072S()

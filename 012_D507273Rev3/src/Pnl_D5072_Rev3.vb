@@ -165,6 +165,51 @@ Partial Public Class Pnl_D5072_Rev3
 
     End Sub
 
+    ''' <summary>
+    ''' Page 2 of the report: output ch's OutConfiguration and its fault conditions, read from the
+    ''' mask bits Pnl_Faults uses for that output (bit 0, then the even bits for output 1 and the
+    ''' odd bits for output 2). Sets CfgReport to 2, the alarm page.
+    ''' </summary>
+    Private Sub PrintOutputsConfig(ByVal gr As Graphics, ByVal font As Font, ByRef top As Single, ByVal ch As UShort)
+
+        Dim Output As Object = If(ch = 1, Pnl_Output1, Pnl_Output2)
+        Dim OutputCfg As Object = Output.OutConfiguration()
+        Dim Faults() As String = {"Internal fault", "Burnout", "Cold junction", "Cable resistance", "In out of specification", "Output saturation"}
+
+        font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
+        TextLinePrint(gr, font, Output._OutputId, "", top)
+
+        font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
+        TextLinePrint(gr, font, "Function", OutputCfg.AO_Function, top)
+        TextLinePrint(gr, font, "Type", OutputCfg.Type, top)
+        TextLinePrint(gr, font, "Drive", OutputCfg.Drive, top)
+        TextLinePrint(gr, font, "Input downscale", OutputCfg.InDownScale, top)
+        TextLinePrint(gr, font, "Input upscale", OutputCfg.InUpScale, top)
+        TextLinePrint(gr, font, "Downscale [µA]", OutputCfg.DownScale, top)
+        TextLinePrint(gr, font, "Upscale [µA]", OutputCfg.Upscale, top)
+        TextLinePrint(gr, font, "Under range [µA]", OutputCfg.URange, top)
+        TextLinePrint(gr, font, "Over range [µA]", OutputCfg.ORange, top)
+        TextLinePrint(gr, font, "Fault output value [µA]", OutputCfg.FltValue, top)
+        TextLinePrint(gr, font, "Damping factor [s]", OutputCfg.DFactor, top)
+
+        TextLinePrint(gr, font, "", "", top)
+        font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
+        TextLinePrint(gr, font, "Faults conditions", "", top)
+        font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
+        If OutputCfg.FltMask = 0 Then
+            TextLinePrint(gr, font, "No fault condition has been selected", "", top)
+        Else
+            For i As Integer = 0 To Faults.Length - 1
+                If (OutputCfg.FltMask >> If(i = 0, 0, 2 * i + ch - 1)) And &H1 Then
+                    TextLinePrint(gr, font, Faults(i), "Active", top)
+                End If
+            Next
+        End If
+        TextLinePrint(gr, font, "", "", top)
+
+        General.CfgReport = 2
+    End Sub
+
 #End Region
 
 End Class
