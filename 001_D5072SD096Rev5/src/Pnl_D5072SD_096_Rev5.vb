@@ -616,6 +616,13 @@ Public Class Pnl_D5072SD_096_Rev5
 
     End Function
 
+    ''' <summary>
+    ''' Applies new Modbus settings, as Pnl_D5072_Rev3 does.
+    ''' </summary>
+    Public Function MBus_initializtion() As Boolean
+        Return D5072.EepromStore.MBus_Reset()
+    End Function
+
     Private Sub Pnl_D5072_Rev3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' SkipAllEvents stays True while panels are moved and initialised, and is cleared at the

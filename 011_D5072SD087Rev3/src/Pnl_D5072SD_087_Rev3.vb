@@ -503,6 +503,13 @@ Public Class Pnl_D5072SD_087_Rev3
         Return True
     End Function
 
+    ''' <summary>
+    ''' Applies new Modbus settings, as Pnl_D5072_Rev3 does.
+    ''' </summary>
+    Public Function MBus_initializtion() As Boolean
+        Return D5072.EepromStore.MBus_Reset()
+    End Function
+
 #End Region
 
 #Region "CUSTOM INITIALITAZION ON FORM LOAD"

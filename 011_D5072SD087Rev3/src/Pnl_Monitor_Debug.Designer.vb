@@ -385,36 +385,36 @@ Partial Class Pnl_Monitor_Debug
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents LBL_Unit As System.Windows.Forms.GroupBox
-    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents FLT_EEPROM_COMM As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_HEAD2_COMM As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_HEAD1_COMM As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_IN2_OPEN_BURNOUT As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_IN1_OPEN_BURNOUT As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_OUTPUT2_CFG As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_HEAD2_CFG As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_WRONG_COMMAND As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_OUTPUT1_CFG As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents FLT_HEAD1_CFG As D5072SD_087_Rev3.CustomCBox
-    Friend WithEvents GB_COMMUNICATION As System.Windows.Forms.GroupBox
-    Friend WithEvents LBL_HEAD2_FAULTS As System.Windows.Forms.Label
-    Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents LBL_HEAD1_FAULTS As System.Windows.Forms.Label
-    Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents LBL_Serial_Ok_cnt As System.Windows.Forms.Label
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents LBL_Serial_flt_cnt As System.Windows.Forms.Label
-    Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents LBL_HEAD2_OK As System.Windows.Forms.Label
-    Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents LBL_HEAD1_OK As System.Windows.Forms.Label
-    Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents LBL_Modbus_OK_cnt As System.Windows.Forms.Label
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents LBL_Mbus_flt_cnt As System.Windows.Forms.Label
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents FLT_INT_ID As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents LBL_Unit As System.Windows.Forms.GroupBox
+    Public WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents FLT_EEPROM_COMM As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_HEAD2_COMM As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_HEAD1_COMM As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_IN2_OPEN_BURNOUT As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_IN1_OPEN_BURNOUT As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_OUTPUT2_CFG As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_HEAD2_CFG As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_WRONG_COMMAND As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_OUTPUT1_CFG As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents FLT_HEAD1_CFG As D5072SD_087_Rev3.CustomCBox
+    Public WithEvents GB_COMMUNICATION As System.Windows.Forms.GroupBox
+    Public WithEvents LBL_HEAD2_FAULTS As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents LBL_HEAD1_FAULTS As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents LBL_Serial_Ok_cnt As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents LBL_Serial_flt_cnt As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents LBL_HEAD2_OK As System.Windows.Forms.Label
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents LBL_HEAD1_OK As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents LBL_Modbus_OK_cnt As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents LBL_Mbus_flt_cnt As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents FLT_INT_ID As D5072SD_087_Rev3.CustomCBox
 
 End Class

@@ -1,0 +1,3 @@
+Public Class CustomCBox
+    Inherits D5072SD_087_Rev3.CustomCBox
+End Class
