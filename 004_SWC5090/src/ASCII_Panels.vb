@@ -344,11 +344,11 @@ Public Class ASCII_Panels
             ' Revision 0 gets no Pnl_Cfg call and leaves the advanced menus as they are.
             Case 0
                 If CurrentPanel Is Nothing Then
-                    CurrentPanel = New D5293S_D5294S_Rev0.Pnl_5293(FormMain)
+                    CurrentPanel = New D5293S_94S_95S_Rev2.Pnl_D5293S_94S_95S_rev2(FormMain)
                 End If
             Case 1
                 If CurrentPanel Is Nothing Then
-                    CurrentPanel = New D5293S_94S_95S_Rev1.Pnl_D5293S_94S_95S(FormMain)
+                    CurrentPanel = New D5293S_94S_95S_Rev2.Pnl_D5293S_94S_95S_rev2(FormMain)
                 End If
                 FormMain.MN_AdvancedOptions.Visible = True
                 FormMain.MN_AdvancedOptions.Enabled = True
