@@ -686,6 +686,15 @@ Public Class Pnl_D5700_Rev2
         TabControl_Main.TabPages.Add(ArrTab(ShowTab))
     End Sub
 
+    ' The names SWC5090 calls late bound (ModBus_Panels.vb).
+    Public Sub HideTabPageD5000(ByVal tabPage As TabPage)
+        HideTabPage(tabPage)
+    End Sub
+
+    Public Sub UnHideTabPageD5000(ByVal ShowTab As Integer)
+        UnHideTabPage(ShowTab)
+    End Sub
+
 
     ' <summary>
     ' Mapping
