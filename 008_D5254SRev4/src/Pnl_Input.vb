@@ -2,8 +2,6 @@
 
 Imports System.Globalization
 
-Imports CommonDll.Form_utility
-
 #End Region
 
 Public Class Pnl_Input
@@ -78,6 +76,7 @@ Public Class Pnl_Input
     Public Enum InType
         CURRENT
         VOLT
+        MILLIVOLT
     End Enum
 
     Public Enum InConversion
@@ -446,7 +445,7 @@ Public Class Pnl_Input
 
     Private Sub TXT_LowThreshold_MouseEnter(sender As Object, e As EventArgs) Handles TXT_LowThreshold.MouseEnter
 
-        With GetRange(Me.Parent_pnl.Input_type, Structures.InputRanges)
+        With _GetRange(Me.Parent_pnl.Input_type, Structures.InputRanges)
             ' The tooltip is rebuilt on every hover, so it follows the current input type and
             ' unit.
             Me.Input_ToolTip.SetToolTip(Me.TXT_LowThreshold, .X & " ÷ " & .Y & " " & _UnitOfMeasure)
@@ -455,7 +454,7 @@ Public Class Pnl_Input
 
 
     Private Sub TXT_HighThreshold_MouseEnter(sender As Object, e As EventArgs) Handles TXT_HighThreshold.MouseEnter
-        With GetRange(Me.Parent_pnl.Input_type, Structures.InputRanges)
+        With _GetRange(Me.Parent_pnl.Input_type, Structures.InputRanges)
             Me.Input_ToolTip.SetToolTip(Me.TXT_HighThreshold, .X & " ÷ " & .Y & " " & _UnitOfMeasure)
         End With
     End Sub
