@@ -1,13 +1,13 @@
 Imports System.Reflection
 Imports CommonDll
 
-Module Global_module
+Public Module Global_module
 
     Friend Go As MsgBoxResult
     Friend D5254S As D5254S_Vars = New D5254S_Vars
-    Friend Ndec2Insert = 0
-    Friend Ndec2Display = 0
-    Friend Ndec2Remove = 0
+    Public Ndec2Insert = 0
+    Public Ndec2Display = 0
+    Public Ndec2Remove = 0
     Friend StruList As New List(Of Object)
 
 #Region " Property "
@@ -107,7 +107,7 @@ Module Global_module
     ''' The order must match the Structures enum, because StruList.Item(struct) is indexed by that
     ''' enum. This must run before _GetRange or Txt_Box_Parser.
     ''' </summary>
-    Friend Sub AddStru()
+    Public Sub AddStru()
         StruList.Add(In_ranges)
         StruList.Add(OUT_I_ranges)
         StruList.Add(Hyst_ranges)
@@ -117,12 +117,12 @@ Module Global_module
     ''' <summary>
     ''' Month must be 1 to 12. Any other value throws IndexOutOfRangeException.
     ''' </summary>
-    Friend Function GetMonthName(ByVal month As Integer)
+    Public Function GetMonthName(ByVal month As Integer)
         Dim month_name() As String = {"Jan", "Feb", "Mar", "Apr", "May", "Jun", "Jul", "Aug", "Sep", "Oct", "Nov", "Dec"}
         Return month_name(month - 1)
     End Function
 
-    Friend Function Txt_Box_Parser(ByRef TextBox As TextBox, ByVal MsgSwitch As Boolean, ByVal Reference As Object, ByVal struct As Structures) As Boolean
+    Public Function Txt_Box_Parser(ByRef TextBox As TextBox, ByVal MsgSwitch As Boolean, ByVal Reference As Object, ByVal struct As Structures) As Boolean
         Dim LL As Double
         Dim UL As Double
         Dim DV As Double

@@ -1,3 +1,5 @@
+Imports CommonDll
+
 Public Class Pnl_Chart
 
     ''' <summary>

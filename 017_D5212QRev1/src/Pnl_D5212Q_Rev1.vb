@@ -1289,6 +1289,12 @@ Public Class Pnl_D5212Q_Rev1
         Me.Main_Tab.TabPages.Add(ArrTabs(ShowTab))
     End Sub
     ''' <summary>
+    ''' SWC5090's name for UnHideTab, called in debug mode.
+    ''' </summary>
+    Public Sub UnHideTabPageD5212Q(ByVal ShowTab As Integer)
+        UnHideTab(ShowTab)
+    End Sub
+    ''' <summary>
     ''' These values are used as ArrTabs indices and only hold while the order of the first two
     ''' HideTab calls in Load is kept.
     ''' </summary>

@@ -10,7 +10,7 @@ Public Class Pnl_Input
     Dim OutOfRange As Byte = 0
 
     'OnAnyChange event to notify the user about every modification in panel area
-    Public Event OnAnyChange(ByVal sender, ByVal e As EventArgs)
+    Public Event OnAnyChange(ByVal sender As Object, ByVal e As EventArgs)
     Public Sub Initialization(ByVal Id As String)
         ' Going through the properties also writes the text boxes. Setting the flag to 0 unchecks
         ' the box, which the designer leaves checked, so CheckedChanged fires and disables the
@@ -31,7 +31,7 @@ Public Class Pnl_Input
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Public Sub Pnl_OnAnyChange(ByVal sender, ByVal e As EventArgs) Handles TXT_LowThreshold.LostFocus, _
+    Public Sub Pnl_OnAnyChange(ByVal sender As Object, ByVal e As EventArgs) Handles TXT_LowThreshold.LostFocus, _
            TXT_HighThreshold.LostFocus, TXT_Tag.LostFocus, CBOX_OutOfRange.MouseClick
 
         ' Thresholds are parsed on Leave, which comes before LostFocus, so listeners see the value
