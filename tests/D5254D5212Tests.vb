@@ -54,11 +54,19 @@ Public Class D5254D5212Tests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(root, name), {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Runs job with an ASCII module of model code inst on the program's port.</summary>
-    Private Shared Sub OnModule(ByVal inst As Integer, ByVal job As Action, Optional ByVal protocol As String = "ascii")
+    ''' <summary>
+    ''' Runs job with an ASCII module of model code inst on the program's port, in debug mode
+    ''' (pwd=r&amp;d) when asked.
+    ''' </summary>
+    Private Shared Sub OnModule(ByVal inst As Integer, ByVal job As Action, Optional ByVal protocol As String = "ascii", Optional ByVal debug As Boolean = False)
         Using m As New StandIn(protocol, inst:=inst)
             Assert.True(m.OpenAscii())
-            job()
+            General.DebugMode = debug
+            Try
+                job()
+            Finally
+                General.DebugMode = False
+            End Try
         End Using
     End Sub
 
@@ -158,20 +166,15 @@ Public Class D5254D5212Tests
 
     <Fact>
     Public Sub D5254S_OutputCalibrationStep()
-        General.DebugMode = True
-        Try
-            OnModule(11, Sub()
-                             Dim pnl = D5254S()
-                             pnl.Tab_Visibility()
-                             Using New CalibrationOperator("40210", "199500")
-                                 Click(pnl, "BT_Output_calibration")
-                             End Using
-                             Assert.Equal({40210L, 199500L, 200000L, 0L}, {Word(384), Word(388), Word(537), Word(536, True)})
-                             Assert.Equal(40210L, Find(Of D5254S_Rev4.Pnl_Calibration)(pnl, "Pnl_Calibration")._OUT_Meas_Low)
-                         End Sub)
-        Finally
-            General.DebugMode = False
-        End Try
+        OnModule(11, Sub()
+                         Dim pnl = D5254S()
+                         pnl.Tab_Visibility()
+                         Using New CalibrationOperator("40210", "199500")
+                             Click(pnl, "BT_Output_calibration")
+                         End Using
+                         Assert.Equal({40210L, 199500L, 200000L, 0L}, {Word(384), Word(388), Word(537), Word(536, True)})
+                         Assert.Equal(40210L, Find(Of D5254S_Rev4.Pnl_Calibration)(pnl, "Pnl_Calibration")._OUT_Meas_Low)
+                     End Sub, debug:=True)
     End Sub
 
     <Fact>
@@ -229,21 +232,16 @@ Public Class D5254D5212Tests
 
     <Fact>
     Public Sub D5212Q_OutputCalibrationStep()
-        General.DebugMode = True
-        Try
-            OnModule(12, Sub()
-                             Dim pnl = Shown(Function(f) New D5212Q_Rev1.Pnl_D5212Q_Rev1(f))
-                             pnl.Tab_Visibility()
-                             pnl.UnHideTabPageD5212Q(0)
-                             Find(Of RadioButton)(pnl.Pnl_Calibration, "RB_OUT1").Checked = True
-                             Using New CalibrationOperator("40120", "199800")
-                                 Click(pnl.Pnl_Calibration, "BT_Output_calibration")
-                             End Using
-                             Assert.Equal({40120L, 199800L, 200000L, 0L}, {Word(384), Word(388), Word(546), Word(545, True)})
-                         End Sub)
-        Finally
-            General.DebugMode = False
-        End Try
+        OnModule(12, Sub()
+                         Dim pnl = Shown(Function(f) New D5212Q_Rev1.Pnl_D5212Q_Rev1(f))
+                         pnl.Tab_Visibility()
+                         pnl.UnHideTabPageD5212Q(0)
+                         Find(Of RadioButton)(pnl.Pnl_Calibration, "RB_OUT1").Checked = True
+                         Using New CalibrationOperator("40120", "199800")
+                             Click(pnl.Pnl_Calibration, "BT_Output_calibration")
+                         End Using
+                         Assert.Equal({40120L, 199800L, 200000L, 0L}, {Word(384), Word(388), Word(546), Word(545, True)})
+                     End Sub, debug:=True)
     End Sub
 
     <Fact>
