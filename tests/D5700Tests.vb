@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
+Imports CommonDll
 Imports D5700_Rev2
 
 Public Class D5700Tests
@@ -26,6 +27,52 @@ Public Class D5700Tests
     Private Shared Function Ctl(ByVal panel As Control, ByVal name As String) As Object
         Return panel.Controls.Find(name, True)(0)
     End Function
+
+    ' Holding registers of the module, as the program transfers them (slave 1).
+    Private Shared Function Words(ByVal address As UShort, ByVal values As UShort()) As Modbus_Vars.VarUshortArr
+        Return New Modbus_Vars.VarUshortArr(address, values, ModbusServices.Cmd_enum.ReadHoldingRegisters, values.Length)
+    End Function
+
+    <Fact>
+    Public Sub ModuleReadFillsScreenAndWriteStores()
+        Using m As New StandIn("modbus2", inst:=13, sw:=2, hw:=1)
+            m.OpenModbus()
+            ' Scan command 2, polling address 12, baud code 2 (19200), ... tag "TT01" packed.
+            Assert.True(Words(210, {2, 12, 2, 1, 1, 3, 4, 1, 5, &H4C51, &H8231, &H2008}).Write(1))
+            ' The 1000 block: date bytes 17..19 (5, 3, 2024 - 1900), assembly number 20..22 (1000, 2).
+            Assert.True(Words(1008, {&H500, &H7C03, &H3E8, 2}).Write(1))
+            Dim panel = NewPanel()
+            Assert.True(panel.ReadFromModule())
+            Assert.Equal(2, Ctl(panel, "CB_Scan_Command").SelectedIndex)
+            Assert.Equal(12, Ctl(panel, "CB_Polling_Address").SelectedIndex)
+            Assert.Equal(3, Ctl(panel, "CB_BaudRate").SelectedIndex)
+            Assert.Equal("4", Ctl(panel, "TXT_RtrOnError").Text)
+            Assert.Equal("TT01", Ctl(panel, "TXT_TAG").Text.Trim)
+            Assert.Equal("2024", Ctl(panel, "TXT_CFG_YEAR").Text)
+            Assert.Equal("1000-2", Ctl(panel, "TXT_ASY_NUMBER").Text)
+
+            Ctl(panel, "CB_BaudRate").SelectedIndex = 6
+            Ctl(panel, "TXT_TAG").Text = "ab"
+            Ctl(panel, "TXT_DSC").Text = "DESC"
+            Ctl(panel, "TXT_MSG").Text = "HELLO"
+            Assert.True(panel.WriteToModule())
+            ' The store command (10) at 200, baud code 5 (115200), tag "AB" packed; in the block the
+            ' descriptor "DESC" packed from byte 5, the date and assembly number read before.
+            Dim stored = Words(200, New UShort(21) {})
+            Assert.True(stored.Read(1))
+            Assert.Equal(10, stored.value(0))
+            Assert.Equal(5, stored.value(12))
+            Assert.Equal(New UShort() {&H2804, &H8220, &H2008}, stored.value.Skip(19).ToArray)
+            Dim block = Words(1000, New UShort(53) {})
+            Assert.True(block.Read(1))
+            Assert.Equal(New UShort() {&H1000, &HC354, &H882, &H8220, &H2008, &H882, &H520, &H7C03, &H3E8}, block.value.Skip(2).Take(9).ToArray)
+
+            Dim again = NewPanel()
+            Assert.True(again.ReadFromModule())
+            Assert.Equal("HELLO", Ctl(again, "TXT_MSG").Text)
+            Assert.Equal("DESC", Ctl(again, "TXT_DSC").Text)
+        End Using
+    End Sub
 
     <Fact>
     Public Sub MappingPacksFieldsBothWays()
