@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
+Imports CommonDll
 
 ''' <summary>
 ''' The D5072 family panels (012, 011, 001) as SWC5090 joins them: created with the main form,
@@ -47,6 +48,41 @@ Public Class D5072Tests
         p.ReadFromFile()
         Assert.Equal("TT-101", p.Pnl_Input1._Tag)
         Assert.Equal(1, CInt(p.Pnl_Input1._BurnoutType))
+    End Sub
+
+    ''' <summary>part: 12 (D5072S), 11 (-087) or 1 (-096), on a module of that option and revision.</summary>
+    Private Shared Function OnModule(ByVal part As Integer) As StandIn
+        Dim m As New StandIn("modbus1", inst:=3, opt:=If(part = 12, 0, If(part = 11, 1, 4)), sw:=If(part = 1, 5, 3), hw:=1)
+        m.OpenModbus()
+        Return m
+    End Function
+
+    <Theory, InlineData(12), InlineData(11), InlineData(1)>
+    Public Sub ReadFromModuleFillsScreen(ByVal part As Integer)
+        Dim p = Panel(part)
+        Using m = OnModule(part)
+            Assert.True(New Modbus_Vars.VarTag(700, "TT-101", ModbusServices.Cmd_enum.ReadHoldingRegisters).Write(1))
+            Assert.True(New Modbus_Vars.VarUshort(903, 1, ModbusServices.Cmd_enum.ReadHoldingRegisters).Write(1))
+            Assert.True(p.ReadFromModule())
+        End Using
+        Assert.Equal("TT-101", CStr(p.Pnl_Input1._Tag).Trim())
+        Assert.Equal(1, CInt(p.Pnl_Input1._BurnoutType))
+    End Sub
+
+    <Theory, InlineData(12), InlineData(11), InlineData(1)>
+    Public Sub WriteToModuleStoresScreen(ByVal part As Integer)
+        Dim p = Panel(part)
+        p.Pnl_Input1._SensorType = 0
+        p.Pnl_Input1._Tag = "TT-202"
+        p.Pnl_Input1._BurnoutType = 1
+        Using m = OnModule(part)
+            Assert.True(p.WriteToModule())
+            Dim tag As New Modbus_Vars.VarTag(700, "", ModbusServices.Cmd_enum.ReadHoldingRegisters)
+            Dim burnout As New Modbus_Vars.VarUshort(903, 0, ModbusServices.Cmd_enum.ReadHoldingRegisters)
+            Assert.True(tag.Read(1) And burnout.Read(1))
+            Assert.Equal("TT-202", tag.value.Trim())
+            Assert.Equal(1US, burnout.value)
+        End Using
     End Sub
 
     <Theory, InlineData(12), InlineData(11), InlineData(1)>
