@@ -30,19 +30,23 @@ Public Class D5072Tests
         Return p
     End Function
 
+    ''' <summary>What the user enters on channel 1: the first sensor, a tag and the burnout choice.</summary>
+    Private Shared Sub Enter(ByVal p As Object, ByVal tag As String, ByVal burnout As Integer)
+        p.Pnl_Input1._SensorType = 0
+        p.Pnl_Input1._Tag = tag
+        p.Pnl_Input1._BurnoutType = burnout
+    End Sub
+
     <Theory, InlineData(12), InlineData(11), InlineData(1)>
     Public Sub FileRoundTripRestoresScreen(ByVal part As Integer)
         Dim p = Panel(part)
-        p.Pnl_Input1._SensorType = 0
-        p.Pnl_Input1._Tag = "TT-101"
-        p.Pnl_Input1._BurnoutType = 1
+        Enter(p, "TT-101", 1)
         p.VarsFromScreen()
         Dim ms As New MemoryStream
         Using d As New Dialogs
             Assert.True(p.WriteToFile(New BinaryWriter(ms)))
         End Using
-        p.Pnl_Input1._Tag = "X"
-        p.Pnl_Input1._BurnoutType = 0
+        Enter(p, "X", 0)
         p.VarsFromScreen()
         Assert.True(p.ReadFromFile(New BinaryReader(New MemoryStream(ms.ToArray()))))
         p.ReadFromFile()
@@ -72,9 +76,7 @@ Public Class D5072Tests
     <Theory, InlineData(12), InlineData(11), InlineData(1)>
     Public Sub WriteToModuleStoresScreen(ByVal part As Integer)
         Dim p = Panel(part)
-        p.Pnl_Input1._SensorType = 0
-        p.Pnl_Input1._Tag = "TT-202"
-        p.Pnl_Input1._BurnoutType = 1
+        Enter(p, "TT-202", 1)
         Using m = OnModule(part)
             Assert.True(p.WriteToModule())
             Dim tag As New Modbus_Vars.VarTag(700, "", ModbusServices.Cmd_enum.ReadHoldingRegisters)
