@@ -943,6 +943,29 @@ Public Class Pnl_D5072SD_096_Rev5
 #Region "Scrittura Dati"
     'Scrittura da Screen
 
+    ''' <summary>
+    ''' The temperature-scale menu's calls, as on Pnl_D5072_Rev3: the outputs follow the scale.
+    ''' </summary>
+    Public Sub VarsFromScreen_Input1()
+        VarsFromScreen_D5072S()
+    End Sub
+
+    Public Sub VarsFromScreen_Input2()
+        VarsFromScreen_D5072D()
+    End Sub
+
+    Public Sub CelsiusScale()
+        Pnl_Output1._TemperatureScale = TemperatureEnum.Celsius
+        Pnl_Output1._InUnit = "°C"
+        Pnl_Output2._InUnit = "°C"
+    End Sub
+
+    Public Sub FahrenheitScale()
+        Pnl_Output1._TemperatureScale = TemperatureEnum.Fahrenheit
+        Pnl_Output1._InUnit = "°F"
+        Pnl_Output2._InUnit = "°F"
+    End Sub
+
     Public Sub VarsFromScreen()
 
         ' Model 3 zeroes every channel-2 register, so a single-channel write never carries

@@ -812,6 +812,24 @@ Public Class Pnl_D5072SD_087_Rev3
 #End Region
 
 #Region "VARIABLES FROM SCREEN"
+    ''' <summary>
+    ''' The temperature-scale menu's calls, as on Pnl_D5072_Rev3. This panel shows no
+    ''' temperature, so a change of scale changes nothing on it.
+    ''' </summary>
+    Public Sub VarsFromScreen_Input1()
+        VarsFromScreen_D5072S()
+    End Sub
+
+    Public Sub VarsFromScreen_Input2()
+        VarsFromScreen_D5072D()
+    End Sub
+
+    Public Sub CelsiusScale()
+    End Sub
+
+    Public Sub FahrenheitScale()
+    End Sub
+
     Public Sub VarsFromScreen()
 
         Select Case General.D5000ModelIndex
