@@ -21,6 +21,72 @@ Public Class SWC5090Tests
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
+    ''' <summary>
+    ''' The start's scan (ASCII, then Modbus group 1, then group 2), run by ModuleCheck when no link
+    ''' is chosen yet, finds the module on the line and accepts it as the model loaded.
+    ''' </summary>
+    <Theory>
+    <InlineData("ascii", 11, SWC5090.General.CommunicationEnum.ASCII)>
+    <InlineData("modbus1", 3, SWC5090.General.CommunicationEnum.ModBus_Group1)>
+    <InlineData("modbus2", 13, SWC5090.General.CommunicationEnum.ModBus_Group2)>
+    Public Sub ScanFindsTheModulesLink(ByVal protocol As String, ByVal inst As Integer, ByVal link As SWC5090.General.CommunicationEnum)
+        Using m As New StandIn(protocol, inst, 0, 0, 1), d As New Dialogs()
+            SWC5090.General.CommunicationType = SWC5090.General.CommunicationEnum.None
+            D5000ModelIndex = inst
+            SWC5090.General.Option_Code = 0
+            Assert.True(NewMain().ModuleCheck())
+            Assert.Equal(link, SWC5090.General.CommunicationType)
+            Assert.Equal(MainComName, m.Port)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The panel each chooser creates for a module's codes (read here from a file that is not there,
+    ''' so the panel keeps its defaults).
+    ''' </summary>
+    <Theory>
+    <InlineData("modbus1", 3, 0, 5, "Pnl_D5072_Rev3")>
+    <InlineData("modbus1", 4, 1, 4, "Pnl_D5072SD_087_Rev3")>
+    <InlineData("modbus1", 3, 4, 3, "Pnl_D5072SD_096_Rev5")>
+    <InlineData("modbus1", 5, 0, 4, "Pnl_D5072_Rev3")>
+    <InlineData("modbus1", 6, 0, 2, "Pnl_5231")>
+    <InlineData("modbus1", 9, 0, 4, "Pnl_5263_Rev1")>
+    <InlineData("modbus1", 10, 0, 5, "Pnl_5264_Rev6")>
+    <InlineData("modbus1", 16, 0, 0, "Pnl_5233Q_Rev0")>
+    <InlineData("modbus1", 20, 0, 1, "Pnl_D5274S_Rev3")>
+    <InlineData("modbus1", 21, 0, 0, "Pnl_D5060S_Rev0")>
+    <InlineData("modbus2", 13, 0, 0, "Pnl_D5700_Rev2")>
+    <InlineData("ascii", 1, 0, 0, "Pnl_D5293S_94S_95S_rev2")>
+    <InlineData("ascii", 4, 0, 1, "Pnl_D5072_Rev3")>
+    <InlineData("ascii", 6, 0, 0, "Pnl_5231")>
+    <InlineData("ascii", 7, 0, 0, "Pnl_5240T")>
+    <InlineData("ascii", 9, 0, 2, "Pnl_5263_Rev0")>
+    <InlineData("ascii", 10, 0, 0, "Pnl_5264_Rev1_2")>
+    <InlineData("ascii", 11, 0, 0, "Pnl_D5254S_Rev4")>
+    <InlineData("ascii", 12, 0, 1, "Pnl_D5212Q_Rev1")>
+    Public Sub ChoosersCreateThePanelOfTheCodes(ByVal protocol As String, ByVal inst As Integer, ByVal opt As Integer, ByVal sw As Integer, ByVal panel As String)
+        SWC5090.General.Mform = NewMain()
+        FileName = IO.Path.Combine(IO.Path.GetTempPath(), "no such configuration.cfg")
+        Using d As New Dialogs()
+            Select Case protocol
+                Case "ascii"
+                    SWC5090.General.CommunicationType = SWC5090.General.CommunicationEnum.ASCII
+                    ModuleInfo.instcode.value = inst : ModuleInfo.optcode.value = opt : ModuleInfo.softcode.value = sw
+                    Assert.True(SWC5090.General.ASCII_Panel.Pnl_Revision("File"))
+                Case "modbus1"
+                    SWC5090.General.CommunicationType = SWC5090.General.CommunicationEnum.ModBus_Group1
+                    ModbusInfo2.instCode.value = inst : ModbusInfo2.optCode.value = opt : ModbusInfo2.swCode.value = sw
+                    SWC5090.General.MODBUS_Panel.Pnl_Revision_Group1("File")
+                Case "modbus2"
+                    SWC5090.General.CommunicationType = SWC5090.General.CommunicationEnum.ModBus_Group2
+                    ModbusInfo3.instCode.value = inst : ModbusInfo3.swCode.value = sw
+                    SWC5090.General.MODBUS_Panel.Pnl_Revision_Group2("File")
+            End Select
+        End Using
+        Assert.Equal(panel, SWC5090.General.CurrentPanel.GetType().Name)
+        Assert.Equal(inst, D5000ModelIndex)
+    End Sub
+
     <Fact>
     Public Sub RevisionCheckAcceptsKnownRevisionsAndRefusesNewer()
         D5000ModelIndex = ModelTypes.D5072S

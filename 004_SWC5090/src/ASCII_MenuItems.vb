@@ -568,12 +568,12 @@ Public Class ASCII_MenuItems
         If CommonDll.General.TemperatureScaleSelected = 0 Then
             FormMain.CelsiusToolStripMenuItem.Enabled = True
             FormMain.FahrenheitToolStripMenuItem.Enabled = False
-            General.CurrentPanel.UpdateLabelUnitF()
+            General.CurrentPanel.FahrenheitScale()
         Else
             If CommonDll.General.TemperatureScaleSelected = 1 Then
                 FormMain.FahrenheitToolStripMenuItem.Enabled = True
                 FormMain.CelsiusToolStripMenuItem.Enabled = False
-                General.CurrentPanel.UpdateLabelUnitC()
+                General.CurrentPanel.CelsiusScale()
             End If
         End If
 

@@ -82,11 +82,11 @@ Public Module General
 
     ''' <summary>
     ''' Shows the session role: the administrator label while a password guards the program, and the
-    ''' panel's editing rights.
+    ''' panel's editing rights on the panels that limit them by role (those with UserRole).
     ''' </summary>
     Public Sub UpdateRole()
         Mform.LBL_ADMIN_MODE.Visible = pwdEnabled And SessionRole = SessionRoleEnum.Administrator
-        If CurrentPanel IsNot Nothing Then CurrentPanel.UserRole(SessionRole)
+        If CurrentPanel IsNot Nothing AndAlso CurrentPanel.GetType().GetMethod("UserRole") IsNot Nothing Then CurrentPanel.UserRole(SessionRole)
     End Sub
 
     Public Function AskModuleReload(ByVal Message As String) As Boolean

@@ -179,46 +179,26 @@ Public Class ModBus_MenuItems
     End Function
 
     ''' <summary>
-    ''' TemperatureScaleSelected 0 means Fahrenheit is active: its menu item is disabled and the
-    ''' Celsius item enabled. Values other than 0 and 1 change nothing.
+    ''' The scale is applied as on the ASCII link, to the models that show the Temperature Scale menu.
     ''' </summary>
     Friend Sub TemperatureScale()
-
-        If TemperatureScaleSelected = 0 Then
-            FormMain.CelsiusToolStripMenuItem.Enabled = True
-            FormMain.FahrenheitToolStripMenuItem.Enabled = False
-            CurrentPanel.FahrenheitScale()
-        ElseIf TemperatureScaleSelected = 1 Then
-            FormMain.FahrenheitToolStripMenuItem.Enabled = True
-            FormMain.CelsiusToolStripMenuItem.Enabled = False
-            CurrentPanel.CelsiusScale()
-        End If
-
+        If FormMain.TemperatureScaleMenu.Available Then ASCII_Item.TemperatureScale()
     End Sub
 
 #End Region
 
     ''' <summary>
-    ''' Screen values are copied into the panel's variables before the scale is switched. D5072D
-    ''' also has a second input to copy.
+    ''' The scale and the D5264S input range and strain gauge calibration act on the panel alike on
+    ''' both links.
     ''' </summary>
     Public Sub ModBus_Fahrenheit(ByVal sender As Object)
-        CurrentPanel.VarsFromScreen_Input1()
-        If D5000ModelIndex = ModelTypes.D5072D Then CurrentPanel.VarsFromScreen_Input2()
-        TemperatureScaleSelected = 0
-        TemperatureScale()
+        ASCII_Item.ASCII_Fahrenheit(sender)
     End Sub
 
     Public Sub ModBus_Celsius(ByVal sender As Object)
-        CurrentPanel.VarsFromScreen_Input1()
-        If D5000ModelIndex = ModelTypes.D5072D Then CurrentPanel.VarsFromScreen_Input2()
-        TemperatureScaleSelected = 1
-        TemperatureScale()
+        ASCII_Item.ASCII_Celsius(sender)
     End Sub
 
-    ''' <summary>
-    ''' The D5264S input range and strain gauge calibration act on the panel alike on both links.
-    ''' </summary>
     Public Sub Modbus_D5264S_Unipolar(ByVal sender As Object)
         ASCII_Item.ASCII_D5264S_Unipolar(sender)
     End Sub
