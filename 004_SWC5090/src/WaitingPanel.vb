@@ -5,18 +5,21 @@ Public Class WaitingPanel
     Inherits UserControl
 
     Public Sub New()
-        Controls.Add(New Label With {.Text = "Reading configuration from module..." & vbCrLf & "Please wait",
-                     .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font("Arial", 14)})
+        Me.New("Reading configuration from module...")
+    End Sub
+
+    Protected Sub New(ByVal Message As String)
+        Controls.Add(New Label With {.Text = Message & vbCrLf & "Please wait", .Dock = DockStyle.Fill,
+                     .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font("Arial", 14)})
     End Sub
 
 End Class
 
 Public Class WritingPanel
-    Inherits UserControl
+    Inherits WaitingPanel
 
     Public Sub New()
-        Controls.Add(New Label With {.Text = "Writing configuration to module..." & vbCrLf & "Please wait",
-                     .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font("Arial", 14)})
+        MyBase.New("Writing configuration to module...")
     End Sub
 
 End Class
