@@ -40,6 +40,14 @@ Partial Public Class Pnl_D5060S_Rev0
     End Function
 
     ''' <summary>
+    ''' The command register has no Modbus reset code: the Modbus settings just written are stored
+    ''' with the common configuration.
+    ''' </summary>
+    Public Function MBus_initializtion() As Boolean
+        Return D5060S.Command.WriteCommonCfg
+    End Function
+
+    ''' <summary>
     ''' No serial I/O happens here; it only copies the read values onto the panels. The control is
     ''' disabled so no edits land while they change.
     ''' </summary>

@@ -135,7 +135,7 @@ Partial Public Class Pnl_D5060S_Rev0
         D5060S.TagInfo.ChTag.value = PnL_TAG._Text
     End Sub
 
-    Private Sub VarsToScreen()
+    Public Sub VarsToScreen()
         VarType = VarTypeEnum.InputVar
         PnL_Input1._InFreqRange = D5060S.ConfigInfo.InputFreqRange.value
         PnL_Input1._InFltEnable = D5060S.ConfigInfo.InputFltEnable.value
@@ -191,7 +191,7 @@ Partial Public Class Pnl_D5060S_Rev0
 
         If General.DataRegCompleted = False Then
             If (General.DataRegCompleted = False) Then
-                Pnl_Logger.Data_Registration()
+                Pnl_Logger.Data_Registration(PNL_Monitor.TXT_SENS_FREQ.Text, PNL_Monitor.TXT_TH_OUTPUT_CURR.Text, PNL_Monitor.TXT_TH_OUTPUT_FREQ.Text, PNL_Monitor.CUSTOM_CBOX__SENS_FAULT._Stauts, PNL_Monitor.CUSTOM_CBOX__ALARM._Stauts, PNL_Monitor.CUSTOM_CBOX__CUM_FLT._Stauts)
             End If
         End If
 
