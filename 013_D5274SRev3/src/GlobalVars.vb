@@ -6,6 +6,7 @@ Public Module GlobalVars
         TC
         RTD
         VLT
+        mV = VLT
         RES
         POT
         CUSTOM

@@ -645,6 +645,14 @@ Partial Public Class Pnl_D5274S_Rev3
         Return True
     End Function
 
+    ''' <summary>
+    ''' The command register has no Modbus reset code: the Modbus settings just written are stored
+    ''' with the common configuration.
+    ''' </summary>
+    Public Function MBus_initializtion() As Boolean
+        Return D5274.Command.WriteCommonCfg
+    End Function
+
     Public Sub ReadFromFile()
         VarsToScreen()
         MainForm.UpdateTitle()
@@ -915,35 +923,35 @@ Partial Public Class Pnl_D5274S_Rev3
                 Pnl_Monitor.LBL_Head1_Temperature.BringToFront()
                 Pnl_Monitor.TXT_IN1_SENSTEMP_VALUE.BringToFront()
 
-                If TemperatureScaleSelected = TemperatureEnum.Fahrenheit Then Temp = "[°F]"
+                If TemperatureScaleSelected = TempScale.Fahrenheit Then Temp = "[°F]"
                 Ch1_Monitor_Label(Temp, Temp, True)
 
             Case FamilyEnum.RTD
                 Pnl_Monitor.LBL_CH1_CJ_Temp.BringToFront()
                 Pnl_Monitor.TXT_IN1_SENSTEMP_VALUE.BringToFront()
                 Pnl_Monitor.LBL_Head1_Temperature.BringToFront()
-                If TemperatureScaleSelected = TemperatureEnum.Fahrenheit Then Temp = "[°F]"
+                If TemperatureScaleSelected = TempScale.Fahrenheit Then Temp = "[°F]"
                 Ch1_Monitor_Label(Temp, Temp, True)
 
             Case FamilyEnum.POT
                 Pnl_Monitor.TXT_IN1_SENSTEMP_VALUE.SendToBack()
                 Pnl_Monitor.LBL_Head1_Temperature.SendToBack()
 
-                If TemperatureScaleSelected = TemperatureEnum.Fahrenheit Then Temp = "[°F]"
+                If TemperatureScaleSelected = TempScale.Fahrenheit Then Temp = "[°F]"
                 Ch1_Monitor_Label(Temp, "[%]", False)
 
             Case FamilyEnum.mV
                 Pnl_Monitor.TXT_IN1_SENSTEMP_VALUE.SendToBack()
                 Pnl_Monitor.LBL_Head1_Temperature.SendToBack()
 
-                If TemperatureScaleSelected = TemperatureEnum.Fahrenheit Then Temp = "[°F]"
+                If TemperatureScaleSelected = TempScale.Fahrenheit Then Temp = "[°F]"
                 Ch1_Monitor_Label(Temp, "[mV]", False)
 
             Case FamilyEnum.RES
                 Pnl_Monitor.TXT_IN1_SENSTEMP_VALUE.SendToBack()
                 Pnl_Monitor.LBL_Head1_Temperature.SendToBack()
 
-                If TemperatureScaleSelected = TemperatureEnum.Fahrenheit Then Temp = "[°F]"
+                If TemperatureScaleSelected = TempScale.Fahrenheit Then Temp = "[°F]"
                 Ch1_Monitor_Label(Temp, "[Ω]", False)
 
         End Select
@@ -1164,7 +1172,7 @@ Partial Public Class Pnl_D5274S_Rev3
         VarsFromScreen()
     End Sub
 
-    Private Sub VarsToScreen()
+    Public Sub VarsToScreen()
         'Get all relevant variable values from settings files and Write to
         ' Input window screen
         ' Set input parameters

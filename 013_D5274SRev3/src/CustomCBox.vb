@@ -1,0 +1,3 @@
+Public Class CustomCBox
+    Inherits D5072_73_Rev3.CustomCBox
+End Class

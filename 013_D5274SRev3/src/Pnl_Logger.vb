@@ -1,0 +1,3 @@
+Public Class Pnl_Logger
+    Inherits CommonDll.Pnl_Logger
+End Class
