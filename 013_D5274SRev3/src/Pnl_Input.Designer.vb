@@ -310,7 +310,7 @@ Partial Class Pnl_Input
         '
         Me.ToolTip.AutomaticDelay = 100
         Me.ToolTip.AutoPopDelay = 5000
-        Me.ToolTip.BackColor = System.Drawing.Color.Transparent
+        Me.ToolTip.BackColor = System.Drawing.Color.White
         Me.ToolTip.InitialDelay = 100
         Me.ToolTip.IsBalloon = True
         Me.ToolTip.ReshowDelay = 20
