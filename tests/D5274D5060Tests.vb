@@ -5,15 +5,24 @@ Imports Xunit
 
 ''' <summary>
 ''' The D5274S (013) and D5060S (009) panels as SWC5090 joins them: created with the main form,
-''' added to it and shown, then driven late bound.
+''' added to it and shown, then driven late bound; the module is the stand-in (Modbus group 1).
 ''' </summary>
 Public Class D5274D5060Tests
 
-    ''' <summary>The one FormMain member these paths call late bound.</summary>
+    Private Const Tag As String = "TT-274/INPUT-001"
+
+    ''' <summary>The FormMain members these paths call late bound.</summary>
     Public Class MainForm
         Inherits Form
-        Public Sub UpdateTitle()
-        End Sub
+        Public Sub UpdateTitle() : End Sub
+        Public Function ModuleCheck() As Boolean
+            Return True
+        End Function
+        Public Sub ShowWaitingPanel(ByVal show As Boolean) : End Sub
+        Public Sub SetStatusText(ByVal text As String) : End Sub
+        Public Sub OdometerRunning(ByVal running As Boolean) : End Sub
+        Public Sub DisableMenu() : End Sub
+        Public Sub EnableMenu() : End Sub
     End Class
 
     ''' <summary>The panel SWC5090 creates for instrument code inst (20 D5274S, 21 D5060S).</summary>
@@ -29,7 +38,7 @@ Public Class D5274D5060Tests
     ''' <summary>Puts distinct values on the screen (a = True) or others, and takes them in.</summary>
     Private Shared Sub SetScreen(ByVal p As Object, ByVal inst As Integer, ByVal a As Boolean)
         If inst = 20 Then
-            p.Pnl_Input1._Tag = If(a, "TT-274", "X")
+            p.Pnl_Input1._Tag = If(a, Tag, "X")
             p.Pnl_Output1._OutputDownScale = If(a, "3800.0", "4000.0")
         Else
             p.PnL_Output1._DFactor = If(a, "7", "0")
@@ -40,12 +49,73 @@ Public Class D5274D5060Tests
 
     Private Shared Sub AssertScreen(ByVal p As Object, ByVal inst As Integer)
         If inst = 20 Then
-            Assert.Equal("TT-274", p.Pnl_Input1._Tag)
+            Assert.Equal(Tag, p.Pnl_Input1._Tag)
             Assert.Equal("3800.0", p.Pnl_Output1._OutputDownScale)
         Else
             Assert.Equal("7", CStr(p.PnL_Output1._DFactor))
             Assert.Equal(2, CInt(p.PnL_Output1._OutDivider))
         End If
+    End Sub
+
+    ''' <summary>The module registers of the values SetScreen(a = True) shows, holding them.</summary>
+    Private Shared Function ModuleValues(ByVal inst As Integer) As Object()
+        If inst = 20 Then Return {New Modbus_Vars.VarTag(400, Tag, ModbusServices.Cmd_enum.rdHldReg), New Modbus_Vars.VarULong(700, 38000, ModbusServices.Cmd_enum.rdHldReg)}
+        Return {New Modbus_Vars.VarULong(710, 7, ModbusServices.Cmd_enum.ReadInputRegisters), New Modbus_Vars.VarULong(714, 2, ModbusServices.Cmd_enum.ReadInputRegisters)}
+    End Function
+
+    <Theory, InlineData(20), InlineData(21)>
+    Public Sub ReadFromModuleFillsScreen(ByVal inst As Integer)
+        Using m As New StandIn("modbus1", inst:=inst), d As New Dialogs
+            m.OpenModbus()
+            For Each v In ModuleValues(inst)
+                Assert.True(v.Write(1))
+            Next
+            Dim p = Panel(inst)
+            SetScreen(p, inst, False)
+            Assert.True(p.ReadFromModule())
+            AssertScreen(p, inst)
+        End Using
+    End Sub
+
+    <Theory, InlineData(20), InlineData(21)>
+    Public Sub WriteToModuleStoresScreen(ByVal inst As Integer)
+        Using m As New StandIn("modbus1", inst:=inst), d As New Dialogs
+            m.OpenModbus()
+            Dim p = Panel(inst)
+            SetScreen(p, inst, True)
+            Assert.True(p.WriteToModule())
+            For Each v In ModuleValues(inst)
+                Dim screen = v.value
+                v.value = Nothing
+                Assert.True(v.Read(1))
+                Assert.Equal(screen, v.value)
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The Monitor tab's scan with the Data Logger started: the value read (D5274S sensor 123.45
+    ''' from register 1000, D5060S frequency 1234 from 1004) is shown and logged in the row.
+    ''' </summary>
+    <Theory, InlineData(20, "123.45"), InlineData(21, "1234")>
+    Public Sub ScanShowsAndLogsMonitoredValues(ByVal inst As Integer, ByVal shown As String)
+        Using m As New StandIn("modbus1", inst:=inst), d As New Dialogs
+            m.OpenModbus()
+            Assert.True(New Modbus_Vars.VarULong(If(inst = 20, 1000, 1004), If(inst = 20, 12345, 1234), ModbusServices.Cmd_enum.rdHldReg).Write(1))
+            Dim p = Panel(inst)
+            Dim logger As Pnl_Logger = CType(p, Control).Controls.Find("Pnl_Logger", True)(0)
+            p.TabControl1.SelectedTab = logger.Parent
+            logger.Btn_StartLogger.PerformClick()
+            p.TimerStart()
+            Dim t = Stopwatch.StartNew
+            Do While logger.Rows.Count = 0 AndAlso t.ElapsedMilliseconds < 5000
+                Application.DoEvents()
+            Loop
+            p.TimerStop()
+            logger.Btn_StartLogger.PerformClick()
+            If inst = 20 Then Assert.Equal(shown, p.Pnl_Monitor.TXT_IN1_SENSTEMP_VALUE.Text) Else Assert.Equal(shown, p.PNL_Monitor.TXT_SENS_FREQ.Text)
+            Assert.Contains("," & shown, logger.Rows(0))
+        End Using
     End Sub
 
     <Theory, InlineData(20), InlineData(21)>
