@@ -3,6 +3,7 @@ Option Strict Off
 Imports CommonDll
 Imports CommonDll.Modbus_MasterWinApp
 Imports CommonDll.Modbus_Vars
+Imports VarTag = CommonDll.Modbus_Vars.VarTag
 
 ''' <summary>
 ''' Groups one register set per area of the module. Every Read and Write in these sets addresses
@@ -416,6 +417,12 @@ Public Class D5264S_Vars
             If Not In_Second_Exp.Write(Global_variables.addrSlave) Then Return False
 
             Return True
+        End Function
+        ''' <summary>
+        ''' Both sets, input first (D5263S Rev1 writes its calibration in one call).
+        ''' </summary>
+        Public Function Write() As Boolean
+            Return WriteIN() AndAlso WriteOut()
         End Function
         Public Function WriteOut() As Boolean
             If Not Out_First_Meas.Write(Global_variables.addrSlave) Then Return False
