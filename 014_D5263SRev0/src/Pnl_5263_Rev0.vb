@@ -781,7 +781,7 @@ Partial Public Class Pnl_5263_Rev0
         Dim EnableDebug As Boolean = False
 
         Select Case role
-            Case CommonDll.General.SessionRoleEnum.User
+            Case CommonDll.General.SessionRoleEnum.Observer
                 EnableDebug = False
             Case CommonDll.General.SessionRoleEnum.Administrator
                 EnableDebug = True
@@ -1884,6 +1884,21 @@ Partial Public Class Pnl_5263_Rev0
         MainForm.UpdateTitle()
         CommonDll.General.Star = True
 
+    End Sub
+
+    ''' <summary>
+    ''' The panel keeps no data log: there is nothing to save.
+    ''' </summary>
+    Public Function SaveCsvFile(FName As String) As Boolean
+        Return False
+    End Function
+
+    Public Sub DocPreview(parent As Form)
+        Call New ConfigReport(Global_variables.D5263S.ConfigInfo).Preview(parent)
+    End Sub
+
+    Public Sub DocPrint()
+        Call New ConfigReport(Global_variables.D5263S.ConfigInfo).Print()
     End Sub
 
     ''' <summary>
