@@ -837,6 +837,25 @@ Partial Public Class Pnl_5263_Rev1
         Return Global_variables.D5263S.EepromStore.Write()
     End Function
 
+    Public Function MBus_initializtion() As Boolean
+        Return Global_variables.D5263S.EepromStore.MBus_Reset()
+    End Function
+
+    ''' <summary>
+    ''' The panel keeps no data log: there is nothing to save.
+    ''' </summary>
+    Public Function SaveCsvFile(ByVal FName As String) As Boolean
+        Return False
+    End Function
+
+    Public Sub DocPreview(ByVal parent As Form)
+        Call New ConfigReport(Global_variables.D5263S.ConfigInfo).Preview(parent)
+    End Sub
+
+    Public Sub DocPrint()
+        Call New ConfigReport(Global_variables.D5263S.ConfigInfo).Print()
+    End Sub
+
 #Region "Textbox Controls"
 
     ''' <summary>

@@ -1,0 +1,6 @@
+''' <summary>
+''' The picture of the factory test bench behind the panel's tabs.
+''' </summary>
+Public Class TestBench
+    Inherits PictureBox
+End Class
