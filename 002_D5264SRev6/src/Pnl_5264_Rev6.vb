@@ -1,67 +1,48 @@
 Imports CommonDll
 
 ''' <summary>
-''' The D5264S strain-gauge module over Modbus (group 1, software 4 and 5). Its registers, limits and
-''' sub-panels are 003's: D5264S_Vars, Parameters, Pnl_Chart, Pnl_UserCalibration; the strain-gauge
-''' calibration is this part's Pnl_strain_calibration. The input range is kept in In_Min_Range: 0
-''' for unipolar, the negated maximum for bipolar. The output type is the index of Parameters'
-''' output lists kept in Output_Source_Switch.
+''' The D5264S strain-gauge module over Modbus (group 1, software 4 and 5): 003's screen Pnl_5264
+''' on 003's registers (D5264S_Vars), hosting this part's Pnl_strain_calibration and 003's
+''' Pnl_Chart (the Monitor tab) and Pnl_UserCalibration (the output calibration).
 ''' </summary>
 Public Class Pnl_5264_Rev6
 
-    Private MainForm As Object
-    Private HiddenTabs As New List(Of TabPage)
-
-    ''' <summary>
-    ''' The maximum of the user range in divisions; the strain-gauge calibration scales the
-    ''' reference by it.
-    ''' </summary>
-    Public Property Range As Long
-
     Public Sub New(ByVal frm As Form)
+        MyBase.New(frm, D5264S.ConfigInfo)
         InitializeComponent()
-        MainForm = frm
         Pnl_strain_calibration._Parent = Me
         Pnl_Chart._Parent = Me
     End Sub
 
-    Private Sub Pnl_5264_Rev6_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Params.Field_initialization()
-        HiddenTabs.Add(Tab_Debug)
-        TabControl1.TabPages.Remove(Tab_Debug)
-        TextBoxes_refresh()
-    End Sub
+    Protected Overrides Function ModbusSettings() As Object
+        Return General.ModbusCfg
+    End Function
 
-    Public Sub UnHideTabPageD5264S(ByVal ShowTab As Integer)
-        TabControl1.TabPages.Add(HiddenTabs(ShowTab))
-    End Sub
+    Public Overrides Function ReadFromSerial() As Boolean
+        Return D5264S.ConfigInfo.Read() AndAlso D5264S.CalibInfo.Read()
+    End Function
 
-#Region "Input range and output type"
+    Public Overrides Function WriteToSerial() As Boolean
+        Return D5264S.ConfigInfo.Write()
+    End Function
 
-    ''' <summary>
-    ''' 1 selects the unipolar range, 0 the bipolar one (the values of Parameters.InputRange).
-    ''' </summary>
-    Public Sub Input_Range(ByVal InRange As Integer)
-        Params.InRange = InRange
-        D5264S.ConfigInfo.In_Min_Range.value = If(Params.InRange = Parameters.InputRange.Unpiolar, 0, -D5264S.ConfigInfo.In_Max_Range.value)
-    End Sub
+    Public Overrides Function ModuleEepromStore() As Boolean
+        Return D5264S.EepromStore.Write()
+    End Function
 
-    ''' <summary>
-    ''' Sends the chosen range to the module before an acquisition.
-    ''' </summary>
-    Public Function InputRange() As Boolean
+    Public Function MBus_initializtion() As Boolean
+        Return D5264S.EepromStore.MBus_Reset()
+    End Function
+
+    Public Overrides Function InputRange() As Boolean
         Input_Range(Params.InRange)
         Return D5264S.ConfigInfo.In_Min_Range.Write(addrSlave)
     End Function
 
-    ''' <summary>
-    ''' Fills the output-type list of the chosen range, keeping the chosen entry.
-    ''' </summary>
-    Public Sub TextBoxes_refresh()
-        Dim index As Integer = CB_Output_Type.SelectedIndex
-        CB_Output_Type.Items.Clear()
-        CB_Output_Type.Items.AddRange(If(Params.InRange = Parameters.InputRange.Unpiolar, Params.Unipolar_Output_Parameters, Params.Bipolar_Output_Parameters))
-        CB_Output_Type.SelectedIndex = index
+    Public Overrides Sub VarsToScreen()
+        MyBase.VarsToScreen()
+        TXT_In_first_Meas.Text = D5264S.CalibInfo.In_First_Meas.value
+        TXT_In_second_Meas.Text = D5264S.CalibInfo.In_Second_Meas.value
     End Sub
 
     ''' <summary>
@@ -84,133 +65,6 @@ Public Class Pnl_5264_Rev6
         D5264S_toolTip.SetToolTip(Value, field.MinValue / divisor & " to " & field.MaxValue / divisor)
     End Sub
 
-#End Region
-
-#Region "Vars <> Screen"
-
-    Public Sub VarsToScreen()
-        TXT_In_Max_user_range.Text = D5264S.ConfigInfo.In_Max_Range.value
-        TXT_In_UpScale.Text = D5264S.ConfigInfo.In_Up_Scale.value
-        TXT_In_first_Meas.Text = D5264S.CalibInfo.In_First_Meas.value
-        TXT_In_second_Meas.Text = D5264S.CalibInfo.In_Second_Meas.value
-        Range = D5264S.ConfigInfo.In_Max_Range.value
-        Params.InRange = If(D5264S.ConfigInfo.In_Min_Range.value < 0, Parameters.InputRange.Bipolar, Parameters.InputRange.Unpiolar)
-        TextBoxes_refresh()
-        CB_Output_Type.SelectedIndex = If(D5264S.ConfigInfo.Output_Source_Switch.value < CB_Output_Type.Items.Count, D5264S.ConfigInfo.Output_Source_Switch.value, -1)
-    End Sub
-
-    Public Sub VarsFromScreen()
-        D5264S.ConfigInfo.In_Max_Range.value = CInt(TXT_In_Max_user_range.Text)
-        D5264S.ConfigInfo.In_Up_Scale.value = CInt(TXT_In_UpScale.Text)
-        Input_Range(Params.InRange)
-        If CB_Output_Type.SelectedIndex >= 0 Then
-            D5264S.ConfigInfo.Output_Source_Switch.value = CB_Output_Type.SelectedIndex
-            ' The first half of each list sinks, the second sources.
-            Params.setOutputType = CB_Output_Type.SelectedIndex \ 3
-        End If
-    End Sub
-
-#End Region
-
-#Region "Module"
-
-    ''' <summary>
-    ''' Reads the configuration and the calibration; the sub-panels call it after a calibration.
-    ''' </summary>
-    Public Function ReadFromSerial() As Boolean
-        Return D5264S.ConfigInfo.Read() AndAlso D5264S.CalibInfo.Read()
-    End Function
-
-    Public Function ReadFromModule() As Boolean
-        General.Star = False
-        General.ModuleFileName = ""
-        MainForm.UpdateTitle()
-        If Not (General.ModbusCfg.ReadSerial() AndAlso ReadFromSerial()) Then
-            ASCII.MsgError("Communication Error")
-            Return False
-        End If
-        VarsToScreen()
-        General.ReadModule = True
-        Return True
-    End Function
-
-    Public Function WriteToModule() As Boolean
-        General.Star = False
-        General.ModuleFileName = ""
-        MainForm.UpdateTitle()
-        VarsFromScreen()
-        If Not (D5264S.ConfigInfo.Write() AndAlso D5264S.EepromStore.Write()) Then
-            ASCII.MsgError("Communication Error")
-            Return False
-        End If
-        Return True
-    End Function
-
-    Public Sub Load_Module()
-        General.ModuleFileName = ""
-        General.ReadModule = True
-        General.Star = True
-    End Sub
-
-    Public Function ModuleEepromStore() As Boolean
-        Return D5264S.EepromStore.Write()
-    End Function
-
-    Public Function ModBusWriteToSerial() As Boolean
-        Return General.ModbusCfg.WriteSerial()
-    End Function
-
-    Public Function MBus_initializtion() As Boolean
-        Return D5264S.EepromStore.MBus_Reset()
-    End Function
-
-#End Region
-
-#Region "Files and report"
-
-    Public Function ReadFromFile(ByVal br As IO.BinaryReader) As Boolean
-        Return ForEachVar(D5264S.ConfigInfo, "ReadFromFile", br)
-    End Function
-
-    Public Function ReadFromFile() As Boolean
-        VarsToScreen()
-        MainForm.UpdateTitle()
-        General.Star = True
-        Return True
-    End Function
-
-    Public Function WriteToFile(ByVal bw As IO.BinaryWriter) As Boolean
-        Return ForEachVar(D5264S.ConfigInfo, "WriteToFile", bw)
-    End Function
-
-    ''' <summary>
-    ''' The panel keeps no data log: there is nothing to save.
-    ''' </summary>
-    Public Function SaveCsvFile(ByVal FName As String) As Boolean
-        Return False
-    End Function
-
-    Public Sub DocPreview(ByVal parent As Form)
-        Call New ConfigReport(D5264S.ConfigInfo).Preview(parent)
-    End Sub
-
-    Public Sub DocPrint()
-        Call New ConfigReport(D5264S.ConfigInfo).Print()
-    End Sub
-
-#End Region
-
-#Region "Monitor"
-
-    Public Sub TmStartStop()
-        D5264S_Timer.Enabled = Not D5264S_Timer.Enabled
-        BT_Start.Text = If(D5264S_Timer.Enabled, "Stop", "Start")
-    End Sub
-
-    Private Sub BT_Start_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BT_Start.Click
-        TmStartStop()
-    End Sub
-
     ''' <summary>
     ''' A failed read stops the scanning before the error is shown.
     ''' </summary>
@@ -218,7 +72,10 @@ Public Class Pnl_5264_Rev6
         If Not (D5264S.InputInfo.Read() AndAlso D5264S.DebugInfo.Out_Virtual_Value.Read(addrSlave)) Then
             TmStartStop()
             ASCII.MsgError("Communication Error")
-        ElseIf Pnl_Chart._MonitoredValue = D5264S_Rev5.Pnl_Chart.Monitored_Value.Input Then
+            Exit Sub
+        End If
+        TXT_In_Value.Text = D5264S.InputInfo.Input_User_Value.value
+        If Pnl_Chart._MonitoredValue = D5264S_Rev5.Pnl_Chart.Monitored_Value.Input Then
             Pnl_Chart.Acquiring_data(D5264S.InputInfo.Input_User_Value.value)
         Else
             Pnl_Chart.Acquiring_data(D5264S.DebugInfo.Out_Virtual_Value.value)
@@ -239,7 +96,5 @@ Public Class Pnl_5264_Rev6
     Private Sub Pnl_Chart_MonitoringChange(ByVal sender As Object, ByVal e As EventArgs) Handles Pnl_Chart.MonitoringChange
         Pnl_Chart.Series_initialization(0)
     End Sub
-
-#End Region
 
 End Class
