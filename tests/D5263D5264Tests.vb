@@ -98,33 +98,31 @@ Public Class D5263D5264Tests
     End Sub
 
     ''' <summary>
-    ''' The input range menu: the output-type list follows the range, keeps the chosen entry, and
-    ''' the range goes through the file as In_Min_Range.
+    ''' The input range menu (003's screen, which both D5264S panels share): the output-type list
+    ''' follows the range, keeps the chosen entry, and the range goes through the file as
+    ''' In_Min_Range.
     ''' </summary>
     <Fact>
     Public Sub D5264SInputRangeSwitchesOutputList()
-        Using host As New MainFormStandIn
-            For Each panel As Object In {New D5264S_Rev1_2.Pnl_5264_Rev1_2(host), New D5264S_Rev6.Pnl_5264_Rev6(host)}
-                panel.VarsToScreen()
-                panel.TXT_In_Max_user_range.Text = "1000"
-                panel.Input_Range(1)
-                panel.TextBoxes_refresh()
-                panel.CB_Output_Type.SelectedIndex = 1
-                Assert.Equal("0-20 mA Sink", panel.CB_Output_Type.Text)
-                panel.Input_Range(0)
-                panel.TextBoxes_refresh()
-                Assert.Equal("10-20 mA Sink", panel.CB_Output_Type.Text)
-                panel.VarsFromScreen()
-                Dim file As New MemoryStream
-                panel.WriteToFile(New BinaryWriter(file))
-                panel.Input_Range(1)
-                panel.TextBoxes_refresh()
-                file.Position = 0
-                panel.ReadFromFile(New BinaryReader(file))
-                panel.ReadFromFile()
-                Assert.Equal("10-20 mA Sink", panel.CB_Output_Type.Text)
-                panel.Dispose()
-            Next
+        Using host As New MainFormStandIn, panel As New D5264S_Rev1_2.Pnl_5264_Rev1_2(host)
+            panel.VarsToScreen()
+            panel.TXT_In_Max_user_range.Text = "1000"
+            panel.Input_Range(1)
+            panel.TextBoxes_refresh()
+            panel.CB_Output_Type.SelectedIndex = 1
+            Assert.Equal("0-20 mA Sink", panel.CB_Output_Type.Text)
+            panel.Input_Range(0)
+            panel.TextBoxes_refresh()
+            Assert.Equal("10-20 mA Sink", panel.CB_Output_Type.Text)
+            panel.VarsFromScreen()
+            Dim file As New MemoryStream
+            Assert.True(panel.WriteToFile(New BinaryWriter(file)))
+            panel.Input_Range(1)
+            panel.TextBoxes_refresh()
+            file.Position = 0
+            Assert.True(panel.ReadFromFile(New BinaryReader(file)))
+            panel.ReadFromFile()
+            Assert.Equal("10-20 mA Sink", panel.CB_Output_Type.Text)
         End Using
     End Sub
 

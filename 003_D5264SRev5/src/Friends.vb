@@ -2,4 +2,3 @@
 <Assembly: Runtime.CompilerServices.InternalsVisibleTo("D5264SRev6")>
 <Assembly: Runtime.CompilerServices.InternalsVisibleTo("D5263SRev1")>
 <Assembly: Runtime.CompilerServices.InternalsVisibleTo("D5263SRev0")>
-<Assembly: Runtime.CompilerServices.InternalsVisibleTo("D5264SRev12")>
