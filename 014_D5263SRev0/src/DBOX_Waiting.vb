@@ -18,14 +18,15 @@ Public Class DBOX_Waiting
     End Property
 
     ''' <summary>
-    ''' Lays the box out over the waiting panel's screen and starts watching _Exit.
+    ''' Lays the box out in the middle of the waiting panel and starts watching _Exit.
     ''' </summary>
     Public Sub _Load(ByVal parent As Control)
-        Text = parent.Name
+        Text = "D5263S"
         ClientSize = New Size(300, 100)
         FormBorderStyle = FormBorderStyle.FixedDialog
         ControlBox = False
-        StartPosition = FormStartPosition.CenterScreen
+        StartPosition = FormStartPosition.Manual
+        Location = parent.PointToScreen(New Point((parent.Width - Width) \ 2, (parent.Height - Height) \ 2))
         Controls.Add(Lbl_Msg)
         Poll.Start()
     End Sub
