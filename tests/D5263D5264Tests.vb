@@ -59,6 +59,10 @@ Public Class D5263D5264Tests
         Return panel.Controls.Find(name, True)(0)
     End Function
 
+    Private Shared Sub Click(ByVal panel As Control, ByVal name As String)
+        CType(Box(panel, name), Button).PerformClick()
+    End Sub
+
     ''' <summary>
     ''' Saves the panel's screen to a file image, changes the screen, loads the image back.
     ''' </summary>
@@ -201,18 +205,18 @@ Public Class D5263D5264Tests
         Box(strain, "TXT_Strain_In_Max_user_range").Text = "1000"
         input(1234)
         Using d As New Dialogs
-            CType(Box(strain, "Btn_Aquire_Zero"), Button).PerformClick()
+            Click(strain, "Btn_Aquire_Zero")
         End Using
         Assert.Equal("1234", panel.TXT_In_first_Meas.Text)
         input(5000)
         Using r As New ReferenceTyped("500"), d As New Dialogs
-            CType(Box(strain, "BTN_Aquire_Reference"), Button).PerformClick()
+            Click(strain, "BTN_Aquire_Reference")
         End Using
         Assert.Equal("5000", panel.TXT_In_second_Meas.Text)
         panel.Pnl_strain_calibration._load()
         Assert.Equal("500", Box(strain, "TXT__Strain_Reference").Text)
         Using r As New ReferenceTyped("200000"), d As New Dialogs
-            CType(Box(strain, "BTN_Aquire_Reference"), Button).PerformClick()
+            Click(strain, "BTN_Aquire_Reference")
             Assert.Contains("Value out of range", String.Join("|", d.Texts))
         End Using
         panel.Pnl_strain_calibration._load()
@@ -235,6 +239,27 @@ Public Class D5263D5264Tests
                 Assert.True(panel.ReadFromModule())
                 StrainGaugeCalibration(panel, Sub(v) Assert.True(New VarSLong(1100, v, ModbusServices.Cmd_enum.ReadInputRegisters).Write(1)))
             End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The output calibration of the Modbus panel (003's Pnl_UserCalibration): the output forced to
+    ''' 4 mA, the ammeter's reading (100 nA units) stored as the zero point, the force released.
+    ''' </summary>
+    <Fact>
+    Public Sub D5264SOutputCalibration()
+        Using host As New MainFormStandIn, m As New StandIn("modbus1", inst:=10, sw:=4), panel As New D5264S_Rev6.Pnl_5264_Rev6(host)
+            host.Controls.Add(panel)
+            host.Show()
+            Dim calib As Control = panel.Pnl_UserCalibration
+            calib.Visible = True
+            Click(calib, "BT_FrcZero")
+            Assert.Equal({1L, 40000L}, {Register(1412), Register(1414)})
+            Box(calib, "TXT_ZeroValue").Text = "40120"
+            Click(calib, "BT_ZeroCal")
+            Assert.Equal(40120L, Register(1600))
+            Click(calib, "BT_Back")
+            Assert.Equal(0L, Register(1412))
         End Using
     End Sub
 
