@@ -1,5 +1,7 @@
 Imports CommonDll
 Imports CommonDll.Modbus_Vars
+Imports VarTag = CommonDll.Modbus_Vars.VarTag
+Imports VarUInt16Mat = CommonDll.Modbus_Vars.VarUInt16Mat
 
 
 Public Class D5233QVars
