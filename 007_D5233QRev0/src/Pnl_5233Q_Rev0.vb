@@ -12,8 +12,12 @@ Public Class Pnl_5233Q_Rev0
     Public Sub New(ByVal frm As Form)
         InitializeComponent()
         MainForm = frm
+        ' Output n follows input n, as the default table says, until a read or a file says more.
         For n = 0 To 3
             Outs(n)._Title = "Output " & (n + 1)
+            Outs(n)._InputCfg = New Integer(4) {}
+            Outs(n).Initialization()
+            Outs(n)._Outputfunction = n
         Next
     End Sub
 
