@@ -152,6 +152,7 @@ Public Class SWC5090Tests
             Assert.False(main.IniFileRead())
             Assert.Contains(d.Texts, Function(t) t.Contains("corrupted"))
         End Using
+        IO.File.Delete(ini)
     End Sub
 
 End Class

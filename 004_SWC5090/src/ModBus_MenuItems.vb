@@ -88,14 +88,12 @@ Public Class ModBus_MenuItems
 
     Public Sub Modbus_D5232Q(ByVal sender As Object)
         If OffLine_Cfg("D5232Q\D6232Q", sender, ModelTypes.D5232Q, New D5233Q_Rev0.Pnl_5233Q_Rev0(FormMain), 0, 0) Then
-            CurrentPanel.Load_Module()
             Load_Defaults()
         End If
     End Sub
 
     Public Sub Modbus_D5233Q(ByVal sender As Object)
         If OffLine_Cfg("D5233Q\D6233Q", sender, ModelTypes.D5233Q, New D5233Q_Rev0.Pnl_5233Q_Rev0(FormMain), 0, 0) Then
-            CurrentPanel.Load_Module()
             Load_Defaults()
         End If
     End Sub
