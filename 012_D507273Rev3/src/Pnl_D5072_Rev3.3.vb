@@ -355,6 +355,14 @@ Partial Public Class Pnl_D5072_Rev3
     End Sub
 
     ''' <summary>
+    ''' The register map back to its initial values, before Load Factory Settings reads the default
+    ''' file over it.
+    ''' </summary>
+    Public Sub VariablesInitialization()
+        D5072 = New D5072Vars
+    End Sub
+
+    ''' <summary>
     ''' No return type is declared, so the Boolean comes back as Object. Reads run in this order and
     ''' stop at the first failure, so later blocks keep their previous values.
     ''' </summary>
