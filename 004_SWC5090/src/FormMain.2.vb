@@ -417,10 +417,11 @@ Partial Public Class FormMain
         End If
 
 
-        ' For "C:\cfg\a.csv" the directory is "C:\cfg" and the selected name is "a". Only ".csv"
-        ' is stripped, so "a.cfg" stays as it is.
-        CommonDll.General.SelectedDir = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOf("\"))
-        CommonDll.General.SelectedFileName = tempFilename.Remove(0, SaveFileDialog1.FileName.LastIndexOf("\") + 1).Replace(".csv", "")
+        ' For "C:\cfg\a.csv" (or "/cfg/a.csv") the directory is "C:\cfg" ("/cfg") and the selected
+        ' name is "a". Only ".csv" is stripped, so "a.cfg" stays as it is.
+        Dim cut As Integer = tempFilename.LastIndexOfAny({"\"c, "/"c})
+        CommonDll.General.SelectedDir = tempFilename.Substring(0, cut)
+        CommonDll.General.SelectedFileName = tempFilename.Remove(0, cut + 1).Replace(".csv", "")
         CommonDll.General.ModuleFileName = tempFilename
 
         If CommonDll.General.DataRegistrationSaving = True Then

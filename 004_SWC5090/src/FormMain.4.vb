@@ -12,7 +12,7 @@ Partial Public Class FormMain
         Dim FileTitle() As String
         Dim TitleNew As String
 
-        FileTitle = Split(CommonDll.General.ModuleFileName, "\")
+        FileTitle = Split(CommonDll.General.ModuleFileName.Replace("/", "\"), "\")
         If FileTitle(FileTitle.Length - 1) = "" Then
             If (CommonDll.General.D5000ModelIndex = 1 Or CommonDll.General.D5000ModelIndex = 2) And CommonDll.General.ModuleInfo.softcode.value = 0 Then '09/01/2020
                 If D5293S_D5294S_Rev0.General.ModuleTag <> "" Then
