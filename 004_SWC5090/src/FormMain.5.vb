@@ -305,7 +305,7 @@ Partial Public Class FormMain
 
             Case 11 'D5254S_Rev2
                 MainPanel_Obj_Settings()
-                MenuItem(False, False, False, False, True, True, False, False, False, False, False)
+                MenuItem(False, False, False, False, True, True, False, False, False, False, True)
 
             Case 7 '5240T
                 MainPanel_Obj_Settings()
@@ -729,24 +729,23 @@ Partial Public Class FormMain
 
         OpenFileDialog1.ShowDialog()
 
-        ' This is assigned even when the dialog is cancelled. The name then becomes empty, and the
-        ' next MainPanelSetup disables Save.
-        ModuleFileName = OpenFileDialog1.FileName
         FileName = ""
         FileName = OpenFileDialog1.FileName
 
         If FileName = "" Then Exit Sub
-
-        '****************************************************************
-        ' Evaluate the desired Comunication type with the instrument or file
-        '****************************************************************
-        General.CommunicationType = General.CommunicationEnum.ASCII
 
         '***************************************************************************************************************
         ' The question "Reload from file?" is skipped when no module is selected
         '  or when DefaultSettings is true
         '***************************************************************************************************************
         If D5000ModelIndex <= 0 OrElse General.DefaultSettings OrElse General.AskModuleReload("Module Configuration will be reloaded from File!") Then
+
+            '****************************************************************
+            ' Evaluate the desired Comunication type with the instrument or file
+            ' (a file refused below leaves the link of the configuration loaded)
+            '****************************************************************
+            Dim LoadedLink As General.CommunicationEnum = General.CommunicationType
+            General.CommunicationType = General.CommunicationEnum.ASCII
 
             '****************************************************************
             ' OPEN THE FILE IN A FLUSH TO USE CONFIG FILE READER ROUTINE
@@ -758,6 +757,7 @@ Partial Public Class FormMain
                 ' When the header is rejected, the screen returns to the model's setup and nothing
                 ' else is loaded.
                 If Not ConfigFileReadHeader(reader) Then
+                    General.CommunicationType = LoadedLink
                     MainPanelSetup()
                     Exit Sub
                 End If
@@ -775,6 +775,7 @@ Partial Public Class FormMain
                     '***************************************************************************************************
                     If ModuleInfo.instcode.value < 1 Or ModuleInfo.instcode.value > 12 Then
                         ASCII.MsgError("Not a supported Module Type (code " & ModuleInfo.instcode.value & ")")
+                        General.CommunicationType = LoadedLink
                         MainPanelSetup()
                         Exit Sub
                     End If
@@ -786,6 +787,7 @@ Partial Public Class FormMain
                     ' Over Modbus Group1, instrument codes 1 to 21 are accepted.
                     If (ModbusInfo2.instCode.value < 1) Or (ModbusInfo2.instCode.value > 21) Then
                         ASCII.MsgError("Not a supported Module Type (code " & CStr(ModbusInfo2.instCode.value) & ")")
+                        General.CommunicationType = LoadedLink
                         MainPanelSetup()
                         Exit Sub
                     End If
@@ -797,6 +799,7 @@ Partial Public Class FormMain
                     ' Over Modbus Group2, code 13 is the only accepted instrument code.
                     If (ModbusInfo3.instCode.value <> 13) Then
                         ASCII.MsgError("Not a supported Module Type (code " & CStr(ModbusInfo3.instCode.value) & ")")
+                        General.CommunicationType = LoadedLink
                         MainPanelSetup()
                         Exit Sub
                     End If
@@ -808,6 +811,9 @@ Partial Public Class FormMain
 
             End Select
 
+            ' The file is the configuration's file only once it is loaded: a cancelled or refused
+            ' Open leaves the name, and the file Save writes, as they were.
+            ModuleFileName = FileName
             ' This runs after D5000ModelIndex is taken from the file, so the ticked model item
             ' matches the loaded configuration.
             Call Reset_ToolStripModuleMenu()

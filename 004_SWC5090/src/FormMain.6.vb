@@ -70,11 +70,14 @@ Partial Public Class FormMain
 
     ''' <summary>
     ''' The parameter is untyped, so any object with Left and Top is accepted and resolved at run
-    ''' time. The panel is placed at the left edge, 24 pixels from the top.
+    ''' time. The panel is placed at the left edge, 24 pixels from the top, with its border. Every
+    ''' panel chooser calls this before the panel reads its configuration: under Mono a border set
+    ''' later recreates the panel's handle and raises its Load again, which resets the D5254S panel.
     ''' </summary>
     Public Sub ResizeFunction(ByVal CurrentPanel)
         CurrentPanel.Left = 0
         CurrentPanel.Top = 24
+        CurrentPanel.BorderStyle = BorderStyle.Fixed3D
     End Sub
 
 
