@@ -55,8 +55,6 @@ Public Class ASCII_Panels
                 BarrierModel = "D5212Q"
                 D5212Q_Panel(ReadFrom)
         End Select
-        ' 2 is BorderStyle.Fixed3D.
-        CurrentPanel.BorderStyle = 2
         FormMain.MainPanelSetup()
 
         Return True
@@ -149,7 +147,7 @@ Public Class ASCII_Panels
         FormMain.ResizeFunction(CurrentPanel)
         FormMain.FromSource(ReadFrom)
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
         ' Tab pages 0 and 1 are unhidden here only in debug mode.
         If DebugMode Then
             CurrentPanel.UnHideTabPageD5000(0)
@@ -176,7 +174,7 @@ Public Class ASCII_Panels
         FormMain.ResizeFunction(CurrentPanel)
         FormMain.FromSource(ReadFrom)
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
         If DebugMode Then
             CurrentPanel.UnHideTabPageD5000(0)
             CurrentPanel.UnHideTabPageD5000(1)
@@ -202,7 +200,7 @@ Public Class ASCII_Panels
 
         FormMain.ResizeFunction(CurrentPanel)
         FormMain.FromSource(ReadFrom)
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
         If DebugMode Then
             CurrentPanel.UnHideTabPageD5000(0)
             CurrentPanel.UnHideTabPageD5000(1)
@@ -220,7 +218,7 @@ Public Class ASCII_Panels
             CurrentPanel = New D5212Q_Rev1.Pnl_D5212Q_Rev1(FormMain)
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
         ' In the test phase the panel is added to the form but kept hidden.
         If TestPhase Then
             CurrentPanel.visible = False
@@ -241,7 +239,7 @@ Public Class ASCII_Panels
             CurrentPanel = New D5231_Rev6.Pnl_5231(FormMain)
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
 
         FormMain.ResizeFunction(CurrentPanel)
@@ -259,7 +257,7 @@ Public Class ASCII_Panels
             CurrentPanel = New D5240T_Rev0.Pnl_5240T(FormMain)
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
 
         FormMain.ResizeFunction(CurrentPanel)
@@ -276,7 +274,7 @@ Public Class ASCII_Panels
             CurrentPanel = New D5254S_Rev4.Pnl_D5254S_Rev4(FormMain)
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         If TestPhase Then
             CurrentPanel.visible = False
@@ -298,7 +296,7 @@ Public Class ASCII_Panels
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 3 Then
             CurrentPanel = New D5263S_Rev0.Pnl_5263_Rev0(FormMain)
         End If
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
         FormMain.FromSource(ReadFrom)
@@ -322,7 +320,7 @@ Public Class ASCII_Panels
         If CurrentPanel Is Nothing And ModuleInfo.softcode.value = 3 Then
             CurrentPanel = New D5264S_Rev1_2.Pnl_5264_Rev1_2(FormMain)
         End If
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
 
         FormMain.ResizeFunction(CurrentPanel)
@@ -372,7 +370,7 @@ Public Class ASCII_Panels
         ' The source is applied before resizing here, the reverse of the other builders.
         FormMain.FromSource(ReadFrom)
         FormMain.ResizeFunction(CurrentPanel)
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         If DebugMode Then
             CurrentPanel.UnHideTabPageD5200(0)

@@ -75,6 +75,7 @@ Public Class DB_LogIn
                 retry += 1
                 TXT_PWD.Clear()
             Else
+                Mform.BT_Read.Enabled = True
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 retry = 1
                 TmStart()

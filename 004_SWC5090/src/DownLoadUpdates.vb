@@ -21,7 +21,7 @@ Module DownloadUpdates
         '
         Try
             DownLoader = New WebClient
-            Buffer = DownLoader.DownloadData("https://gallevel.com/software/update/swc5090.cfm")
+            Buffer = DownLoader.DownloadData(My.Settings.UpdateServer & "/software/update/swc5090.cfm")
             DownLoader.Dispose()
         Catch ex As System.Exception
             If Not IsNothing(DownLoader) Then DownLoader.Dispose()

@@ -51,7 +51,7 @@ Public Class FormUpdates
     End Sub
     '
     Private Sub BT_Download_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Download.Click
-        System.Diagnostics.Process.Start("https://gallevel.com/?fuseaction=software")
+        System.Diagnostics.Process.Start(My.Settings.UpdateServer & "/?fuseaction=software")
     End Sub
     '
     Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Exit.Click

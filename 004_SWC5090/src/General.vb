@@ -89,6 +89,16 @@ Public Module General
         If CurrentPanel IsNot Nothing AndAlso CurrentPanel.GetType().GetMethod("UserRole") IsNot Nothing Then CurrentPanel.UserRole(SessionRole)
     End Sub
 
+    ''' <summary>
+    ''' Adds the panel chosen to the main window, with its 3D border. The border is set before the
+    ''' panel joins the window: Mono creates a shown UserControl anew when its border changes and
+    ''' raises its Load again, which hides again the debug tabs debug mode has just shown.
+    ''' </summary>
+    Public Sub AddPanel()
+        CurrentPanel.BorderStyle = BorderStyle.Fixed3D
+        FormMain.Controls.Add(CurrentPanel)
+    End Sub
+
     Public Function AskModuleReload(ByVal Message As String) As Boolean
         Return ASCII.MsgYesNo(Message & vbCrLf & " Proceed?")
     End Function

@@ -108,9 +108,6 @@ Public Class ModBus_Panels
 
         End Select
 
-        '----------------------------------------------------------------------------------------------------
-        CurrentPanel.BorderStyle = BorderStyle.Fixed3D
-        '----------------------------------------------------------------------------------------------------
 
         FormMain.MainPanelSetup()
 
@@ -145,9 +142,6 @@ Public Class ModBus_Panels
 
         End Select
 
-        '----------------------------------------------------------------------------------------------------
-        CurrentPanel.BorderStyle = BorderStyle.Fixed3D
-        '----------------------------------------------------------------------------------------------------
         FormMain.MainPanelSetup()
 
         Return True
@@ -285,11 +279,13 @@ Public Class ModBus_Panels
             CurrentPanel = New D5700_Rev2.Pnl_D5700_Rev2(FormMain)
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
         FormMain.FromSource(ReadFrom)
+
+        DebugMode_D5700()
 
     End Sub
 
@@ -322,7 +318,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -362,7 +358,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -402,7 +398,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -439,7 +435,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -475,7 +471,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -511,7 +507,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -542,7 +538,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -574,7 +570,7 @@ Public Class ModBus_Panels
         End If
 
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -610,7 +606,7 @@ Public Class ModBus_Panels
         End If
 
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -648,7 +644,7 @@ Public Class ModBus_Panels
         End If
 
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -671,7 +667,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -701,7 +697,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -730,7 +726,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 
@@ -753,7 +749,7 @@ Public Class ModBus_Panels
 
         End If
 
-        FormMain.Controls.Add(CurrentPanel)
+        AddPanel()
 
         FormMain.ResizeFunction(CurrentPanel)
 

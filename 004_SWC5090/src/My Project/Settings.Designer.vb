@@ -1,0 +1,34 @@
+Namespace My
+
+    ''' <summary>
+    ''' The program's settings, in app.config (SWC5090.exe.config beside the program). UpdateServer
+    ''' is the address of the update server that ? > Updates asks for the latest version: the update
+    ''' server stand-in on this machine (stubs/UpdateServer).
+    ''' </summary>
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Public Shared ReadOnly Property [Default] As MySettings = CType(Synchronized(New MySettings()), MySettings)
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8090")>
+        Public ReadOnly Property UpdateServer() As String
+            Get
+                Return CType(Me("UpdateServer"), String)
+            End Get
+        End Property
+
+    End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As MySettings
+            Get
+                Return MySettings.Default
+            End Get
+        End Property
+
+    End Module
+
+End Namespace
