@@ -66,6 +66,15 @@ Public Class SWC5090Tests
     <InlineData("ascii", 12, 0, 1, "Pnl_D5212Q_Rev1")>
     Public Sub ChoosersCreateThePanelOfTheCodes(ByVal protocol As String, ByVal inst As Integer, ByVal opt As Integer, ByVal sw As Integer, ByVal panel As String)
         SWC5090.General.Mform = NewMain()
+        Choose(protocol, inst, opt, sw)
+        Assert.Equal(panel, SWC5090.General.CurrentPanel.GetType().Name)
+        Assert.Equal(inst, D5000ModelIndex)
+    End Sub
+
+    ''' <summary>
+    ''' The chooser of the protocol creates the panel of the module's codes.
+    ''' </summary>
+    Friend Shared Sub Choose(ByVal protocol As String, ByVal inst As Integer, ByVal opt As Integer, ByVal sw As Integer)
         FileName = IO.Path.Combine(IO.Path.GetTempPath(), "no such configuration.cfg")
         Using d As New Dialogs()
             Select Case protocol
@@ -83,8 +92,6 @@ Public Class SWC5090Tests
                     SWC5090.General.MODBUS_Panel.Pnl_Revision_Group2("File")
             End Select
         End Using
-        Assert.Equal(panel, SWC5090.General.CurrentPanel.GetType().Name)
-        Assert.Equal(inst, D5000ModelIndex)
     End Sub
 
     <Fact>
