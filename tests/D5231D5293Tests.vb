@@ -71,6 +71,7 @@ Public Class D5231D5293Tests
 
     <Fact>
     Public Sub D5231EOfflineLoadOfTheDefaultFile()
+        SWC5090.General.CommunicationType = SWC5090.General.CommunicationEnum.ASCII
         Dim p = Show(Function(f) New SWC5090.D5231_Rev6.Pnl_5231(f))
         p.Load_ModuleD5231E()
         p.VariablesInitialization()
