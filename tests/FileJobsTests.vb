@@ -145,6 +145,21 @@ Public Class FileJobsTests
     End Property
 
     ''' <summary>
+    ''' In debug mode the HART multiplexer chosen offline shows its debug tab once its panel is on the
+    ''' window (shown before, the offline selection ended the program).
+    ''' </summary>
+    <Fact>
+    Public Sub OfflineHartMultiplexerInDebugMode()
+        DebugMode = True
+        Try
+            SelectOffline("MN_ModuleModel5700")
+            Assert.Equal(2, CType(SWC5090.General.CurrentPanel, Control).Controls.OfType(Of TabControl)().Single().TabPages.Count)
+        Finally
+            DebugMode = False
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Each model chosen offline names the default file of its software revision, Load Factory
     ''' Settings names it again, and the file shipped under that name holds the model's codes.
     ''' </summary>

@@ -101,9 +101,9 @@ Public Class ModBus_MenuItems
     Public Sub Modbus_D5700(ByVal sender As Object)
         If OffLine_Cfg("Hart multiplexer modem 5700/5700-110", sender, ModelTypes.HartMux5700, New D5700_Rev2.Pnl_D5700_Rev2(FormMain), 0, 0) Then
             CurrentPanel.Load_Module()
+            Load_Defaults()
             MODBUS_Panel.Coll_D5700()
             MODBUS_Panel.DebugMode_D5700()
-            Load_Defaults()
         End If
     End Sub
 
