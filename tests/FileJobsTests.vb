@@ -209,7 +209,9 @@ Public Class FileJobsTests
     Public Sub OpenSaveAndSaveAsRoundTrip(ByVal model As String)
         SelectOffline("MN_ModuleModel" & model)
         Dim link = SWC5090.General.CommunicationType, index = D5000ModelIndex, panel = SWC5090.General.CurrentPanel.GetType()
-        Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString(), model & ".cfg")
+        ' One folder for every case: Mono's file dialog starts in the folder it last showed, and
+        ' complains when that folder is gone.
+        Dim file = Path.Combine(Path.GetTempPath(), "SWC5090 file jobs", model & ".cfg")
         Directory.CreateDirectory(Path.GetDirectoryName(file))
         FileMenu("MN_FileSaveAs", "SaveFileDialog1", file)
         Assert.Equal({file, Path.GetDirectoryName(file), model & ".cfg"}, {ModuleFileName, SelectedDir, SelectedFileName})
@@ -228,7 +230,7 @@ Public Class FileJobsTests
             Menu(Main(), "MN_FileSave").PerformClick()
         End Using
         Assert.Equal(saved, IO.File.ReadAllBytes(file))
-        Directory.Delete(Path.GetDirectoryName(file), True)
+        IO.File.Delete(file)
     End Sub
 
     ''' <summary>
