@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 Imports CommonDll
@@ -294,16 +294,63 @@ Public Class FileJobsTests
             SelectOffline(model)
         End If
         Assert.True(Menu(m, "TemperatureScaleMenu").Available)
-        Dim shown = Function() SWC5090.General.CurrentPanel.Controls.Find("TXT_ColdJunctionReference", True)(0).Text & " " &
-                               SWC5090.General.CurrentPanel.Controls.Find("LB_CJRefUnit", True)(0).Text
         Menu(m, "CelsiusToolStripMenuItem").PerformClick()
-        Assert.Equal("0.0 [°C]", shown())
+        Assert.Equal("0.0 [°C]", Shown())
         Menu(m, "FahrenheitToolStripMenuItem").PerformClick()
-        Assert.Equal("32.0 [°F]", shown())
+        Assert.Equal("32.0 [°F]", Shown())
         Assert.Equal(TempScale.Fahrenheit, CType(TemperatureScaleSelected, TempScale))
         Assert.False(Menu(m, "FahrenheitToolStripMenuItem").Enabled)
         Menu(m, "CelsiusToolStripMenuItem").PerformClick()
-        Assert.Equal("0.0 [°C]", shown())
+        Assert.Equal("0.0 [°C]", Shown())
+    End Sub
+
+    ''' <summary>
+    ''' The cold junction reference and its unit, as the Input tab shows them ("0.0 [°C]").
+    ''' </summary>
+    Private Shared Function Shown() As String
+        Return SWC5090.General.CurrentPanel.Controls.Find("TXT_ColdJunctionReference", True)(0).Text & " " &
+               SWC5090.General.CurrentPanel.Controls.Find("LB_CJRefUnit", True)(0).Text
+    End Function
+
+    ''' <summary>
+    ''' In °F, File > Open of a 0 °C configuration shows 32.0 °F, and 0.0 °C after Celsius; Save as...
+    ''' in °F writes what Save as... in °C writes, and Open in °C gives back 0.0 °C.
+    ''' </summary>
+    <Fact>
+    Public Sub OpenAndSaveAsInFahrenheitKeepTheCelsiusValues()
+        Dim m = Main()
+        SelectOffline("MN_ModuleModelD5072S")
+        Dim files = {"Celsius", "Fahrenheit"}.Select(Function(f) Path.Combine(Path.GetTempPath(), "SWC5090 file jobs", f & ".cfg")).ToArray()
+        Directory.CreateDirectory(Path.GetDirectoryName(files(0)))
+        For Each scale In {0, 1}
+            Menu(m, If(scale = 0, "CelsiusToolStripMenuItem", "FahrenheitToolStripMenuItem")).PerformClick()
+            FileMenu("MN_FileOpen", "OpenFileDialog1", Shipped("Rev2/D5072S.cfg"))
+            Assert.Equal(If(scale = 0, "0.0 [°C]", "32.0 [°F]"), Shown())
+            FileMenu("MN_FileSaveAs", "SaveFileDialog1", files(scale))
+        Next
+        Assert.Equal(IO.File.ReadAllBytes(files(0)), IO.File.ReadAllBytes(files(1)))
+        Menu(m, "CelsiusToolStripMenuItem").PerformClick()
+        Assert.Equal("0.0 [°C]", Shown())
+        FileMenu("MN_FileOpen", "OpenFileDialog1", files(1))
+        Assert.Equal("0.0 [°C]", Shown())
+        Array.ForEach(files, AddressOf IO.File.Delete)
+    End Sub
+
+    ''' <summary>
+    ''' The cold junction reference (tenths of °C) keeps its value when the sensor type is set again,
+    ''' in °C and in °F (it was multiplied by 10 in °C and divided by 10 in °F).
+    ''' </summary>
+    <Fact>
+    Public Sub ColdJunctionReferenceKeepsItsValueOnASensorChange()
+        Dim m = Main()
+        SelectOffline("MN_ModuleModelD5072S")
+        Dim input = SWC5090.General.CurrentPanel.Pnl_Input1
+        For Each scale In {"CelsiusToolStripMenuItem", "FahrenheitToolStripMenuItem"}
+            Menu(m, scale).PerformClick()
+            input._ColdJunctionReference = 250
+            input._SensorType = input._SensorType
+            Assert.Equal(250, CInt(input._ColdJunctionReference))
+        Next
     End Sub
 
     ''' <summary>

@@ -132,6 +132,8 @@ Partial Public Class Pnl_D5072_Rev3
     End Sub
 
     Public Sub FahrenheitScale()
+        ' A panel already in Fahrenheit shows it: converting again would take °F for °C.
+        If GlobalVars.TemperatureScale = TemperatureEnum.Fahrenheit Then Exit Sub
         Pnl_Input1._TemperatureScale = TemperatureEnum.Fahrenheit
         Pnl_Input2._TemperatureScale = TemperatureEnum.Fahrenheit
         Pnl_Output1._TemperatureScale = TemperatureEnum.Fahrenheit

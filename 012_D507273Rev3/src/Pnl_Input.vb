@@ -251,15 +251,15 @@ Public Class Pnl_Input
             End If
         Next
 
-        ' Under Celsius the stored value is reformatted. Under Fahrenheit it is recomputed from
-        ' the text box and converted to Celsius.
+        ' Under Celsius the stored value (tenths of a degree Celsius) is shown again. Under
+        ' Fahrenheit it is recomputed from the text box and converted to Celsius.
         If GlobalVars.TemperatureScale = GlobalVars.TemperatureEnum.Celsius Then
-            _ColdJunctionReference = GlobalVars.FromStringFormatNoSens(ColdJunctionReference, 0, 1)
+            _ColdJunctionReference = ColdJunctionReference
         ElseIf GlobalVars.TemperatureScale = GlobalVars.TemperatureEnum.Fahrenheit And CommonDll.General.ChangeTemperatureScale = True Then
             Dim tmp As Object = GlobalVars.CelsiusToFahrenheit(Convert.ToDouble(GlobalVars.FromStringFormatNoSens(TXT_ColdJunctionReference.Text.Trim, 0, 1)))
-            _ColdJunctionReference = GlobalVars.FromStringFormatNoSens(GlobalVars.FahrenheitToCelsius(Convert.ToDouble(tmp)), 0, 1)
+            _ColdJunctionReference = GlobalVars.FahrenheitToCelsius(Convert.ToDouble(tmp))
         ElseIf GlobalVars.TemperatureScale = GlobalVars.TemperatureEnum.Fahrenheit And CommonDll.General.ChangeTemperatureScale = False Then
-            _ColdJunctionReference = GlobalVars.ToStringFormatNoSens(CLng(GlobalVars.FahrenheitToCelsius(Convert.ToDouble(GlobalVars.FromStringFormatNoSens(TXT_ColdJunctionReference.Text.Trim, 0, 1)))), 0, 1)
+            _ColdJunctionReference = GlobalVars.FahrenheitToCelsius(Convert.ToDouble(GlobalVars.FromStringFormatNoSens(TXT_ColdJunctionReference.Text.Trim, 0, 1)))
         End If
 
     End Sub

@@ -1405,6 +1405,8 @@ Partial Public Class Pnl_D5274S_Rev3
         Pnl_Output1._InUnit = "°C"
     End Sub
     Public Sub FahrenheitScale()
+        ' A panel already in Fahrenheit shows it: converting again would take °F for °C.
+        If GlobalVars.TemperatureScale = TemperatureEnum.Fahrenheit Then Exit Sub
 
         Pnl_Input1._TemperatureScale = TemperatureEnum.Fahrenheit
         Pnl_Output1._TemperatureScale = TemperatureEnum.Fahrenheit

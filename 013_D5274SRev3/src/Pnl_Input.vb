@@ -473,12 +473,12 @@ Public Class Pnl_Input
             End If
         Next
         If TemperatureScale = GlobalVars.TemperatureEnum.Celsius Then
-            _ColdJunctionReference = FromStringFormatNoSens(ColdJunctionReference, 0, 1)
+            _ColdJunctionReference = ColdJunctionReference
         ElseIf TemperatureScale = GlobalVars.TemperatureEnum.Fahrenheit And ChangeTemperatureScale Then
             Dim value = CelsiusToFahrenheit(FromStringFormatNoSens(Me.TXT_ColdJunctionReference.Text.Trim, 0, 1))
-            _ColdJunctionReference = FromStringFormatNoSens(FahrenheitToCelsius(value), 0, 1)
+            _ColdJunctionReference = FahrenheitToCelsius(value)
         ElseIf TemperatureScale = GlobalVars.TemperatureEnum.Fahrenheit And Not ChangeTemperatureScale Then
-            _ColdJunctionReference = ToStringFormatNoSens(FahrenheitToCelsius(FromStringFormatNoSens(Me.TXT_ColdJunctionReference.Text.Trim, 0, 1)), 0, 1)
+            _ColdJunctionReference = FahrenheitToCelsius(FromStringFormatNoSens(Me.TXT_ColdJunctionReference.Text.Trim, 0, 1))
         End If
     End Sub
 
