@@ -81,6 +81,25 @@ Public Class D5231D5293Tests
         Assert.Equal("Modbus: address 1, 4800 baud, no parity 1 stop bit", Shown(p, "LB_Modbus").Text)
     End Sub
 
+    ''' <summary>
+    ''' Each panel chosen offline fills the window: its tab control is the panel's size and all it
+    ''' shows lies within its parent (before, the tab control kept its default 200 x 100, as Mono
+    ''' never lays out the panel to dock it, and cut the rest off).
+    ''' </summary>
+    <Theory>
+    <InlineData("D5231E")>
+    <InlineData("D5240T")>
+    <InlineData("D5293S")>
+    Public Sub OfflinePanelShowsAllItsControls(ByVal model As String)
+        Using d As New Dialogs(DialogResult.Yes)
+            FileJobsTests.Menu(FileJobsTests.Main(), "MN_ModuleModel" & model).PerformClick()
+        End Using
+        Dim p As Control = SWC5090.General.CurrentPanel
+        Assert.Equal(p.Size, p.Controls("TabControl1").Size)
+        Assert.All({p}.Concat(SettingsJobsTests.Descendants(p)).Where(Function(c) c.Visible),
+                   Sub(c) Assert.True(New Rectangle(Point.Empty, c.Parent.Size).Contains(c.Bounds), c.Name & " " & c.Bounds.ToString()))
+    End Sub
+
     <Fact>
     Public Sub D5231EReadWithoutModuleFails()
         Dim p = Show(Function(f) New SWC5090.D5231_Rev6.Pnl_5231(f))

@@ -397,7 +397,7 @@ Public Class SettingsJobsTests
         End Try
     End Sub
 
-    Private Shared Iterator Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
+    Friend Shared Iterator Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
         For Each child As Control In c.Controls
             Yield child
             For Each grandchild In Descendants(child)

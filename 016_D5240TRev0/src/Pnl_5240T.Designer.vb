@@ -37,6 +37,7 @@ Partial Class Pnl_5240T
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.SelectedIndex = 0
+        Me.TabControl1.Size = New System.Drawing.Size(780, 510)
         Me.TabControl1.TabIndex = 0
         '
         'Tab_Configuration
