@@ -499,7 +499,7 @@ Public Class Pnl_Alarm
             ' _Old_Out_funct records what the combo box actually selected, not the requested
             ' value.
             Alr_funct = value
-            CB_Function.SelectedItem = Alr_funct
+            If Alr_funct Is Nothing OrElse CB_Function.Items.Contains(Alr_funct) Then CB_Function.SelectedItem = Alr_funct
             _Old_Out_funct = CB_Function.SelectedItem
 
             Alarm_Functions()

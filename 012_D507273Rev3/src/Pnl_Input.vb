@@ -689,7 +689,7 @@ Public Class Pnl_Input
         End Get
 
         Set(ByVal value As String)
-            CB_ColdJunctionSource.SelectedItem = value
+            If value Is Nothing OrElse CB_ColdJunctionSource.Items.Contains(value) Then CB_ColdJunctionSource.SelectedItem = value
             ColdJunctionSource = value
             PnlObjects()
         End Set

@@ -595,7 +595,7 @@ Public Class Pnl_Output
         End Get
         Set(ByVal Value As String)
             Out_funct = Value
-            CB_Output_Functions.SelectedItem = Out_funct
+            If Out_funct Is Nothing OrElse CB_Output_Functions.Items.Contains(Out_funct) Then CB_Output_Functions.SelectedItem = Out_funct
             _Old_Out_funct = CB_Output_Functions.SelectedItem
             Output_Functions()
         End Set

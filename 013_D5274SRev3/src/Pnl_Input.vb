@@ -225,7 +225,7 @@ Public Class Pnl_Input
             Return ColdJunctionSource
         End Get
         Set(ByVal value As String)
-            CB_ColdJunctionSource.SelectedItem = value
+            If value Is Nothing OrElse CB_ColdJunctionSource.Items.Contains(value) Then CB_ColdJunctionSource.SelectedItem = value
             ColdJunctionSource = value
             PnlObjects()
         End Set
