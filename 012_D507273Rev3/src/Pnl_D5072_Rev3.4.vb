@@ -44,8 +44,9 @@ Partial Public Class Pnl_D5072_Rev3
         ' Set True here so OnTickEvents skips data registration until it is set False.
         CommonDll.General.DataRegCompleted = True
 
-        ' The D5073 shows two channels side by side, while the D5072 centres one channel and hides
-        ' the second. Any other model gets no layout change and no channel initialisation.
+        ' The D5073 shows two channels side by side, while the D5072 and the D5273S centre one
+        ' channel and hide the second. Any other model gets no layout change and no channel
+        ' initialisation.
         Select Case CommonDll.General.D5000ModelIndex
             Case CommonDll.General.D5000ModelEnum.D5073
                 Pnl_Input1.Location = New Point(46, 30)
@@ -68,7 +69,7 @@ Partial Public Class Pnl_D5072_Rev3
                 D5072S_init()
                 D5072D_init()
 
-            Case CommonDll.General.D5000ModelEnum.D5072
+            Case CommonDll.General.D5000ModelEnum.D5072, CommonDll.General.ModelTypes.D5273S
                 Pnl_Input1.Location = New Point(221, 30)
                 Pnl_Output1.Location = New Point(214, 26)
                 GB_COMMON_PARAMETERS.Location = New Point(221, 305)

@@ -202,7 +202,7 @@ Partial Public Class Pnl_D5072_Rev3
 
     Public Sub VarsToScreen()
         Select Case CommonDll.General.D5000ModelIndex
-            Case 3 ' D5073
+            Case 3, 5 ' D5073
                 VarsToScreen_D5072S()
             Case 4 'D5072
                 VarsToScreen_D5072S()
