@@ -71,7 +71,7 @@ Public Class FileJobsTests
     ''' reads it. The test host's StartupPath is not the program's folder, so the name the program
     ''' builds there is read from the shipped files; that name is returned ("Rev5/D5072S.cfg").
     ''' </summary>
-    Private Shared Function SelectOffline(ByVal item As String) As String
+    Friend Shared Function SelectOffline(ByVal item As String) As String
         Dim m = Main()
         Using d As New Dialogs(DialogResult.Yes)
             Menu(m, item).PerformClick()
