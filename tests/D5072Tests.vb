@@ -14,6 +14,14 @@ Public Class D5072Tests
         Inherits Form
         Public Sub UpdateTitle()
         End Sub
+        Public Function ModuleCheck() As Boolean
+            Return True
+        End Function
+        Public Sub ShowWaitingPanel(ByVal show As Boolean) : End Sub
+        Public Sub SetStatusText(ByVal text As String) : End Sub
+        Public Sub OdometerRunning(ByVal running As Boolean) : End Sub
+        Public Sub DisableMenu() : End Sub
+        Public Sub EnableMenu() : End Sub
     End Class
 
     Private Shared Function Panel(ByVal part As Integer) As Object
@@ -85,6 +93,31 @@ Public Class D5072Tests
             Assert.Equal("TT-202", tag.value.Trim())
             Assert.Equal(1US, burnout.value)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Monitor > Start with the Data Logger started on a D5072S: the panel's timer logs a row a
+    ''' scan, with head 1's value (123.4 from register 1504) and an empty field for head 2, which a
+    ''' D5072S does not run.
+    ''' </summary>
+    <Fact>
+    Public Sub D5072SScanLogsRows()
+        Dim p = Panel(12)
+        Dim logger As Pnl_Logger = CType(p, Control).Controls.Find("Pnl_Logger", True)(0)
+        Using m = OnModule(12), d As New Dialogs
+            Assert.True(New Modbus_Vars.VarSLong(1504, 1234, ModbusServices.Cmd_enum.rdHldReg).Write(1))
+            p.TabControl1.SelectedTab = logger.Parent
+            logger.Btn_StartLogger.PerformClick()
+            p.TimerStart()
+            Dim t = Stopwatch.StartNew
+            Do While logger.Rows.Count < 2 AndAlso t.ElapsedMilliseconds < 5000
+                Application.DoEvents()
+            Loop
+            p.TimerStop()
+            logger.Btn_StartLogger.PerformClick()
+        End Using
+        Assert.Equal(2, logger.Rows.Count)
+        Assert.EndsWith(",123.4,", logger.Rows(1))
     End Sub
 
     <Theory, InlineData(12), InlineData(11), InlineData(1)>

@@ -63,7 +63,7 @@ Public Class Pnl_Logger
     End Sub
 
     Private Function CsvField(ByVal v As Object) As String
-        Dim s As String = CStr(v)
+        Dim s As String = If(CStr(v), "")
         If s.IndexOfAny({","c, """"c}) >= 0 Then s = """" & s.Replace("""", """""") & """"
         Return s
     End Function
