@@ -11,7 +11,7 @@ Imports CommonDll.General
 ''' </summary>
 Public Class FileJobsTests
 
-    Private Shared Started As SWC5090.FormMain
+    Friend Shared Started As SWC5090.FormMain
 
     ''' <summary>
     ''' The program's main window (FormMain's default instance, the one the menu classes name),
@@ -38,11 +38,6 @@ Public Class FileJobsTests
             File.Delete(ini)
         End If
         SWC5090.General.Mform = Started
-        ' A panel another test class made is not the main window's: the window starts from none.
-        If SWC5090.General.CurrentPanel IsNot Nothing AndAlso Not Started.Controls.Contains(SWC5090.General.CurrentPanel) Then
-            SWC5090.General.CurrentPanel = Nothing
-            D5000ModelIndex = 0
-        End If
         SessionRole = SessionRoleEnum.Administrator
         Return Started
     End Function
