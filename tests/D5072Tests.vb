@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 Imports CommonDll
@@ -9,23 +9,8 @@ Imports CommonDll
 ''' </summary>
 Public Class D5072Tests
 
-    ''' <summary>The one FormMain member these paths call late bound.</summary>
-    Public Class MainForm
-        Inherits Form
-        Public Sub UpdateTitle()
-        End Sub
-        Public Function ModuleCheck() As Boolean
-            Return True
-        End Function
-        Public Sub ShowWaitingPanel(ByVal show As Boolean) : End Sub
-        Public Sub SetStatusText(ByVal text As String) : End Sub
-        Public Sub OdometerRunning(ByVal running As Boolean) : End Sub
-        Public Sub DisableMenu() : End Sub
-        Public Sub EnableMenu() : End Sub
-    End Class
-
     Private Shared Function Panel(ByVal part As Integer) As Object
-        Dim f As New MainForm
+        Dim f As New D5274D5060Tests.MainForm
         Dim p As Object
         Select Case part
             Case 12 : p = New D5072_73_Rev3.Pnl_D5072_Rev3(f)

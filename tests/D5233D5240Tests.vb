@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 Imports CommonDll
@@ -10,7 +10,7 @@ Imports CommonDll
 Public Class D5233D5240Tests
 
     Friend Shared Function Show(ByVal make As Func(Of Form, Control)) As Object
-        Dim f As New D5072Tests.MainForm
+        Dim f As New D5274D5060Tests.MainForm
         Dim p = make(f)
         f.Controls.Add(p)
         f.Show()
