@@ -17,11 +17,13 @@ Public Class ProgramStateAttribute
     Private Shared Start As Dictionary(Of FieldInfo, Object)
 
     Public Overrides Sub Before(ByVal methodUnderTest As MethodInfo)
-        Dim fields = {GetType(CommonDll.General), GetType(SWC5090.General)}.SelectMany(
-            Function(m) m.GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static)).Where(Function(f) Not f.IsLiteral AndAlso Not f.IsInitOnly)
-        If Start Is Nothing Then Start = fields.ToDictionary(Function(f) f, Function(f) f.GetValue(Nothing))
-        For Each f In fields
-            f.SetValue(Nothing, Start(f))
+        If Start Is Nothing Then
+            Start = {GetType(CommonDll.General), GetType(SWC5090.General)}.SelectMany(
+                Function(m) m.GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static)).Where(
+                Function(f) Not f.IsLiteral AndAlso Not f.IsInitOnly).ToDictionary(Function(f) f, Function(f) f.GetValue(Nothing))
+        End If
+        For Each f In Start
+            f.Key.SetValue(Nothing, f.Value)
         Next
     End Sub
 
