@@ -332,6 +332,29 @@ Public Class FileJobsTests
     End Sub
 
     ''' <summary>
+    ''' File > Open of an ASCII D5072D configuration shows the file's values on both inputs, not the
+    ''' panel's starting ones (its Load, run when the panel joined the window, reset them).
+    ''' </summary>
+    <Fact>
+    Public Sub OpenShowsTheValuesOfAnAsciiD5072DFile()
+        FileMenu("MN_FileOpen", "OpenFileDialog1", Shipped("Rev2/D5072D.cfg"))
+        Dim file = Path.Combine(Path.GetTempPath(), "SWC5090 file jobs", "D5072D ascii.cfg")
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        Dim p = SWC5090.General.CurrentPanel
+        For Each i In {p.Pnl_Input1, p.Pnl_Input2}
+            i._ColdJunctionSource = "Fixed"
+            i._ColdJunctionReference = If(i Is p.Pnl_Input1, 250, 300)
+        Next
+        FileMenu("MN_FileSaveAs", "SaveFileDialog1", file)
+        FileMenu("MN_FileOpen", "OpenFileDialog1", file)
+        p = SWC5090.General.CurrentPanel
+        Assert.Equal(SWC5090.General.CommunicationEnum.ASCII, SWC5090.General.CommunicationType)
+        Assert.Equal({"Fixed", "250", "Fixed", "300"}, {p.Pnl_Input1, p.Pnl_Input2}.SelectMany(
+                     Function(i) {CStr(i._ColdJunctionSource), CStr(i._ColdJunctionReference)}))
+        IO.File.Delete(file)
+    End Sub
+
+    ''' <summary>
     ''' The cold junction reference (tenths of °C) keeps its value when the sensor type is set again,
     ''' in °C and in °F (it was multiplied by 10 in °C and divided by 10 in °F).
     ''' </summary>

@@ -144,10 +144,10 @@ Public Class ASCII_Panels
         If Not CurrentPanel.ToString().Contains("Pnl_5072S_087_Rev0") And Not CurrentPanel.ToString().Contains("Pnl_5072S_087_Rev1") Then
 
         End If
+        AddPanel()
         FormMain.ResizeFunction(CurrentPanel)
         FormMain.FromSource(ReadFrom)
 
-        AddPanel()
         ' Tab pages 0 and 1 are unhidden here only in debug mode.
         If DebugMode Then
             CurrentPanel.UnHideTabPageD5000(0)
@@ -171,10 +171,10 @@ Public Class ASCII_Panels
             CurrentPanel = New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain)
         End If
 
+        AddPanel()
         FormMain.ResizeFunction(CurrentPanel)
         FormMain.FromSource(ReadFrom)
 
-        AddPanel()
         If DebugMode Then
             CurrentPanel.UnHideTabPageD5000(0)
             CurrentPanel.UnHideTabPageD5000(1)
@@ -198,9 +198,9 @@ Public Class ASCII_Panels
         End If
 
 
+        AddPanel()
         FormMain.ResizeFunction(CurrentPanel)
         FormMain.FromSource(ReadFrom)
-        AddPanel()
         If DebugMode Then
             CurrentPanel.UnHideTabPageD5000(0)
             CurrentPanel.UnHideTabPageD5000(1)
