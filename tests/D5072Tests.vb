@@ -105,6 +105,40 @@ Public Class D5072Tests
         Assert.EndsWith(",123.4,", logger.Rows(1))
     End Sub
 
+    ''' <summary>
+    ''' A D5273S read with Load from device, a single-channel module on the D5072 panel: a tag typed
+    ''' and Store to device lands in its Ch1Tag registers (700..), and Monitor > Start with the Data
+    ''' Logger started shows and logs channel 1 (234.5 from register 1504).
+    ''' </summary>
+    <Fact>
+    Public Sub D5273SStoresItsScreenAndScansItsChannel()
+        Dim main = FileJobsTests.Main()
+        Using m As New StandIn("modbus1", 5, 0, 5, 1), d As New Dialogs(DialogResult.Yes)
+            main.BT_Read.PerformClick()
+            Dim p = SWC5090.General.CurrentPanel
+            p.Pnl_Input1._Tag = "TANKK"
+            main.BT_Write.PerformClick()
+            Dim tag As New Modbus_Vars.VarTag(700, "", ModbusServices.Cmd_enum.ReadHoldingRegisters)
+            Assert.True(tag.Read(1) And New Modbus_Vars.VarSLong(1504, 2345, ModbusServices.Cmd_enum.rdHldReg).Write(1))
+            Assert.Equal("TANKK", tag.value.Trim())
+            Dim logger As Pnl_Logger = CType(p, Control).Controls.Find("Pnl_Logger", True)(0)
+            Dim scan As Button = CType(p, Control).Controls.Find("BT_TimerStart_5072", True)(0)
+            p.TabControl1.SelectedTab = scan.Parent
+            scan.PerformClick()
+            p.TabControl1.SelectedTab = logger.Parent
+            logger.Btn_StartLogger.PerformClick()
+            Dim t = Stopwatch.StartNew
+            Do While logger.Rows.Count < 2 AndAlso t.ElapsedMilliseconds < 5000
+                Application.DoEvents()
+            Loop
+            logger.Btn_StartLogger.PerformClick()
+            p.TabControl1.SelectedTab = scan.Parent
+            scan.PerformClick()
+            Assert.Equal("234.5", p.Pnl_Monitor.TXT_IN1_SENSTEMP_VALUE.Text)
+            Assert.Contains(",234.5,", logger.Rows(1))
+        End Using
+    End Sub
+
     <Theory, InlineData(12), InlineData(11), InlineData(1)>
     Public Sub ReadFromModuleWithoutModuleFails(ByVal part As Integer)
         Dim p = Panel(part)

@@ -276,10 +276,10 @@ Partial Public Class Pnl_D5072_Rev3
     ''' </summary>
     Private Function CustomSensor() As Boolean
 
-        ' Index 3 is set by Load_ModuleD5072S and checks channel 1 only. Index 4 is set by
-        ' Load_ModuleD5072D and checks both channels. Any other index always passes.
+        ' Index 3 is set by Load_ModuleD5072S and 5 by Load_ModuleD5273S; both check channel 1 only.
+        ' Index 4 is set by Load_ModuleD5072D and checks both channels. Any other index always passes.
         Select Case D5000ModelIndex
-            Case 3
+            Case 3, 5
                 If Pnl_Input1._SensorType = 16 Or Pnl_Input1._SensorType = 23 Then
                     If Not (Pnl_Custom._SensorFamily = Pnl_Input1._SensorFamily) Then Return (False)
                 End If

@@ -226,9 +226,10 @@ Partial Public Class Pnl_D5072_Rev3
         ' cycle.
         GlobalVars.D5072.InputInfo.Read()
         GlobalVars.D5072.DebugInfo.Read()
-        ' Head2 is refreshed only on the D5073. Other models refresh neither head.
+        ' Head1 is refreshed on the single-channel D5072 and D5273S, both heads on the D5073. Other
+        ' models refresh neither head.
         Select Case D5000ModelIndex
-            Case CommonDll.General.D5000ModelEnum.D5072
+            Case CommonDll.General.D5000ModelEnum.D5072, CommonDll.General.ModelTypes.D5273S
                 Head1()
             Case CommonDll.General.D5000ModelEnum.D5073
                 Head1()

@@ -493,13 +493,13 @@ Partial Public Class Pnl_D5072_Rev3
     End Sub
 
     ''' <summary>
-    ''' Only the D5072S1 and D5072D1 models read screen values here. Any other model skips straight
-    ''' to faultOnBus.
+    ''' Only the D5072S1, D5073S1 and D5072D1 models read screen values here. Any other model skips
+    ''' straight to faultOnBus.
     ''' </summary>
     Public Sub VarsFromScreen()
         Select Case D5000ModelIndex
 
-            Case DModel.D5072S1
+            Case DModel.D5072S1, DModel.D5073S1
                 VarsFromScreen_D5072S()
                 ' S1 has one channel, so after reading the screen, the channel 2 registers are
                 ' cleared and then set to their defaults. Both steps come after

@@ -9,7 +9,7 @@ Partial Public Class Pnl_D5072_Rev3
         Dim FaultOnBus_ALL As UInt16 = 0
 
         Select Case CommonDll.General.D5000ModelIndex
-            Case 3 ' D5073
+            Case 3, 5 ' D5073
 
                 If (Pnl_Output1.Pnl_Faults._FaultMask <> &H0) Then
                     FaultOnBus_Out1 += Pnl_Output1.Pnl_Faults._FaultMask

@@ -15,11 +15,11 @@ Partial Public Class Pnl_D5072_Rev3
         'identify the right field and write
 
         If DebugMode = False Or TestPhase = False Then
-            ' Each force command is zeroed before Write(1). Index 3 writes only output 1 and index
-            ' 4 writes both; any other index writes no command but still stores the EEPROM.
+            ' Each force command is zeroed before Write(1). Indexes 3 and 5 write only output 1 and
+            ' index 4 writes both; any other index writes no command but still stores the EEPROM.
             Select Case D5000ModelIndex
 
-                Case 3
+                Case 3, 5
                     D5072.ConfigInfo.Out1_FrcCmd.value = 0
                     D5072.ConfigInfo.Out1_FrcCmd.Write(1)
                 Case 4
@@ -80,11 +80,11 @@ Partial Public Class Pnl_D5072_Rev3
     End Sub
 
     ''' <summary>
-    ''' Index 3 leaves Input2 and Output2 untouched; other indexes change nothing.
+    ''' Indexes 3 and 5 leave Input2 and Output2 untouched; other indexes change nothing.
     ''' </summary>
     Private Sub Pnl_Status(ByVal Status As Boolean)
         Select Case D5000ModelIndex
-            Case 3
+            Case 3, 5
                 Pnl_Input1.Enabled = Status
                 Pnl_Output1.Enabled = Status
                 Pnl_Alarm2.Enabled = Status
