@@ -33,5 +33,9 @@ Public Class ProgramStateAttribute
         For Each f In Application.OpenForms.Cast(Of Form).Where(Function(w) w IsNot FileJobsTests.Started AndAlso w.GetType().Assembly IsNot GetType(Form).Assembly).ToArray()
             f.Dispose()
         Next
+        ' What the test left for the finalizer (fonts, files, ports) is finalized now, while no test
+        ' draws or reads: under Mono, the finalizer thread running beside a test corrupted the heap.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 End Class
