@@ -300,8 +300,8 @@ Public Module GlobalVars
             End If
         Next
         ' Uses channel 1's family. The upper bound is the larger channel maximum; the lower bound
-        ' is the smaller channel maximum, never below -273.
-        ExtraSens = New SensorStruct(Ch1SensFamiliy, "ExtraSens", 0, Max(-273, Min(sensCh1(1), sensCh2(1))), Max(sensCh1(1), sensCh2(1)))
+        ' is the smaller channel minimum, never below -273.
+        ExtraSens = New SensorStruct(Ch1SensFamiliy, "ExtraSens", 0, Max(-273, Min(sensCh1(0), sensCh2(0))), Max(sensCh1(1), sensCh2(1)))
     End Sub
 
 
