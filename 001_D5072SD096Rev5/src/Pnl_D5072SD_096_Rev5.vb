@@ -89,6 +89,7 @@ Public Class Pnl_D5072SD_096_Rev5
         ' regular, the same size as PrintFonts(3).
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, Input._InputId, "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "In\Out function", InputConfiguration.InOutFunction, top)
         ' Buronut 0 prints Active and 1 prints Inactive. Any other value prints no burnout row.
@@ -109,6 +110,7 @@ Public Class Pnl_D5072SD_096_Rev5
 
         TextLinePrint(gr, font, "Channel tag", InputConfiguration.Tag, top)
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
 
         ' This section marker is read by DocPagePrint's page counter, as is the value 2 set at the
         ' end of PrintOutputsConfig.
@@ -130,6 +132,7 @@ Public Class Pnl_D5072SD_096_Rev5
 
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, Output._OutputId, "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
 
 
@@ -140,8 +143,10 @@ Public Class Pnl_D5072SD_096_Rev5
         Else
 
 
+            font.Dispose()
             font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
             TextLinePrint(gr, font, "Faults conditions", "", top)
+            font.Dispose()
             font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
 
 
@@ -186,6 +191,7 @@ Public Class Pnl_D5072SD_096_Rev5
             End If
         End If
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
         CfgReport = 2
 
     End Sub
@@ -257,7 +263,7 @@ Public Class Pnl_D5072SD_096_Rev5
             gr.DrawLine(pen, 10, 265, 190, 265)       'configured by\for
             gr.DrawLine(pen, 10, 275, 190, 275)       'Company info
 
-            gr.DrawLine(pen, 100, 265, 100, 265)
+            gr.DrawLine(pen, 100, 257, 100, 265)
 
             gr.DrawString("Notes:", PrintFonts(3), Drawing.Brushes.Black, 13, 245)
             gr.DrawString("Configured by:", PrintFonts(3), Drawing.Brushes.Black, 13, 259)
@@ -371,10 +377,10 @@ Public Class Pnl_D5072SD_096_Rev5
     Public Function WriteToSerial() As Boolean
 
         Me.Enabled = False
-        D5072.ConfigInfo.Write()
+        Dim ok As Boolean = D5072.ConfigInfo.Write()
         Me.Enabled = True
 
-        Return True
+        Return ok
     End Function
 
     ''' <summary>
