@@ -121,7 +121,7 @@ Public Class Pnl_Faults
             Select Case _OutputFunction
                 Case ChannelEnum.Ch1 : Channel = 1
                 Case ChannelEnum.Ch2 : Channel = 1
-                Case ChannelEnum.Both
+                Case ChannelEnum.Both : Channel = 1
             End Select
             Select Case CBOX_IntFault.CheckState
                 Case System.Windows.Forms.CheckState.Checked
@@ -146,8 +146,8 @@ Public Class Pnl_Faults
                 Case ChannelEnum.Both : Channel = 12
             End Select
             Select Case CBOX_BurnoOut.CheckState
-                Case System.Windows.Forms.CheckState.Checked : _FaultMask = CShort(_FaultMask + Channel)
-                Case System.Windows.Forms.CheckState.Unchecked : _FaultMask = CShort(_FaultMask - Channel)
+                Case System.Windows.Forms.CheckState.Checked : _FaultMask = _FaultMask Or CShort(Channel)
+                Case System.Windows.Forms.CheckState.Unchecked : _FaultMask = _FaultMask And Not CShort(Channel)
             End Select
         End If
     End Sub
