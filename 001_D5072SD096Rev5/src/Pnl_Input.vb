@@ -307,24 +307,24 @@ Public Class Pnl_Input
         Set(ByVal value As UShort)
             SensorType = value
 
+            ' The value is a list index, not a register value. It must be valid for the list that
+            ' Load fills from Sensors without RTD entries.
+            CB_InOut_FUNCTION.SelectedIndex = value
+
             'CB_InOut_FUNCTION MUST be initialized (i.e. CB_SensType_Initialization()) before Get SensorFamily! 
             'i.e. when the sensor programming is managed via files '.D5072SD', this event can be triggered before CB_SensType_Initialization() as it is
             'done when the control is created, causing the Get SensorFamily to return a null reference
             If Not (IsNothing(CB_InOut_FUNCTION.SelectedItem)) Then
                 _SensorFamily = GetSensorFamily(CB_InOut_FUNCTION.SelectedItem.ToString)
             End If
-
-            ' The value is a list index, not a register value. It must be valid for the list that
-            ' Load fills from Sensors without RTD entries.
-            CB_InOut_FUNCTION.SelectedIndex = value
             'INIT GLOBAL SENSOR ARRAYS
             If (GB_Input.Text = "Input 1") Then Ch1Sens = CB_InOut_FUNCTION.SelectedItem.ToString Else If (GB_Input.Text = "Input 2") Then Ch2Sens = CB_InOut_FUNCTION.SelectedItem.ToString
-            ' This runs after PnlObjects was called through _SensorFamily. The final Enabled state
-            ' of the reference box therefore comes from this index test, not from the TC/"Fixed"
-            ' rule. Indices below 16 enable both cold junction controls.
+            ' This runs after PnlObjects was called through _SensorFamily. Indices below 16 enable
+            ' the source box and keep the TC/"Fixed" rule for the reference box; others disable
+            ' both cold junction controls.
             If SensorType < 16 Then
                 CB_ColdJunctionSource.Enabled = True
-                TXT_ColdJunctionReference.Enabled = True
+                TXT_ColdJunctionReference.Enabled = (_SensorFamily = FamilyEnum.TC) AndAlso (CStr(CB_ColdJunctionSource.SelectedItem) = "Fixed")
             Else
                 CB_ColdJunctionSource.Enabled = False
                 TXT_ColdJunctionReference.Enabled = False
@@ -513,7 +513,7 @@ Public Class Pnl_Input
         v = Math.Abs(value)
         '------------------------------------------------------------------------------------------------
         ' index 0 returns the int part of the number
-        retVal = Convert.ToString(v).Split(".")(0)
+        retVal = Convert.ToString(v, System.Globalization.CultureInfo.InvariantCulture).Split(".")(0)
         '------------------------------------------------------------------------------------------------
         ' if the number needs the decimal part, adds it with the need zeroes
         If dec > 0 Then
