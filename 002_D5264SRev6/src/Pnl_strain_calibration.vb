@@ -36,7 +36,7 @@ Public Class Pnl_strain_calibration
     '* 5264S Reference acquiring procedure
     '* 
     Private Function Reference_acquiring(ByVal msgInfo As String, ByVal User As Boolean, ByVal _msg As String) As Boolean
-        Dim MyReference As New ReferenceCalib
+        Using MyReference As New ReferenceCalib
         MyReference.MainForm = Parent_pnl
 
         ' Hides the entry fields when the reference value is not typed by the user.
@@ -77,11 +77,12 @@ Public Class Pnl_strain_calibration
                 End If
 
                 'WRITE REF IN CALIB PARAMETERS
+                D5264S.CalibInfo.In_Second_Meas.value = D5264S.CalibInfo.In_Second_Exp.value
                 D5264S.CalibInfo.In_Second_Exp.Write(1)
                 D5264S.CalibInfo.In_Second_Meas.Write(1)
 
                 ' The freshly averaged value is held only in memory at this point; the Write above
-                ' sent the previous value.
+                ' sent the Exp value.
                 D5264S.CalibInfo.In_Second_Meas.value = Samples_acquiring(50)
                 Parent_pnl.TXT_In_second_Meas.Text = D5264S.CalibInfo.In_Second_Meas.value
 
@@ -92,6 +93,7 @@ Public Class Pnl_strain_calibration
                 Return False
         End Select
         Return True
+        End Using
     End Function
     '* 5264S Zero acquiring procedure
     '*
