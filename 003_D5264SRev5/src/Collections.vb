@@ -58,7 +58,7 @@ Public Class D5264S_Vars
 
             If Not optCode.Write(Global_variables.addrSlave) Then Return False
 
-            If Not optCode.Write(Global_variables.addrSlave) Then Return False
+            If Not hwCode.Write(Global_variables.addrSlave) Then Return False
 
             Return True
         End Function
@@ -103,7 +103,7 @@ Public Class D5264S_Vars
         ''' </summary>
         Public Function Write() As Boolean
             Global_variables.D5264S.DebugInfo.Out_Frc_Switch.value = 0
-            Global_variables.D5264S.DebugInfo.Out_Frc_Switch.Write(1)
+            Global_variables.D5264S.DebugInfo.Out_Frc_Switch.Write(Global_variables.addrSlave)
 
             If Not All_EpWrite.Write(Global_variables.addrSlave) Then Return False
 
