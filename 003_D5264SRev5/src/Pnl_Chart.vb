@@ -40,11 +40,12 @@ Public Class Pnl_Chart
     End Sub
     Public Event MonitoringChange(ByVal sender As Object, ByVal e As EventArgs)
     ''' <summary>
-    ''' This is raised on mouse clicks only. Choosing a button with the keyboard changes the
-    ''' selection without raising MonitoringChange.
+    ''' This is raised once when a button becomes checked, whether by mouse or keyboard.
     ''' </summary>
-    Public Sub Pnl_OnAnyChange(ByVal sender As Object, ByVal e As EventArgs) Handles RB_Input.MouseClick, RB_Output.MouseClick
-        RaiseEvent MonitoringChange(sender, e)
+    Public Sub Pnl_OnAnyChange(ByVal sender As Object, ByVal e As EventArgs) Handles RB_Input.CheckedChanged, RB_Output.CheckedChanged
+        If CType(sender, RadioButton).Checked Then
+            RaiseEvent MonitoringChange(sender, e)
+        End If
     End Sub
 
     Public Property _Parent() As Object
@@ -375,7 +376,7 @@ Public Class Pnl_Chart
     Public Sub Series_initialization(ByVal Y_Data As Integer)
 
         Chart.Series.Clear()
-        Serie = New Series
+        Serie = New Series With {.Name = Serie_Name}
         Chart.Series.Add(Serie)
         Serie.Color = Color.Red
         Serie.BorderWidth = 1
