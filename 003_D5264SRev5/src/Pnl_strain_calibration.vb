@@ -26,7 +26,7 @@ Public Class Pnl_strain_calibration
     End Sub
 
     Private Function Reference_acquiring(ByVal msgInfo As String, ByVal User As Boolean, ByVal _msg As String) As Boolean
-        Dim Reference_form As New ReferenceCalib
+        Using Reference_form As New ReferenceCalib
         If User = False Then
             Reference_form.Lbl_Ref_Weight.Visible = False
             Reference_form.Txt_Reference.Visible = False
@@ -59,6 +59,7 @@ Public Class Pnl_strain_calibration
                 Else
                     D5264S.CalibInfo.In_Second_Exp.value = CInt((100000 / Parent_pnl.Range) * 524287.0)
                 End If
+                D5264S.CalibInfo.In_Second_Meas.value = D5264S.CalibInfo.In_Second_Exp.value
                 D5264S.CalibInfo.In_Second_Exp.Write(1)
                 D5264S.CalibInfo.In_Second_Meas.Write(1)
                 ' The new average is only set in memory here and is not written by this function.
@@ -67,6 +68,7 @@ Public Class Pnl_strain_calibration
             Case Windows.Forms.DialogResult.Cancel
                 Return False
         End Select
+        End Using
         Return True
     End Function
 
