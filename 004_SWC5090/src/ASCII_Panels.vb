@@ -13,6 +13,9 @@ Public Class ASCII_Panels
         ' The panel builders below create a panel only while CurrentPanel is Nothing, so the old
         ' panel must be removed and cleared first, or it would be reused for the new model.
         FormMain.Controls.Remove(CurrentPanel)
+        If CurrentPanel IsNot Nothing Then
+            CurrentPanel.Dispose()
+        End If
         CurrentPanel = Nothing
         FormMain.Refresh()
 
@@ -98,6 +101,8 @@ Public Class ASCII_Panels
                 BarrierModel = "D5263S"
             Case 10
                 BarrierModel = "D5264S"
+            Case 11
+                BarrierModel = "D5254S\D6254S"
             Case 12
                 BarrierModel = "D5212Q"
         End Select
