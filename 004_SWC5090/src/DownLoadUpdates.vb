@@ -30,11 +30,18 @@ Module DownloadUpdates
         '
         If IsNothing(Buffer) Then Return -1
         updateversion = System.Text.Encoding.UTF8.GetString(Buffer)
-        updateversion = updateversion.Split(CChar(">"))(3)
+        Dim parts As String() = updateversion.Split(CChar(">"))
+        If parts.Length < 4 Then Return -1
+        updateversion = parts(3)
         If (updateversion.Length > 4) Then
             Return -1
         Else
-            Dim ver As Integer = CInt(updateversion)
+            Dim ver As Integer
+            Try
+                ver = CInt(updateversion)
+            Catch ex As System.Exception
+                Return -1
+            End Try
             UpdateDone = UpdateDoneTypes.UpdateNone
             newVersion = ver
             Return ver
@@ -42,7 +49,7 @@ Module DownloadUpdates
     End Function
     '
     Friend Sub DownLoad()
-        Dim webClientObj As WebClient
+        Dim webClientObj As WebClient = Nothing
         Dim uriAddress As New System.Uri("https://www.gallevel.com/inc/inc_getfile.cfm?ID=SWC0004&w=SWC")
         '
         Try
@@ -60,6 +67,11 @@ Module DownloadUpdates
             webClientObj.DownloadFileAsync(uriAddress, fName)
             '
         Catch ex As System.Exception
+            If Not IsNothing(webClientObj) Then
+                RemoveHandler webClientObj.DownloadFileCompleted, AddressOf DownloadFileCallback
+                RemoveHandler webClientObj.DownloadProgressChanged, AddressOf DownloadProgressCallback
+                webClientObj.Dispose()
+            End If
             ASCII.MsgError(ex.Message)
             UpdateDone = UpdateDoneTypes.UpdateError
         End Try
@@ -80,6 +92,13 @@ Module DownloadUpdates
             UpdateDone = UpdateDoneTypes.UpdateError
         Else
             UpdateDone = UpdateDoneTypes.UpdateDone
+        End If
+        '
+        Dim client As WebClient = TryCast(sender, WebClient)
+        If Not IsNothing(client) Then
+            RemoveHandler client.DownloadFileCompleted, AddressOf DownloadFileCallback
+            RemoveHandler client.DownloadProgressChanged, AddressOf DownloadProgressCallback
+            client.Dispose()
         End If
     End Sub
     '
