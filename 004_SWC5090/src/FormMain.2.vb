@@ -194,7 +194,7 @@ Partial Public Class FormMain
 
 
             '--- Reading software version to define fields to load
-            If ModuleType <> CommonDll.General.ConfigFileKey And Mid(ModuleType, 34).Replace(".", "") > Mid(CommonDll.General.ConfigFileKey, 35).Replace(".", "") Then
+            If ModuleType <> CommonDll.General.ConfigFileKey And Mid(ModuleType, 35).Replace(".", "") > Mid(CommonDll.General.ConfigFileKey, 35).Replace(".", "") Then
 
                 ASCII.MsgError("SWC5090 Configuration File Format Incorrect!")
                 br.Close()
