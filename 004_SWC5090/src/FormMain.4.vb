@@ -116,11 +116,11 @@ Partial Public Class FormMain
 
                 Select Case CommonDll.General.ModbusInfo2.instCode.value
                     Case 3
-                        If CommonDll.General.ModbusInfo2.optCode.value = 0 Then CommonDll.General.BarrierModel = "D5072S\D6072S, D5072S-099\D6072S-099"
+                        If CommonDll.General.ModbusInfo2.optCode.value = 0 Or CommonDll.General.ModbusInfo2.optCode.value = 5 Then CommonDll.General.BarrierModel = "D5072S\D6072S, D5072S-099\D6072S-099"
                         If CommonDll.General.ModbusInfo2.optCode.value = 1 Then CommonDll.General.BarrierModel = "D5072S-087\D6072S-087"
                         If CommonDll.General.ModbusInfo2.optCode.value = 4 Then CommonDll.General.BarrierModel = "D5072S-096\D6072S-096"
                     Case 4
-                        If CommonDll.General.ModbusInfo2.optCode.value = 0 Then CommonDll.General.BarrierModel = "D5072D\D6072D, D5072D-099\D6072D-099"
+                        If CommonDll.General.ModbusInfo2.optCode.value = 0 Or CommonDll.General.ModbusInfo2.optCode.value = 5 Then CommonDll.General.BarrierModel = "D5072D\D6072D, D5072D-099\D6072D-099"
                         If CommonDll.General.ModbusInfo2.optCode.value = 1 Then CommonDll.General.BarrierModel = "D5072D-087\D6072D-087"
                         If CommonDll.General.ModbusInfo2.optCode.value = 4 Then CommonDll.General.BarrierModel = "D5072D-096\D6072D-096"
                     Case 5
@@ -139,7 +139,7 @@ Partial Public Class FormMain
                         CommonDll.General.BarrierModel = "D5060S"
                 End Select
 
-                If CommonDll.General.BarrierModel <> "" Then
+                If CommonDll.General.BarrierModel <> "No Model" Then
                     DetectedModule()
                 Else
                     CommonDll.General.ModbusInfo2.swCode.value = 0
@@ -157,7 +157,7 @@ Partial Public Class FormMain
 
                 End Select
 
-                DetectedModule()
+                If CommonDll.General.BarrierModel <> "No Model" Then DetectedModule()
 
             Else
                 General.CommunicationType = General.CommunicationEnum.None
@@ -213,6 +213,7 @@ Partial Public Class FormMain
         If g.DpiX <> 96 Or g.DpiY <> 96 Then
             MsgBox("To avoid compatibility problems it's necessary set your screen resolution to 96 Dpi" & vbCr & vbLf & "Please verify.", MsgBoxStyle.Critical, "SCREEN SETTINGS CONFLICT")
         End If
+        g.Dispose()
     End Sub
 
     Private Sub Password_restrictions()
@@ -376,7 +377,7 @@ Partial Public Class FormMain
 
             Case General.CommunicationEnum.None
                 CommonDll.ASCII.MsgError("No device connected.")
-                Exit Select
+                Exit Sub
 
         End Select
 
