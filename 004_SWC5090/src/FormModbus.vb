@@ -121,7 +121,8 @@ Public Class FormModbus
                 Select Case CommonDll.General.D5000ModelIndex
                     Case DevicesD_Module.D5060S_RevA,
                          DevicesD_Module.D5060S_RevB,
-                         DevicesD_Module.D5060S_RevC
+                         DevicesD_Module.D5060S_RevC,
+                         DevicesD_Module.D5233QR
                         If CommonDll.General.ModbusInfo2.swCode.value >= 4 Then          '20140321
                             Me.CB_WR_PROTECTION.SelectedIndex = (CommonDll.General.ModbusCfg.format.value And 22) >> 4
                         End If
@@ -217,7 +218,8 @@ Public Class FormModbus
                 Select Case CommonDll.General.D5000ModelIndex
                     Case DevicesD_Module.D5060S_RevA,
                          DevicesD_Module.D5060S_RevB,
-                         DevicesD_Module.D5060S_RevC
+                         DevicesD_Module.D5060S_RevC,
+                         DevicesD_Module.D5233QR
                         ' These swCode thresholds must stay equal to the ones in FormModbus_Load,
                         ' or a hidden combo's index would be folded into the format word.
                         If CommonDll.General.ModbusInfo2.swCode.value >= 4 Then           '19990217
@@ -333,6 +335,10 @@ Public Class FormModbus
                 ' a reset.
                 Threading.Thread.Sleep(200)
             Case General.CommunicationEnum.ModBus_Group1
+                If Not Skip Then
+                    CommonDll.General.ModbusCfg.format.value += CB_Termination_Resistance.SelectedIndex * 4
+                    CommonDll.General.ModbusCfg.format.value += CB_BigLittleEndian.SelectedIndex * 8
+                End If
                 If CommonDll.General.MainComPort Is Nothing Then
                     Exit Sub
                 End If
