@@ -19,7 +19,10 @@ Public Class FormUpdates
         FormMain.StatusProgress.Style = ProgressBarStyle.Blocks
         '
         ' Return if error
-        If newVersion = -1 Then Me.Close()
+        If newVersion = -1 Then
+            Me.Close()
+            Return
+        End If
         '
         LB_CurrentVersion.Visible = True
         LB_AvaliableVersion.Visible = True
