@@ -18,6 +18,7 @@ Public Class ModBus_Panels
         ' routine builds a panel only while CurrentPanel is Nothing, so without this the previous
         ' device's panel would be kept.
         FormMain.Controls.Remove(CurrentPanel)
+        If CurrentPanel IsNot Nothing Then CurrentPanel.Dispose()
 
         CurrentPanel = Nothing
         ' Repaints the form without the old panel before the new one is added.
@@ -130,6 +131,7 @@ Public Class ModBus_Panels
 
         ' Clearing CurrentPanel lets D5700_Panel build a fresh panel.
         FormMain.Controls.Remove(CurrentPanel)
+        If CurrentPanel IsNot Nothing Then CurrentPanel.Dispose()
 
         CurrentPanel = Nothing
         FormMain.Refresh()
