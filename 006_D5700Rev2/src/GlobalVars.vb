@@ -45,7 +45,15 @@ Module GlobalVars
     Public Const Sql_InsertRecord_T0000 As String = "UPDATE [T0000_H5700] SET [User] = @0 , [Serial_number] = @1 Where [DeviceId] = @2"
     Public Const Sql_InsertID As String = "INSERT INTO [T0000_H5700] ( [DeviceId])   VALUES (@0)"
     Friend ModBus As New ModbusMaster
-    Friend SQLConnetionString As String = "Server=sqlserver.example\SQLRD;Database=DB_5700;user=sa;Password=<password>"
+    Friend SQLConnetionString As String = BuildSqlConnectionString()
+    Private Function BuildSqlConnectionString() As String
+        Dim builder As New System.Data.SqlClient.SqlConnectionStringBuilder()
+        builder.DataSource = "sqlserver.example\SQLRD"
+        builder.InitialCatalog = "DB_5700"
+        builder.UserID = If(Environment.GetEnvironmentVariable("DB_5700_USER"), String.Empty)
+        builder.Password = If(Environment.GetEnvironmentVariable("DB_5700_PASSWORD"), String.Empty)
+        Return builder.ConnectionString
+    End Function
     Friend stps As New List(Of String)
     Friend ProgramCounter As Short = -1
 
