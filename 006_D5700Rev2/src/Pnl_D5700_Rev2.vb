@@ -86,6 +86,7 @@ Public Class Pnl_D5700_Rev2
 
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Master", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
 
         ' SelectedValue and SelectedItem are Nothing when a combo has no selection, and ToString
@@ -97,16 +98,20 @@ Public Class Pnl_D5700_Rev2
         TextLinePrint(gr, font, "Baud rate ", CB_BaudRate.SelectedValue.ToString, top)
         TextLinePrint(gr, font, "", "", top)
 
+        font.Dispose()
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Scan", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Scan mode ", CB_ScanMode.SelectedItem.ToString, top)
 
         TextLinePrint(gr, font, "Scan Command ", CB_Scan_Command.SelectedItem.ToString, top)
         TextLinePrint(gr, font, "", "", top)
 
+        font.Dispose()
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Communication", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Retry on busy ", TXT_RtrOnBusy.Text.Trim(), top)
         TextLinePrint(gr, font, "Retry on error ", TXT_RtrOnError.Text.Trim(), top)
@@ -114,14 +119,18 @@ Public Class Pnl_D5700_Rev2
 
         TextLinePrint(gr, font, "", "", top)
 
+        font.Dispose()
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Message", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Message ", TXT_MSG.Text.Trim(), top)
         TextLinePrint(gr, font, "", "", top)
 
+        font.Dispose()
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Device", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Tag ", TXT_TAG.Text.Trim(), top)
         TextLinePrint(gr, font, "Descriptor ", TXT_DSC.Text.Trim(), top)
@@ -133,6 +142,7 @@ Public Class Pnl_D5700_Rev2
         TextLinePrint(gr, font, "Default Preambles to Device", TXT_preS2M.Text.Trim(), top)
         TextLinePrint(gr, font, "Assembly number ", TXT_ASY_NUMBER.Text.Trim(), top)
         TextLinePrint(gr, font, "Long Tag ", TXT_LONGTAG.Text.Trim(), top)
+        font.Dispose()
 
 
     End Sub
@@ -188,7 +198,7 @@ Public Class Pnl_D5700_Rev2
             e.Graphics.DrawLine(pn, 10, 257, 190, 257)
             e.Graphics.DrawLine(pn, 10, 265, 190, 265)
             e.Graphics.DrawLine(pn, 10, 275, 190, 275)
-            e.Graphics.DrawLine(pn, 100, 265, 100, 265)
+            e.Graphics.DrawLine(pn, 100, 257, 100, 265)
 
             e.Graphics.DrawString("Notes:", PrintFonts(3), Brushes.Black, 13, 246)
             e.Graphics.DrawString("Configured by:", PrintFonts(3), Brushes.Black, 13, 259)
@@ -268,8 +278,11 @@ Public Class Pnl_D5700_Rev2
     ''' </summary>
     Public Function ReadFromSerial() As Boolean
         Me.Enabled = False
-        VarsToScreen()
-        Me.Enabled = True
+        Try
+            VarsToScreen()
+        Finally
+            Me.Enabled = True
+        End Try
 
         ReadFromSerial = True
     End Function
@@ -278,9 +291,12 @@ Public Class Pnl_D5700_Rev2
         ' Input is blocked while ModuleInfo and CalibInfo are written. The result is always True;
         ' failures surface only as exceptions.
         Me.Enabled = False
-        HMux5700.ModuleInfo.Write()
-        HMux5700.CalibInfo.Write()
-        Me.Enabled = True
+        Try
+            HMux5700.ModuleInfo.Write()
+            HMux5700.CalibInfo.Write()
+        Finally
+            Me.Enabled = True
+        End Try
 
         WriteToSerial = True
     End Function
@@ -523,11 +539,14 @@ Public Class Pnl_D5700_Rev2
         Dim myStream As Integer = -1
         Dim sr As StreamReader
         sr = New StreamReader(path)
-        While Not sr.EndOfStream
-            line = Replace(sr.ReadLine, vbTab, " ")
-            extractAteParameters(line)
-        End While
-        sr.Close()
+        Try
+            While Not sr.EndOfStream
+                line = Replace(sr.ReadLine, vbTab, " ")
+                extractAteParameters(line)
+            End While
+        Finally
+            sr.Close()
+        End Try
     End Sub
     Private Sub extractAteParameters(s As String)
         ' Each line is "KEY;VALUE". Lines with no semicolon are skipped, and anything after a
