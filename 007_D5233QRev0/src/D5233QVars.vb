@@ -230,7 +230,7 @@ Public Class D5233QVars
     Public Function Write() As Boolean
       If Not instCode.Write(addrSlave) Then Return False
       If Not optCode.Write(addrSlave) Then Return False
-      If Not optCode.Write(addrSlave) Then Return False
+      If Not hwCode.Write(addrSlave) Then Return False
       Return True
     End Function
 
