@@ -497,25 +497,25 @@ Public Class OutputCtrl
             If BinCalibrationData.Chars(0) = "1" Then
                 CBox1.Checked = True : CBox1.Enabled = True
             Else
-                CBox1.Enabled = False
+                CBox1.Checked = False : CBox1.Enabled = False
             End If
 
             If BinCalibrationData.Chars(1) = "1" Then
                 CBox2.Checked = True : CBox2.Enabled = True
             Else
-                CBox2.Enabled = False
+                CBox2.Checked = False : CBox2.Enabled = False
             End If
 
             If BinCalibrationData.Chars(2) = "1" Then
                 CBox3.Checked = True : CBox3.Enabled = True
             Else
-                CBox3.Enabled = False
+                CBox3.Checked = False : CBox3.Enabled = False
             End If
 
             If BinCalibrationData.Chars(3) = "1" Then
                 CBox4.Checked = True : CBox4.Enabled = True
             Else
-                CBox4.Enabled = False
+                CBox4.Checked = False : CBox4.Enabled = False
             End If
 
         Else
