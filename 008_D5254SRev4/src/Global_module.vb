@@ -155,12 +155,12 @@ Public Module Global_module
                 Extract_Ranges(UL, LL, DV, Reference, StruList.Item(struct))
                 out_val = CInt(TextBox.Text.Trim)
                 Limits_check(out_val, UL, LL, DV, MsgSwitch)
-                TextBox.Text = CInt(CShort(TextBox.Text.Trim))
+                TextBox.Text = CInt(out_val)
             Case Structures.Delay
                 Extract_Ranges(UL, LL, DV, Reference, StruList.Item(struct))
                 out_val = CDbl(TextBox.Text.Trim)
                 Limits_check(out_val, UL, LL, DV, MsgSwitch)
-                TextBox.Text = CDbl(TextBox.Text.Trim)
+                TextBox.Text = CDbl(out_val)
         End Select
 
         Return True
