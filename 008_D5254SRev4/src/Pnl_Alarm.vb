@@ -83,10 +83,10 @@ Public Class Pnl_Alarm
     Event OnAnyChange(sender As Object, e As System.EventArgs)
 
     ''' <summary>
-    ''' Text boxes report on LostFocus and combos on SelectionChangeCommitted, so programmatic
-    ''' property sets never raise OnAnyChange.
+    ''' Text boxes report on Validated, check boxes on Click and combos on SelectionChangeCommitted,
+    ''' so programmatic property sets never raise OnAnyChange.
     ''' </summary>
-    Public Sub Pnl_OnAnyChange(sender As Object, e As System.EventArgs) Handles CB_ALR_ACK.SelectionChangeCommitted, TXT_DelayON.LostFocus, TXT_DelayOFF.LostFocus, CBOX_OutOfRange.MouseClick, CB_InCaseOfFault.SelectionChangeCommitted, CB_Condition.SelectionChangeCommitted, CB_Type.SelectionChangeCommitted, TXT_LowThreshold.LostFocus, TXT_LowHysteresis.LostFocus, TXT_HighThreshold.LostFocus, TXT_HighHysteresis.LostFocus
+    Public Sub Pnl_OnAnyChange(sender As Object, e As System.EventArgs) Handles CB_ALR_ACK.SelectionChangeCommitted, TXT_DelayON.Validated, TXT_DelayOFF.Validated, CBOX_OutOfRange.Click, CBox_AlrLock.Click, CB_InCaseOfFault.SelectionChangeCommitted, CB_Condition.SelectionChangeCommitted, CB_Type.SelectionChangeCommitted, TXT_LowThreshold.Validated, TXT_LowHysteresis.Validated, TXT_HighThreshold.Validated, TXT_HighHysteresis.Validated
         RaiseEvent OnAnyChange(sender, e)
     End Sub
 
@@ -442,7 +442,7 @@ Public Class Pnl_Alarm
                 Objects_enabled(False, False, True, True, True, True, True, True)
             Case Pnl_Alarm.AlarmType.Window
 
-                Objects_enabled(True, True, True, True, True, True, True, True)
+                Objects_enabled(True, True, True, True, True, True, False, True)
                 _AlarmLock = Pnl_Alarm.AlarmLock.Inactive
             Case Pnl_Alarm.AlarmType.FaultRepeater
                 ' A fault repeater uses only the delays and the contact, fault and acknowledgement
@@ -475,7 +475,7 @@ Public Class Pnl_Alarm
         LB_Condition.Enabled = CB_Enabled
         CBOX_OutOfRange.Enabled = CB_Enabled
         LB_Faults.Enabled = CB_Enabled
-        CB_InCaseOfFault.Enabled = CB_Enabled
+        CB_InCaseOfFault.Enabled = CB_Enabled And Alr_Flt_Mask = Pnl_Alarm.AlarmMask.Active
         LB_InCaseOfFault.Enabled = CB_Enabled
         CB_ALR_ACK.Enabled = CB_Enabled
         LB_ALR_ACK.Enabled = CB_Enabled
