@@ -194,8 +194,8 @@ Public Class Pnl_Calibration
                 CurrentValue = CurrentValue + CalibInputValue
             Next
             ' Each read of _In_Value samples CalibInputValue 20 times and returns the average, so
-            ' the range checks, the displayed value and the value written each take a fresh
-            ' reading. The division yields a Double that is rounded when stored in the Long, e.g.
+            ' callers read it once and then use In_MeasuredValue for the check, the display and
+            ' the write. The division yields a Double that is rounded when stored in the Long, e.g.
             ' a sum of 80015 gives 4000.75, stored as 4001.
             In_MeasuredValue = CurrentValue / 20
             Return In_MeasuredValue
@@ -291,12 +291,12 @@ Public Class Pnl_Calibration
                 ' The window is ±300 counts around the forced value, which is ±30 µA at the 100 nA
                 ' scale shown on the labels.
                 If _In_Value < CLng(TXT_IN_I_1st_FRC.Text.Trim()) - 300 Or _
-                    _In_Value() > CLng(TXT_IN_I_1st_FRC.Text.Trim()) + 300 Then
+                    In_MeasuredValue > CLng(TXT_IN_I_1st_FRC.Text.Trim()) + 300 Then
                     MsgBox("Verificare il valore impostato sul calibratore" & ControlChars.NewLine & "Premere Ok per proseguire", MsgBoxStyle.OkOnly, "Input calibration - 4mA-")
-                    CurrentCalibration(Calibration_step.Current_4mA)
+                    Return CurrentCalibration(Calibration_step.Current_4mA)
                 End If
-                TXT_IN_I_1st_MEAS.Text = _In_Value
-                D5254S.CalibInfo.IN_I_FIRST_MEAS.value = _In_Value
+                TXT_IN_I_1st_MEAS.Text = In_MeasuredValue
+                D5254S.CalibInfo.IN_I_FIRST_MEAS.value = In_MeasuredValue
                 D5254S.CalibInfo.IN_I_FIRST_MEAS.WriteToSerial()
             Case Calibration_step.Current_20mA
                 Go = MsgBox("Forzare in ingresso tramite un calibratore una corrente di " & CLng(TXT_IN_I_2nd_FRC.Text.Trim() / 10000) & " mA" & ControlChars.NewLine & "Premere Ok per proseguire", MsgBoxStyle.OkCancel, "Input calibration - 20mA-")
@@ -306,12 +306,12 @@ Public Class Pnl_Calibration
                 End If
                 ' The high point gets a wider window of ±1500 counts, ±150 µA at 100 nA per count.
                 If _In_Value < CLng(TXT_IN_I_2nd_FRC.Text.Trim()) - 1500 Or _
-                            _In_Value() > CLng(TXT_IN_I_2nd_FRC.Text.Trim()) + 1500 Then
+                            In_MeasuredValue > CLng(TXT_IN_I_2nd_FRC.Text.Trim()) + 1500 Then
                     MsgBox("Verificare il valore impostato sul calibratore" & ControlChars.NewLine & "Premere Ok per proseguire", MsgBoxStyle.OkOnly, "Input calibration - 20mA-")
-                    CurrentCalibration(Calibration_step.Current_20mA)
+                    Return CurrentCalibration(Calibration_step.Current_20mA)
                 End If
-                TXT_IN_I_2nd_MEAS.Text = _In_Value
-                D5254S.CalibInfo.IN_I_SECOND_MEAS.value = _In_Value
+                TXT_IN_I_2nd_MEAS.Text = In_MeasuredValue
+                D5254S.CalibInfo.IN_I_SECOND_MEAS.value = In_MeasuredValue
                 D5254S.CalibInfo.IN_I_SECOND_MEAS.WriteToSerial()
         End Select
         Return 1
@@ -335,18 +335,18 @@ Public Class Pnl_Calibration
         End If
         Select Case Stp
             Case Calibration_step.Initialization, Calibration_step.Voltage_0V
-                Go = MsgBox("Forzare in ingresso tramite un calibratore una tensione di " & CLng(TXT_IN_VH_1st_FRC.Text.Trim() / 1000) & " V" & ControlChars.NewLine & "Premere Ok per proseguire", MsgBoxStyle.OkCancel, "Input calibration - 0V-")
+                Go = MsgBox("Forzare in ingresso tramite un calibratore una tensione di " & CLng(TXT_IN_VH_1st_FRC.Text.Trim() / 10000) & " V" & ControlChars.NewLine & "Premere Ok per proseguire", MsgBoxStyle.OkCancel, "Input calibration - 0V-")
                 If Go = MsgBoxResult.Cancel Then
                     Return 0
                 End If
                 ' For voltage the low window is ±30 counts, ±3 mV at 100 µV per count.
                 If _In_Value < CLng(TXT_IN_VH_1st_FRC.Text.Trim) - 30 Or _
-                   _In_Value() > CLng(TXT_IN_VH_1st_FRC.Text.Trim()) + 30 Then
+                   In_MeasuredValue > CLng(TXT_IN_VH_1st_FRC.Text.Trim()) + 30 Then
                     MsgBox("Verificare il valore impostato sul calibratore" & ControlChars.NewLine & "Premere Ok per proseguire", MsgBoxStyle.OkOnly, "Input calibration - 0V-")
-                    VoltageCalibration(Calibration_step.Voltage_0V)
+                    Return VoltageCalibration(Calibration_step.Voltage_0V)
                 End If
-                TXT_IN_VH_1st_MEAS.Text = _In_Value
-                D5254S.CalibInfo.IN_VH_FIRST_MEAS.value = _In_Value
+                TXT_IN_VH_1st_MEAS.Text = In_MeasuredValue
+                D5254S.CalibInfo.IN_VH_FIRST_MEAS.value = In_MeasuredValue
                 D5254S.CalibInfo.IN_VH_FIRST_MEAS.WriteToSerial()
             Case Calibration_step.Voltage_12V
                 Go = MsgBox("Forzare in ingresso tramite un calibratore una tensione di " & CLng(TXT_IN_VH_2nd_FRC.Text.Trim() / 10000) & " V" & ControlChars.NewLine & "Premere Ok per proseguire", MsgBoxStyle.OkCancel, "Input calibration - 10V-")
@@ -355,12 +355,12 @@ Public Class Pnl_Calibration
                 End If
                 ' The high window is ±1000 counts, ±100 mV at 100 µV per count.
                 If _In_Value < CLng(TXT_IN_VH_2nd_FRC.Text.Trim) - 1000 Or _
-                                        _In_Value() > CLng(TXT_IN_VH_2nd_FRC.Text.Trim()) + 1000 Then
+                                        In_MeasuredValue > CLng(TXT_IN_VH_2nd_FRC.Text.Trim()) + 1000 Then
                     MsgBox("Verificare il valore impostato sul calibratore" & ControlChars.NewLine & "Premere Ok per proseguire", MsgBoxStyle.OkOnly, "Input calibration - 10V-")
-                    VoltageCalibration(Calibration_step.Voltage_12V)
+                    Return VoltageCalibration(Calibration_step.Voltage_12V)
                 End If
-                TXT_IN_VH_2nd_MEAS.Text = _In_Value
-                D5254S.CalibInfo.IN_VH_SECOND_MEAS.value = _In_Value
+                TXT_IN_VH_2nd_MEAS.Text = In_MeasuredValue
+                D5254S.CalibInfo.IN_VH_SECOND_MEAS.value = In_MeasuredValue
                 D5254S.CalibInfo.IN_VH_SECOND_MEAS.WriteToSerial()
         End Select
         Return 1
@@ -423,6 +423,7 @@ Public Class Pnl_Calibration
         ' output to normal operation.
         D5254S.DebugInfo.OUT_FORCE_SWITCH.value = 0
         D5254S.DebugInfo.OUT_FORCE_SWITCH.WriteToSerial()
+        If Not Parent_pnl.ModuleEepromStore Then ASCII.MsgError("Communication Error")
     End Sub
 
     Private Sub WriteOutputCalibration()
