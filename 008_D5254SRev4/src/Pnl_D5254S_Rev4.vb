@@ -98,6 +98,7 @@ Public Class Pnl_D5254S_Rev4
 
         font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Input", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
         Select Case Pnl_Input._InputRange
             Case 0
@@ -153,6 +154,7 @@ Public Class Pnl_D5254S_Rev4
 
         ' ALARM B CONFIGURATION
         PrintAlarmConfig(gr, font, top, Pnl_AlarmB, "Alarm B")
+        font.Dispose()
 
     End Sub
 
@@ -163,6 +165,7 @@ Public Class Pnl_D5254S_Rev4
         ' OUTPUT CONFIGURATION '
         font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Output", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
 
 
@@ -196,6 +199,7 @@ Public Class Pnl_D5254S_Rev4
             Case Pnl_Output.OutputFault.Active
                 TextLinePrint(gr, font, "Out of range", "Active", top)
         End Select
+        font.Dispose()
 
 
     End Sub
@@ -213,6 +217,7 @@ Public Class Pnl_D5254S_Rev4
         font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "", "", top)
         TextLinePrint(gr, font, AlarmId, "", top)
+        font.Dispose()
 
 
         font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
@@ -277,6 +282,7 @@ Public Class Pnl_D5254S_Rev4
             Case Pnl_Alarm.AlarmAck.GoOff
                 TextLinePrint(gr, font, "Alarm acknowledgement", "Active off", top)
         End Select
+        font.Dispose()
 
     End Sub
 
@@ -363,7 +369,7 @@ Public Class Pnl_D5254S_Rev4
             e.Graphics.DrawLine(line, 10, 257, 190, 257)
             e.Graphics.DrawLine(line, 10, 265, 190, 265)
             e.Graphics.DrawLine(line, 10, 275, 190, 275)
-            e.Graphics.DrawLine(line, 100, 265, 100, 265)
+            e.Graphics.DrawLine(line, 100, 257, 100, 275)
 
             e.Graphics.DrawString("Notes:", PrintFonts(3), Brushes.Black, 13, 245)
             e.Graphics.DrawString("Configured by:", PrintFonts(3), Brushes.Black, _
@@ -906,23 +912,23 @@ Public Class Pnl_D5254S_Rev4
         General.EpromStore = True
 
         'Set maintenance mode'
-        If Not ASCII.SerialWriteInt16(&H1D0, CShort(2)) Then Return False
+        If Not ASCII.SerialWriteInt16(&H1D0, CShort(2)) Then General.EpromStore = False : Return False
         Threading.Thread.Sleep(200)
         If General.TestPhase Then
             'Enable write unit in EEPROM'
-            If Not ASCII.SerialWriteInt16(&H1D0, CShort(3)) Then Return False
+            If Not ASCII.SerialWriteInt16(&H1D0, CShort(3)) Then General.EpromStore = False : Return False
             Threading.Thread.Sleep(200)
         End If
         If General.TestPhase Or General.DebugMode Then
             'Enable write debug parameter in EEPROM'
-            If Not ASCII.SerialWriteInt16(&H1D0, CShort(4)) Then Return False
+            If Not ASCII.SerialWriteInt16(&H1D0, CShort(4)) Then General.EpromStore = False : Return False
             Threading.Thread.Sleep(200)
         End If
         'Store configuration '
-        If Not ASCII.SerialWriteInt16(&H1D0, CShort(8)) Then Return False
+        If Not ASCII.SerialWriteInt16(&H1D0, CShort(8)) Then General.EpromStore = False : Return False
         Threading.Thread.Sleep(200)
         'Runs eprom store'
-        If Not ASCII.SerialWriteInt16(&H1D0, CShort(1)) Then Return False
+        If Not ASCII.SerialWriteInt16(&H1D0, CShort(1)) Then General.EpromStore = False : Return False
         Threading.Thread.Sleep(1000)
 
         General.EpromStore = False
