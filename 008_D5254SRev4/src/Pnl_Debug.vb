@@ -175,10 +175,11 @@ Public Class Pnl_Debug
         End Get
         Set(ByVal value As Byte)
             Alr_A_Switch = value
-            ' Forcing on starts with INACTIVE checked and locked and ACTIVE clickable. Forcing off
-            ' disables both. Neither case sends ALR1_FORCED_STATE, which changes only when one of
-            ' the pair is clicked.
+            ' Forcing on starts with INACTIVE checked and locked and ACTIVE clickable, and sends
+            ' INACTIVE as ALR1_FORCED_STATE so the device matches the panel. Forcing off disables
+            ' both and does not send ALR1_FORCED_STATE.
             Alr_Enabled(CB_ALR_A_ACTIVE, CB_ALR_A_INACTIVE, CBool(value))
+            If CBool(value) Then _Alr_A_FRC_Status = Alr_Status.Inactive
             D5254S.DebugInfo.ALR1_FORCE_SWITCH.value = Alr_A_Switch
             D5254S.DebugInfo.ALR1_FORCE_SWITCH.WriteToSerial()
 
@@ -192,6 +193,7 @@ Public Class Pnl_Debug
         Set(ByVal value As Byte)
             Alr_B_Switch = value
             Alr_Enabled(CB_ALR_B_ACTIVE, CB_ALR_B_INACTIVE, CBool(value))
+            If CBool(value) Then _Alr_B_FRC_Status = Alr_Status.Inactive
             D5254S.DebugInfo.ALR2_FORCE_SWITCH.value = Alr_B_Switch
             D5254S.DebugInfo.ALR2_FORCE_SWITCH.WriteToSerial()
 
@@ -494,7 +496,14 @@ Public Class Pnl_Debug
     Private Sub TXT_OUT_FRC_VALUE_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXT_OUT_FRC_VALUE.LostFocus
         ' The text is normalized through a 16-bit integer, so "007" becomes "7" and "3.5" becomes
         ' "4" (rounded to even). Only values from -32768 to 32767 convert.
-        If (TXT_OUT_FRC_VALUE.Text <> "") Then TXT_OUT_FRC_VALUE.Text = CInt(CShort(TXT_OUT_FRC_VALUE.Text))
+        ' Text that does not convert is left as typed.
+        If (TXT_OUT_FRC_VALUE.Text <> "") Then
+            Try
+                TXT_OUT_FRC_VALUE.Text = CInt(CShort(TXT_OUT_FRC_VALUE.Text))
+            Catch ex As InvalidCastException
+            Catch ex As OverflowException
+            End Try
+        End If
     End Sub
 
     Private Sub BT_IN_FRC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_IN_FRC.Click
