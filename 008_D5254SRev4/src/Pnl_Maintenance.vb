@@ -30,8 +30,9 @@ Public Class Pnl_Maintenance
     End Sub
     Private Sub BTN_MNT_INACTIVE_Click(sender As Object, e As EventArgs) Handles BTN_MNT_INACTIVE.Click
         Dim _DBox As New DBox_Maintenance
-        _DBox.ShowDialog()
-        Select Case _DBox.DialogResult
+        Dim _Result As DialogResult = _DBox.ShowDialog()
+        _DBox.Dispose()
+        Select Case _Result
             Case Windows.Forms.DialogResult.OK
                 MAINTENACE_MODE(0)
                 Me.Visible = False
