@@ -230,7 +230,7 @@ Public Class Pnl_Output
                     If _OutputDownScale = 0 And _
                     _OutputUpScale = 20000 And _
                     _OutputOverRange = 20800 And _
-                    _OutputUnderRange = 3600 And _
+                    _OutputUnderRange = 0 And _
                     _OutputFaultValue = 3200 And _
                     TXT_OutputLow.ReadOnly = True Then
 
@@ -254,7 +254,7 @@ Public Class Pnl_Output
                     If _OutputDownScale = 0 And _
                    _OutputUpScale = 20000 And _
                    _OutputOverRange = 20800 And _
-                   _OutputUnderRange = 3600 And _
+                   _OutputUnderRange = 0 And _
                    _OutputFaultValue = 3200 And _
                    TXT_OutputLow.ReadOnly = True Then
 
