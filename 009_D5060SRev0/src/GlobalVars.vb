@@ -113,12 +113,12 @@ Module GlobalVars
 
     Friend Sub TXT_Positive_Negative_Numbers(ByVal e As system.Windows.forms.KeyPressEventArgs)
         ' Same as TXT_Positive_Numbers, except that minus (45) is also accepted.
-        If Not IsNumeric(e.KeyChar) AndAlso Convert.ToByte(e.KeyChar) <> 8 AndAlso Convert.ToByte(e.KeyChar) <> 45 Then
+        If Not IsNumeric(e.KeyChar) AndAlso AscW(e.KeyChar) <> 8 AndAlso AscW(e.KeyChar) <> 45 Then
             If Not (Asc(e.KeyChar) = 44 Or Asc(e.KeyChar) = 46) Then
                 e.Handled = True
             End If
         Else
-            If Convert.ToByte(e.KeyChar) <> 8 AndAlso Convert.ToByte(e.KeyChar) <> 45 AndAlso Not IsNumeric(e.KeyChar) Then
+            If AscW(e.KeyChar) <> 8 AndAlso AscW(e.KeyChar) <> 45 AndAlso Not IsNumeric(e.KeyChar) Then
                 e.Handled = True
             End If
         End If
@@ -127,7 +127,7 @@ Module GlobalVars
     Friend Sub TXT_Positive_Numbers(ByVal e As system.Windows.forms.KeyPressEventArgs)
         ' Digits, backspace (8), comma (44) and period (46) are accepted, and every other key is
         ' discarded.
-        If Not IsNumeric(e.KeyChar) AndAlso Convert.ToByte(e.KeyChar) <> 8 Then
+        If Not IsNumeric(e.KeyChar) AndAlso AscW(e.KeyChar) <> 8 Then
             If Not (Asc(e.KeyChar) = 44 Or Asc(e.KeyChar) = 46) Then
                 e.Handled = True
             End If
@@ -201,7 +201,11 @@ Module GlobalVars
             ' Out-of-range entries are clamped rather than rejected, so True is still returned
             ' after a clamp.
             Limits_check(value, Lower_limit, Upper_limit, MsgSwitch)
-            TextBox.Text = ToStringFormat(value)
+            If Not Vtype = VarTypeEnum.Delay Then
+                TextBox.Text = ToStringFormat(value)
+            Else
+                TextBox.Text = CStr(value)
+            End If
             Return True
         End If
 
