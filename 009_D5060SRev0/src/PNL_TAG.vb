@@ -20,6 +20,7 @@ Public Class PNL_TAG
     ''' </summary>
     Public Sub Pnl_OnAnyChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXT_Tag.LostFocus
 
+        _Text = TXT_Tag.Text.Trim()
         RaiseEvent OnAnyChange(sender, e)
 
     End Sub
