@@ -72,9 +72,12 @@ Partial Public Class Pnl_D5060S_Rev0
         Dim AlarmConfig As Object = Nothing
         Dim ToStringStatus As Object = Nothing
 
-        font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
+        Dim boldFont As New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
+        Dim regularFont As New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
+
+        font = boldFont
         TextLinePrint(gr, font, "Input", "", top)
-        font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
+        font = regularFont
 
         ' A range code outside 0 to 3 prints no row, and every later row moves up 4 mm.
         Select Case PnL_Input1._InFreqRange
@@ -98,14 +101,14 @@ Partial Public Class Pnl_D5060S_Rev0
         TextLinePrint(gr, font, "-Input Downscale [Div]", PnL_Output1._InputDownScale, top)
         TextLinePrint(gr, font, "-Input Upscale [Div]", PnL_Output1._InputUpScale, top)
 
-        font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
+        font = boldFont
         TextLinePrint(gr, font, "Tag", "", top)
-        font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
+        font = regularFont
         TextLinePrint(gr, font, "Channel tag", PnL_TAG._Text, top)
 
-        font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
+        font = boldFont
         TextLinePrint(gr, font, "Output", "", top)
-        font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
+        font = regularFont
         ' CurrentOutputUnit stays empty when the type is outside 0 to 5, so the scale labels print
         ' with no unit.
         Select Case PnL_Output1._OutType
@@ -153,16 +156,16 @@ Partial Public Class Pnl_D5060S_Rev0
         TextLinePrint(gr, font, "-Output Overrange " + CurrentOutputUnit, PnL_Output1._OutputOverRange, top)
         TextLinePrint(gr, font, "-Output Fault Value " + CurrentOutputUnit, PnL_Output1._OutputFaultValue, top)
 
-        TextLinePrint(gr, font, "-Output Damping Factor [s]" + CurrentOutputUnit, PnL_Output1._DFactor, top)
-        font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
+        TextLinePrint(gr, font, "-Output Damping Factor [s]", PnL_Output1._DFactor, top)
+        font = boldFont
         TextLinePrint(gr, font, "Tag", "", top)
-        font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
+        font = regularFont
         TextLinePrint(gr, font, "-Tag configuration", PnL_TAG._Text, top)
 
 
-        font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
+        font = boldFont
         TextLinePrint(gr, font, "Alarm", "", top)
-        font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
+        font = regularFont
 
         ' AlarmConfig is an Object, so Type, LowSet and the other members are bound late. A
         ' misspelled member compiles and only fails when the page is printed.
@@ -182,9 +185,12 @@ Partial Public Class Pnl_D5060S_Rev0
 
         TextLinePrint(gr, font, "", "", top)
 
-        font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
+        font = boldFont
         TextLinePrint(gr, font, "N.B.:", "[1 Div = 1/50000 FS]", top)
-        font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
+        font = regularFont
+
+        boldFont.Dispose()
+        regularFont.Dispose()
     End Sub
 
     ''' <summary>
@@ -226,7 +232,9 @@ Partial Public Class Pnl_D5060S_Rev0
 
         sformat.Alignment = StringAlignment.Center
 
-        e.Graphics.DrawImage(My.Resources.FENDALIO_RGB_01, 15, 15, 68, 16)
+        Using logo As Bitmap = My.Resources.FENDALIO_RGB_01
+            e.Graphics.DrawImage(logo, 15, 15, 68, 16)
+        End Using
 
         e.Graphics.DrawRectangle(pen, 10, 10, 180, 265)
         e.Graphics.DrawLine(pen, 10, 35, 190, 35)
@@ -245,7 +253,7 @@ Partial Public Class Pnl_D5060S_Rev0
             e.Graphics.DrawLine(pen, 10, 265, 190, 265)
             e.Graphics.DrawLine(pen, 10, 275, 190, 275)
 
-            e.Graphics.DrawLine(pen, 100, 265, 100, 265)
+            e.Graphics.DrawLine(pen, 100, 257, 100, 275)
 
             e.Graphics.DrawString("Notes:", PrintFonts(3), Brushes.Black, 13, 245)
 
