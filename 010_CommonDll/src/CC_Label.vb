@@ -51,10 +51,12 @@ Public Class CC_Label
         End Get
         Set(ByVal value As Boolean)
             LB_Color.Visible = value
+            __ColorVisible = value
             ControlResize()
             ControlPaint()
         End Set
     End Property
+    Private __ColorVisible As Boolean = True
 
     '' ----------------------------------------------------------------------------------
     ''   Public Property Text Color Array
@@ -186,19 +188,19 @@ Public Class CC_Label
         Me.LB_Color.Left = 0
         Me.LB_Color.Top = 0
         ' Heights follow the client height while widths stay fixed, so the right edge is 10 + 150
-        ' + 88 = 248.
+        ' + 88 = 248 while the color box is shown.
         Me.LB_Color.Width = 10  ' Fixed of 10
         Me.LB_Color.Height = Me.ClientSize.Height
 
         '' Label Left
-        Me.LB_Label.Left = Me.LB_Color.Width
+        Me.LB_Label.Left = If(__ColorVisible, Me.LB_Color.Width, 0)
         Me.LB_Label.Top = 0
         Me.LB_Label.Width = 150  ' Fixed of 150
         Me.LB_Label.Height = Me.ClientSize.Height
 
         ''    ----------------------------------------------------------------------------
         '' Label Text
-        Me.LB_Text.Left = Me.LB_Label.Width + LB_Color.Width
+        Me.LB_Text.Left = Me.LB_Label.Left + Me.LB_Label.Width
         Me.LB_Text.Top = 0
         Me.LB_Text.Width = 88 ' Fixed of 88
         Me.LB_Text.Height = Me.ClientSize.Height
