@@ -50,10 +50,12 @@ Public Class CC_TextBox
         End Get
         Set(ByVal value As Boolean)
             LB_Color.Visible = value
+            __ColorVisible = value
             ControlResize()
             ControlPaint()
         End Set
     End Property
+    Private __ColorVisible As Boolean = True
 
     ' ----------------------------------------------------------------------------------
     '   Public Property Text
@@ -159,7 +161,7 @@ Public Class CC_TextBox
         Me.LB_Color.Height = Me.ClientSize.Height
 
         '' Label Left
-        If Me.LB_Color.Visible Then
+        If __ColorVisible Then
             Me.LB_Label.Left = Me.LB_Color.Right
         Else
             Me.LB_Label.Left = 0
