@@ -3,7 +3,7 @@ Friend Class Chrono
 	' chronoStart e chronoStop
 	
 
-	Private Declare Function timeGetTime Lib "winmm.dll" () As ULong
+	Private Declare Function timeGetTime Lib "winmm.dll" () As UInteger
 
 	Private StartTime As ULong
 
@@ -17,8 +17,8 @@ Friend Class Chrono
 			chronoStop = StopTime - StartTime
 		Else
 			' A stop value below the start is treated as wraparound and counted across
-			' ULong.MaxValue.
-			chronoStop = (ULong.MaxValue - StartTime) + StopTime
+			' the 32-bit counter range (UInteger.MaxValue).
+			chronoStop = (CULng(UInteger.MaxValue) - StartTime) + StopTime + 1UL
 		End If
 	End Function
 
