@@ -24,9 +24,9 @@ Public Class FormComSetup
             Exit Sub
         End If
         ' --- selects possible current COM port ---------------------------------------------------
-        comindex = ComboComs.FindString(MainComName)
+        comindex = ComboComs.FindStringExact(MainComName)
 
-        ' FindString matches by prefix. If the saved name is not listed, the first port is
+        ' FindStringExact matches the whole name. If the saved name is not listed, the first port is
         ' selected instead.
         If comindex = -1 Then comindex = 0
 
