@@ -30,7 +30,7 @@ Public Class FormOpenSave
 
     Private __OperatingMode As OperatingModes = OperatingModes.ModeOpen
     Private __FileName As String = ""
-    Private __Extension As String = "*res"
+    Private __Extension As String = "res"
 
     Public Property _OperatingMode() As OperatingModes
         Get
@@ -109,9 +109,13 @@ Public Class FormOpenSave
         My.Computer.FileSystem.CreateDirectory(LB_Dir.Text & "\" & "New Directory")
         ' Clearing the children and resetting Tag to 1 re-reads the node from disk, so the new
         ' folder shows up.
-        TreeFiles.SelectedNode.Nodes.Clear()
-        TreeFiles.SelectedNode.Tag = 1
-        NodeFill(TreeFiles.SelectedNode)
+        Dim dirnode As TreeNode = TreeFiles.SelectedNode
+        If dirnode.Tag = 3 Then
+            dirnode = dirnode.Parent
+        End If
+        dirnode.Nodes.Clear()
+        dirnode.Tag = 1
+        NodeFill(dirnode)
     End Sub
 
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -292,8 +296,12 @@ Public Class FormOpenSave
 
     Private Sub AfterEdit(ByVal Sender As Object, ByVal e As NodeLabelEditEventArgs) Handles TreeFiles.AfterLabelEdit
         Try
-            ' Any failed rename cancels the edit, so the label keeps the folder's name on disk.
-            My.Computer.FileSystem.RenameDirectory(e.Node.Parent.FullPath + "\" + e.Node.Text, e.Label)
+            ' Any failed rename cancels the edit, so the label keeps the item's name on disk.
+            If e.Node.Tag = 3 Then
+                My.Computer.FileSystem.RenameFile(e.Node.Parent.FullPath + "\" + e.Node.Text, e.Label)
+            Else
+                My.Computer.FileSystem.RenameDirectory(e.Node.Parent.FullPath + "\" + e.Node.Text, e.Label)
+            End If
         Catch ex As Exception
             e.CancelEdit = True
         End Try
