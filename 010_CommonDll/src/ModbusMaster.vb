@@ -36,10 +36,10 @@ Public Class ModbusMaster
 			' taken as a reply.
 			SerPort.DiscardInBuffer()
 		Catch ex As Exception
-			' The exception is swallowed and MasterInit returns normally whether or not the port
-			' opened.
+			' The port is released and the exception is passed on to the caller.
 			If SerPort.IsOpen Then SerPort.Close()
 			SerPort.Dispose()
+			Throw
 		End Try
 	End Sub
 
@@ -428,9 +428,9 @@ Public Class ModbusMaster
 			bArrRx.ItemByte(1) = cmd And _
 			bArrRx.ItemByte(2) = Math.Ceiling(nParams / 8) Then
 
-			' A ReDim upper bound of ceil(nParams/8) yields ceil(nParams/8)+1 elements. Only the
-			' first ceil(nParams/8) are filled from the reply.
-			ReDim rxParams(Math.Ceiling(nParams / 8))
+			' A ReDim upper bound of ceil(nParams/8)-1 yields ceil(nParams/8) elements, all
+			' filled from the reply.
+			ReDim rxParams(Math.Ceiling(nParams / 8) - 1)
 			For i As Integer = 3 To 3 + Math.Ceiling(nParams / 8) - 1
 				rxParams(i - 3) = bArrRx.ItemByte(i)
 			Next
@@ -471,7 +471,7 @@ Public Class ModbusMaster
 		' Verifica parametri d'ingresso
 		'
 		If subF <> diagSubFuncs.LoopBack Then
-			bArrRx = Nothing
+			rxParams = Nothing
 			Return False
 		End If
 
@@ -555,11 +555,13 @@ Public Class ModbusMaster
 			rxParam = ArrAppend(MultValue, rxParam)
 		Next
 
-		If Not ReadMult(addrSlave, addrParam + nBlocks * 120, cmd, MultValue, residualParams, respTime) Then Return False
-		' This trims the 60-slot buffer to the residual count, so values left over from earlier
-		' full blocks are not appended a second time.
-		ReDim Preserve MultValue(residualParams - 1)
-		rxParam = ArrAppend(MultValue, rxParam)
+		If residualParams > 0 Then
+			If Not ReadMult(addrSlave, addrParam + nBlocks * 120, cmd, MultValue, residualParams, respTime) Then Return False
+			' This trims the 60-slot buffer to the residual count, so values left over from earlier
+			' full blocks are not appended a second time.
+			ReDim Preserve MultValue(residualParams - 1)
+			rxParam = ArrAppend(MultValue, rxParam)
+		End If
 		ReDim Preserve rxParam(nparams - 1)
 
 		Return True
@@ -1005,7 +1007,7 @@ Public Class ModbusMaster
 			' on the device.
 			If Not WriteMultiple(addrSlave, addrParam + 120 * i, CopyArray(WriteValue, i * 120, 120), respTime) Then Return False
 		Next
-		If Not WriteMultiple(addrSlave, addrParam + 120 * nBlocks, CopyArray(WriteValue, nBlocks * 120, residualParams), respTime) Then Return False
+		If residualParams > 0 AndAlso Not WriteMultiple(addrSlave, addrParam + 120 * nBlocks, CopyArray(WriteValue, nBlocks * 120, residualParams), respTime) Then Return False
 
 		Return True
 
