@@ -40,6 +40,7 @@ Public Class ModbusSlave
                 SlaveAddr = SlaveAddress
                 ' Fires on the first byte; the handler then waits for the rest of the frame.
                 SerPort.ReceivedBytesThreshold = 1
+                RemoveHandler SerPort.DataReceived, AddressOf DataReceivedHandler
                 AddHandler SerPort.DataReceived, AddressOf DataReceivedHandler
             Else
                 MsgBox("Slave Address cannot be zero!", MsgBoxStyle.Critical, "Error!")
@@ -61,6 +62,7 @@ Public Class ModbusSlave
             ' The frame is taken as complete once the byte count stops changing across a check.
             RxBytes = SerPort.BytesToRead 'Wait another ReceivedBytesThreshold
             cChrono.chronoStart()
+            respTime = 0
             Do While respTime < timeout
                 respTime = cChrono.chronoStop
             Loop
@@ -167,12 +169,16 @@ Public Class ModbusSlave
                         For ncBytes As Integer = 4 To RxBytes - 3
                             txBuf.AddByte(rxBuf.ItemByte(ncBytes))
                         Next
+                    Case Else
+                        Exit Sub
                 End Select
 
             Case Cmd_enum.WriteSingleCoil
-
+                Exit Sub
             Case 7
-
+                Exit Sub
+            Case Else
+                Exit Sub
         End Select
 
         txBuf.CrcAppend()
