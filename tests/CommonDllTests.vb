@@ -35,7 +35,7 @@ Public Class CommonDllTests
     <Fact>
     Public Sub ModbusVarsTextToFixedPointAndBack()
         Dim u As New Modbus_Vars.VarUshort(0, 0, ModbusServices.Cmd_enum.ReadHoldingRegisters)
-        For Each c In {("12,3", 2, 1230US), ("1.239", 2, 123US), ("40000", 0, 32767US), ("x", 1, 0US)}
+        For Each c In {("12,3", 2, 1230US), ("1.239", 2, 123US), ("40000", 0, 40000US), ("-3", 0, 0US), ("x", 1, 0US)}
             u.FromStringFormat(c.Item1, c.Item2)
             Assert.Equal(c.Item3, u.value)
         Next

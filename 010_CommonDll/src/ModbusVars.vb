@@ -158,8 +158,8 @@ Public Class Modbus_Vars
                 conv_value = 0
             End Try
             'Check overflow
-            If conv_value > SI16_MAX Then conv_value = SI16_MAX
-            If conv_value < SI16_MIN Then conv_value = SI16_MIN
+            If conv_value > UInt16.MaxValue Then conv_value = UInt16.MaxValue
+            If conv_value < UInt16.MinValue Then conv_value = UInt16.MinValue
             value = conv_value 'Assign converted value
         End Sub
 
