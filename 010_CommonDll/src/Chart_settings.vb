@@ -27,7 +27,7 @@ Public Class Chart_settings
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
-        ' All four fields are checked as numbers first, so the CLng conversions in YAxis_check and
+        ' All four fields are checked as numbers first, so the CDbl conversions in YAxis_check and
         ' Grid_check only see text that passed strCheck. The first failing field stops the save.
         If strCheck(TXT_Y_UPPER_LIMIT) = False Then Exit Sub
         If strCheck(TXT_Y_MAJOR_GRID) = False Then Exit Sub
@@ -66,9 +66,9 @@ Public Class Chart_settings
     End Sub
 
     Private Function YAxis_check() As Boolean
-        ' Both values are rounded to whole numbers before comparing, so 10.4 and 10.2 both become
-        ' 10 and pass. Equal values also pass.
-        If CLng(TXT_Y_LOWER_LIMIT.Text) > CLng(TXT_Y_UPPER_LIMIT.Text) Then
+        ' Both values are compared with their fractional parts, so 10.4 above 10.2 is rejected.
+        ' Equal values pass.
+        If CDbl(TXT_Y_LOWER_LIMIT.Text) > CDbl(TXT_Y_UPPER_LIMIT.Text) Then
             MsgBox("Y axis upper limit must be greater than lower limit. " & vbCrLf & "Please verify inserted values and retry.", MsgBoxStyle.Critical, "Y axis settings")
             Return False
         End If
@@ -76,7 +76,7 @@ Public Class Chart_settings
     End Function
 
     Private Function Grid_check() As Boolean
-        If CLng(TXT_Y_MINOR_GRID.Text) > CLng(TXT_Y_MAJOR_GRID.Text) Then
+        If CDbl(TXT_Y_MINOR_GRID.Text) > CDbl(TXT_Y_MAJOR_GRID.Text) Then
             MsgBox("Main grid must be greater than minor grid value. " & vbCrLf & "Please verify inserted values and retry.", MsgBoxStyle.Critical, "Grid value")
             Return False
         End If
