@@ -820,7 +820,7 @@ Public Class D5072Vars
 
             If Not instCode.Read(GlobalVars.addrSlave) OrElse
              Not optCode.Read(GlobalVars.addrSlave) OrElse
-             Not optCode.Read(GlobalVars.addrSlave) Then
+             Not hwCode.Read(GlobalVars.addrSlave) Then
                 Return False
             End If
             Return True
