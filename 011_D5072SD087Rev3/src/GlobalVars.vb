@@ -215,7 +215,7 @@ Public Module GlobalVars
     ''' </summary>
     Friend Sub TXT_Positive_Negative_Numbers(ByVal e As System.Windows.Forms.KeyPressEventArgs)
 
-        If IsNumeric(e.KeyChar) = False AndAlso Convert.ToByte(e.KeyChar) <> 8 AndAlso Convert.ToByte(e.KeyChar) <> 45 Then
+        If IsNumeric(e.KeyChar) = False AndAlso AscW(e.KeyChar) <> 8 AndAlso AscW(e.KeyChar) <> 45 Then
 
             If Asc(e.KeyChar) <> 44 And Asc(e.KeyChar) <> 46 Then
                 e.Handled = True
@@ -235,7 +235,7 @@ Public Module GlobalVars
     Friend Sub TXT_Positive_Numbers(ByVal e As System.Windows.Forms.KeyPressEventArgs)
 
 
-        If IsNumeric(e.KeyChar) = False AndAlso Convert.ToByte(e.KeyChar) <> 8 Then
+        If IsNumeric(e.KeyChar) = False AndAlso AscW(e.KeyChar) <> 8 Then
 
             If Asc(e.KeyChar) <> 44 And Asc(e.KeyChar) <> 46 Then
                 e.Handled = True
