@@ -406,8 +406,10 @@ Public Class Pnl_Custom
                     idx_col = (ip + 1) Mod 10
                     ' Decimal separators are rejected before IsNumber, so a value such as 12.5
                     ' never reaches the CInt conversions below, which would round it.
-                    If Me.dgvCustomC.Rows(idx_riga).Cells(idx_col).Value.ToString.Contains(",") Or _
-                        Me.dgvCustomC.Rows(idx_riga).Cells(idx_col).Value.ToString.Contains(".") Then
+                    If Convert.ToString(Me.dgvCustomC.Rows(idx_riga).Cells(idx_col).Value).Contains(",") Or _
+                        Convert.ToString(Me.dgvCustomC.Rows(idx_riga).Cells(idx_col).Value).Contains(".") Or _
+                        Convert.ToString(Me.dgvCustomC.Rows(idx_riga_prec).Cells(idx_col_prec).Value).Contains(",") Or _
+                        Convert.ToString(Me.dgvCustomC.Rows(idx_riga_prec).Cells(idx_col_prec).Value).Contains(".") Then
                         MsgBox("There are some errors in Custom Sensor configuration" + vbCrLf + "Check the value in the highlighted cell.The Inserted value must be an integer." + vbCrLf + vbCrLf + "Please verify then retry. ", MsgBoxStyle.Critical, "Custom Sensor")
                         Me.dgvCustomC.Rows(idx_riga).Cells(idx_col).Selected = True
                         ' Shows the panel so the user sees the highlighted cell.
@@ -572,9 +574,10 @@ Public Class Pnl_Custom
         ' Builds the grid if it is still empty, so LoadValues has 100 cells to fill.
         initialization()
 
+        Try
         Do
             str = f.ReadLine
-            If Not IsNothing(str) Then
+            If Not String.IsNullOrEmpty(str) Then
                 separator = str.Split(CChar("="))
                 ' Lines with exactly one "=" are settings. Any other line is a value unless it
                 ' contains "Values", the header the export writes before the numbers.
@@ -619,7 +622,12 @@ Public Class Pnl_Custom
                 End If
             End If
         Loop Until str = String.Empty
-        f.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return
+        Finally
+            f.Close()
+        End Try
         ' Trims the buffer to the values actually read.
         ReDim Preserve tbl(0 To iv - 1)
         _Tbl_Values = tbl
@@ -650,15 +658,14 @@ Public Class Pnl_Custom
         ModuleFileName = path
 
 
-        ' FileMode.Create replaces an existing file.
-        Dim fs1 As New System.IO.StreamWriter(System.IO.File.Open(path, System.IO.FileMode.Create))
-
-
         _Tbl_Values = GetValues()
 
         _Tmin = Convert.ToInt32(Me.TXT_Tmin.Text.Trim)
         _Tmax = Convert.ToInt32(Me.TXT_Tmax.Text.Trim)
         _TStep = Convert.ToInt32(Me.CB_Step.SelectedItem.ToString.Trim)
+
+        ' FileMode.Create replaces an existing file.
+        Dim fs1 As New System.IO.StreamWriter(System.IO.File.Open(path, System.IO.FileMode.Create))
 
         Try
 
