@@ -74,6 +74,7 @@ Public Class Pnl_D5072SD_087_Rev3
 
         font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, input._InputId, "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Sensor connection", InputCfg.SensConnection, top)
         TextLinePrint(gr, font, "In\Out function", InputCfg.InOutFunction, top)
@@ -94,6 +95,7 @@ Public Class Pnl_D5072SD_087_Rev3
         TextLinePrint(gr, font, "Multiplier", InputCfg.Multiplier, top)
         TextLinePrint(gr, font, "Channel tag", InputCfg.Tag, top)
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
 
         General.CfgReport = 1
 
@@ -114,6 +116,7 @@ Public Class Pnl_D5072SD_087_Rev3
 
         font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, Output._OutputId, "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
 
         ' With duplication on, channel 2 prints only the duplication line. Its speed and fault
@@ -127,8 +130,10 @@ Public Class Pnl_D5072SD_087_Rev3
                 Case 1
                     TextLinePrint(gr, font, "Integration speed", "Fast", top)
             End Select
+            font.Dispose()
             font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
             TextLinePrint(gr, font, "Faults conditions", "", top)
+            font.Dispose()
             font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
 
             ' A mask of 0 prints one explanatory line instead of the per-bit list.
@@ -164,6 +169,7 @@ Public Class Pnl_D5072SD_087_Rev3
         End If
 
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
 
         General.CfgReport = 2
 
@@ -213,7 +219,7 @@ Public Class Pnl_D5072SD_087_Rev3
             e.Graphics.DrawLine(p, 10, 257, 190, 257)
             e.Graphics.DrawLine(p, 10, 265, 190, 265)
             e.Graphics.DrawLine(p, 10, 275, 190, 275)
-            e.Graphics.DrawLine(p, 100, 265, 100, 265)
+            e.Graphics.DrawLine(p, 100, 257, 100, 275)
             e.Graphics.DrawString("Notes:", PrintFonts(3), Brushes.Black, 13, 245)
             e.Graphics.DrawString("Configured by:", PrintFonts(3), Brushes.Black, 13, 259)
             e.Graphics.DrawString("Configured for:", PrintFonts(3), Brushes.Black, 103, 259)
@@ -305,7 +311,10 @@ Public Class Pnl_D5072SD_087_Rev3
     Public Function WriteToSerial() As Boolean
         Enabled = False
         'Base Module
-        D5072.ConfigInfo.Write()
+        If Not D5072.ConfigInfo.Write() Then
+            Enabled = True
+            Return False
+        End If
         Enabled = True
         Return True
     End Function
@@ -454,8 +463,7 @@ Public Class Pnl_D5072SD_087_Rev3
     End Function
 
     Public Function ConfigWriteToSerial() As Object
-        ' WriteToSerial returns True on every path, so the EEPROM store always follows the
-        ' configuration write. Only the store's own result decides failure.
+        ' The EEPROM store follows only a successful configuration write.
         If Not WriteToSerial() Then Return False
         If Not D5072.EepromStore.Write() Then Return False
         Return True
@@ -499,8 +507,7 @@ Public Class Pnl_D5072SD_087_Rev3
     End Sub
 
     Public Function ModuleEepromStore() As Boolean
-        D5072.EepromStore.Write()
-        Return True
+        Return D5072.EepromStore.Write()
     End Function
 
     ''' <summary>
@@ -593,9 +600,9 @@ Public Class Pnl_D5072SD_087_Rev3
         End Select
 
         Pnl_Input1.Enabled = access
-        Pnl_Input2.Enabled = access
+        Pnl_Input2.Enabled = access And Not CBox_OutDuplicator.Checked
         Pnl_Output1.Enabled = access
-        Pnl_Output2.Enabled = access
+        Pnl_Output2.Enabled = access And Not CBox_OutDuplicator.Checked
         GB_Duplicator.Enabled = access
         GB_COMMON_PARAMETERS.Enabled = access
         Refresh()
@@ -1235,7 +1242,11 @@ End Sub
             General.ReadModule = False
             General.Star = False
             MainForm.UpdateTitle()
-            ReadFromModule()
+            If Not ReadFromModule() Then
+                General.Btn_Read = False
+                MainForm.ShowWaitingPanel(False)
+                Exit Sub
+            End If
             General.Btn_Read = False
             MainForm.ShowWaitingPanel(False)
 
