@@ -93,7 +93,7 @@ Public Class Pnl_Faults
             Case ChannelEnum.Ch2 'Usar esta check box para mudar
                 If Not IsNothing(_Parent) Then CBox_Ch()
             Case Else
-                'No-Operation
+                If Not IsNothing(_Parent) Then CBox_Both()
         End Select
         SkipEvents = False
 
@@ -160,10 +160,10 @@ Public Class Pnl_Faults
         End Select
 
         Select Case CBOX_BurnoOut.CheckState
-            ' Checking adds the mask and unchecking subtracts it, so the bits must agree with the
-            ' box before the change; e.g. mask 5 with Burnout unchecked on Ch1 gives 5 - 4 = 1.
-            Case Windows.Forms.CheckState.Checked : _FaultMask += BitMask 'Set-bit: 1 | (old-value) = (mask)
-            Case Windows.Forms.CheckState.Unchecked : _FaultMask -= BitMask ' 0 | (old-value) xOR-Comp(MASK)
+            ' Checking sets the mask bits and unchecking clears them, whatever their state before
+            ' the change; e.g. mask 5 with Burnout unchecked on Ch1 gives 5 And Not 4 = 1.
+            Case Windows.Forms.CheckState.Checked : _FaultMask = _FaultMask Or BitMask 'Set-bit: 1 | (old-value) = (mask)
+            Case Windows.Forms.CheckState.Unchecked : _FaultMask = _FaultMask And Not CInt(BitMask) ' 0 | (old-value) xOR-Comp(MASK)
         End Select
     End Sub
 
