@@ -215,7 +215,8 @@ Public Class Pnl_Input
         .InOutFunction = CB_SensorType.SelectedItem.Trim,
         .Buronut = CB_BURNOUT.SelectedIndex Xor 0,
         .Tag = _Tag,
-        .CableResistance = TXT_CABLE_RESISTANCE.Text.Trim
+        .CableResistance = TXT_CABLE_RESISTANCE.Text.Trim,
+        .Multiplier = _Multiplier
         }
     End Function
 
