@@ -289,7 +289,7 @@ Partial Public Class Pnl_Input_Debug
         End Get
         Set(ByVal Value As ULong)
             GlobalVars.D5072.CalibInfo.Out_Calib_Measured_Low_2.value = CLng(Value)
-            Me.TXT_Meas_Low_Out2.Text = ToStringFormatNoSens(GlobalVars.D5072.CalibInfo.Out_Calib_Measured_Low_2.value, 3, 0)
+            Me.TXT_Meas_Low_Out2.Text = ToStringFormatNoSens(GlobalVars.D5072.CalibInfo.Out_Calib_Measured_Low_2.value, 2, 0)
         End Set
     End Property
     Public Property _Out2ExpLow() As ULong
@@ -298,7 +298,7 @@ Partial Public Class Pnl_Input_Debug
         End Get
         Set(ByVal Value As ULong)
             GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_2.value = CLng(Value)
-            Me.TXT_Exp_Low_Out2.Text = ToStringFormatNoSens(GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_2.value, 3, 0)
+            Me.TXT_Exp_Low_Out2.Text = ToStringFormatNoSens(GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_2.value, 2, 0)
         End Set
     End Property
     Public Property _Out2MeasHigh() As ULong
@@ -307,7 +307,7 @@ Partial Public Class Pnl_Input_Debug
         End Get
         Set(ByVal Value As ULong)
             GlobalVars.D5072.CalibInfo.Out_Calib_Measured_High_2.value = CLng(Value)
-            Me.TXT_Meas_High_Out2.Text = ToStringFormatNoSens(GlobalVars.D5072.CalibInfo.Out_Calib_Measured_High_2.value, 3, 0)
+            Me.TXT_Meas_High_Out2.Text = ToStringFormatNoSens(GlobalVars.D5072.CalibInfo.Out_Calib_Measured_High_2.value, 2, 0)
         End Set
     End Property
     Public Property _Out2ExpHigh() As ULong
@@ -316,7 +316,7 @@ Partial Public Class Pnl_Input_Debug
         End Get
         Set(ByVal Value As ULong)
             GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_2.value = CLng(Value)
-            Me.TXT_Exp_High_Out2.Text = ToStringFormatNoSens(GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_2.value, 3, 0)
+            Me.TXT_Exp_High_Out2.Text = ToStringFormatNoSens(GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_2.value, 2, 0)
         End Set
     End Property
 #End Region
@@ -421,10 +421,10 @@ Partial Public Class Pnl_Input_Debug
     ''' LostFocus handlers, which run when focus moves to this button.
     ''' </summary>
     Private Sub BT_StoreCalib_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BT_Out_StoreCalib.Click
-        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_1.value = FromStringFormatNoSens(Me.TXT_Exp_Low_Out1.Text, 2, 0)
-        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_1.value = FromStringFormatNoSens(Me.TXT_Exp_High_Out1.Text, 2, 0)
-        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_2.value = FromStringFormatNoSens(Me.TXT_Exp_Low_Out2.Text, 2, 0)
-        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_2.value = FromStringFormatNoSens(Me.TXT_Exp_High_Out2.Text, 2, 0)
+        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_1.value = FromStringFormatNoSens(Me.TXT_Exp_Low_Out1.Text, 0, 2)
+        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_1.value = FromStringFormatNoSens(Me.TXT_Exp_High_Out1.Text, 0, 2)
+        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_2.value = FromStringFormatNoSens(Me.TXT_Exp_Low_Out2.Text, 0, 2)
+        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_2.value = FromStringFormatNoSens(Me.TXT_Exp_High_Out2.Text, 0, 2)
         ' The calibration is written before StoreFS and the store write, so both follow the values
         ' just sent.
         GlobalVars.D5072.CalibInfo.Write()
