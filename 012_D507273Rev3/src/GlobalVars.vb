@@ -374,7 +374,7 @@ Public Module GlobalVars
     ''' </summary>
     Friend Sub TXT_Positive_Negative_CVD(ByVal e As KeyPressEventArgs)
         If Not IsNumeric(e.KeyChar) Then 'permette l'inserimento solo di caratteri numerici0..9
-            If (Convert.ToByte(e.KeyChar) <> 8) And (Convert.ToByte(e.KeyChar) <> 45) Then
+            If (AscW(e.KeyChar) <> 8) And (AscW(e.KeyChar) <> 45) Then
                 ' carattere 8=backspace 0x2d => - 45
                 If (Not ((Asc(e.KeyChar) = &H2C) Or (Asc(e.KeyChar) = &H2E))) And 'permette solo un punto o una virgola, (A volte anche e E)
                     (Not ((Asc(e.KeyChar) = 69) Or (Asc(e.KeyChar) = 101))) Then
@@ -393,7 +393,7 @@ Public Module GlobalVars
     Friend Sub TXT_Positive_Negative_Numbers(ByVal e As KeyPressEventArgs)
 
         If Not IsNumeric(e.KeyChar) Then 'permette l'inserimento solo di caratteri numerici0..9
-            If (Convert.ToByte(e.KeyChar) <> 8) And (Convert.ToByte(e.KeyChar) <> 45) Then
+            If (AscW(e.KeyChar) <> 8) And (AscW(e.KeyChar) <> 45) Then
                 ' carattere 8=backspace , !!!!! 0x2d = 45 non ho messo i ( ) che indicano un raggruppamento
                 If (Not ((Asc(e.KeyChar) = &H2C) Or (Asc(e.KeyChar) = &H2E))) Then
 
@@ -416,7 +416,7 @@ Public Module GlobalVars
     Friend Sub TXT_Positive_Numbers(ByVal e As KeyPressEventArgs)
 
         If Not IsNumeric(e.KeyChar) Then 'permette l'inserimento solo di caratteri numerici0..9
-            If (Convert.ToByte(e.KeyChar) <> 8) Then ' carattere 8=backspace
+            If (AscW(e.KeyChar) <> 8) Then ' carattere 8=backspace
 
                 If (Not ((Asc(e.KeyChar) = &H2C) Or (Asc(e.KeyChar) = &H2E))) Then
                     ' non ho messo i ( ) che indicano un raggruppamento
