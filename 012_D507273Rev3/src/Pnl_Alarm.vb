@@ -606,17 +606,18 @@ Public Class Pnl_Alarm
 #Region "Output Function modified"
 
     ''' <summary>
-    ''' Clears the fault mask unless the function stays on the same channel. Items.Contains compares
-    ''' whole items, while String.Contains on _Old_Out_funct matches a substring. So the first two
-    ''' tests need an item that is exactly "1" or "2".
+    ''' Clears the fault mask unless the function stays on the same channel. The new selection and
+    ''' _Old_Out_funct are both matched by substring.
     ''' </summary>
     Friend Sub OutputFunctionChanged()
 
-        If (Me.CB_Function.Items.Contains("1") And _Old_Out_funct.Contains("1")) Then
+        Dim newFunct As String = Convert.ToString(Me.CB_Function.SelectedItem)
+
+        If (newFunct.Contains("1") And _Old_Out_funct.Contains("1")) Then
             Exit Sub
-        ElseIf Me.CB_Function.Items.Contains("2") And Me._Old_Out_funct.Contains("2") Then
+        ElseIf newFunct.Contains("2") And Me._Old_Out_funct.Contains("2") Then
             Exit Sub
-        ElseIf Not Me.CB_Function.Items.Contains("1") And Not Me._Old_Out_funct.Contains("1") And Not Me.CB_Function.Items.Contains("2") And Not Me._Old_Out_funct.Contains("2") Then
+        ElseIf Not newFunct.Contains("1") And Not Me._Old_Out_funct.Contains("1") And Not newFunct.Contains("2") And Not Me._Old_Out_funct.Contains("2") Then
         Else
             ' changed function
             Me.Pnl_Faults._FaultMask = 0
