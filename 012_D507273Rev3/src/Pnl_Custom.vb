@@ -294,7 +294,7 @@ Public Class Pnl_Custom
         Dim riga As UInt16 = 0
         Dim colonna As UInt16 = 0
         Dim Conto As UInt16 = 0
-        For index As UInt16 = 0 To _Tbl_Values.Count - 1
+        For index As Integer = 0 To _Tbl_Values.Count - 1
             ' Dividing by 100 undoes the scaling in GetValues. The table must hold at most 100
             ' entries, one per cell.
             dgvCustomC.Rows(riga).Cells(colonna).Value = _Tbl_Values(index) / 100
@@ -503,6 +503,7 @@ Public Class Pnl_Custom
 
         initialization()
         'expected caratteristics
+        Try
         Do
             ' Reading stops at end of file or at the first blank line, since Nothing also compares
             ' equal to String.Empty.
@@ -547,6 +548,11 @@ Public Class Pnl_Custom
                 End If
             End If
         Loop While (str <> String.Empty)
+        Catch exec As Exception
+            stream.Close()
+            MsgBox(exec.Message)
+            Exit Sub
+        End Try
         stream.Close()
         ReDim Preserve Val_temp(val_Count - 1)
 
@@ -567,12 +573,13 @@ Public Class Pnl_Custom
         filename = SFD.FileName
         If filename = "" Then Exit Sub
         ModuleFileName = filename
-        Dim sw As New System.IO.StreamWriter(System.IO.File.Open(filename, System.IO.FileMode.Create))
-        _Tbl_Values = GetValues()
-        _Tmin = Convert.ToInt32(TXT_Tmin.Text.Trim())
-        _Tmax = Convert.ToInt32(TXT_Tmax.Text.Trim())
-        _TStep = Convert.ToInt32(CB_Step.SelectedItem.ToString.Trim)
+        Dim sw As System.IO.StreamWriter = Nothing
         Try
+            _Tbl_Values = GetValues()
+            _Tmin = Convert.ToInt32(TXT_Tmin.Text.Trim())
+            _Tmax = Convert.ToInt32(TXT_Tmax.Text.Trim())
+            _TStep = Convert.ToInt32(CB_Step.SelectedItem.ToString.Trim)
+            sw = New System.IO.StreamWriter(System.IO.File.Open(filename, System.IO.FileMode.Create))
             ' getSensFamily fills unit through ByRef, so it must run before the "Values" line is
             ' written. Families 2 to 4 leave the unit empty.
             sw.WriteLine("Sensor family(TC;RTD) " & _
