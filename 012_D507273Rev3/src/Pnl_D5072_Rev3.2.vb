@@ -26,6 +26,7 @@ Partial Public Class Pnl_D5072_Rev3
         TextLinePrint(gr, font, "", "", top)
         TextLinePrint(gr, font, pAlrm._AlarmId, "", top)
 
+        font.Dispose()
         font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Type", strType.Type, top)
         TextLinePrint(gr, font, "Function", strType.AlrmFunction, top)
@@ -38,17 +39,19 @@ Partial Public Class Pnl_D5072_Rev3
         End Select
         TextLinePrint(gr, font, "NO contact position", strType.ContactPosition, top)
         TextLinePrint(gr, font, "Low set", strType.LowSet, top)
-        TextLinePrint(gr, font, "How hysteresis", strType.LowHyst, top)
+        TextLinePrint(gr, font, "Low hysteresis", strType.LowHyst, top)
         TextLinePrint(gr, font, "High set", strType.HighSet, top)
         TextLinePrint(gr, font, "High hysteresis", strType.HighHyst, top)
         TextLinePrint(gr, font, "On delay [s]", strType.OnDelaly, top)
         TextLinePrint(gr, font, "Off delay [s]", strType.OffDelay, top)
 
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.9652, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Faults conditions", "", top)
 
 
+        font.Dispose()
         font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "In case of fault condition", strType.AlrmFlt, top)
 
@@ -124,6 +127,7 @@ Partial Public Class Pnl_D5072_Rev3
             End Select
         End If
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
     End Sub
 
     Private Sub DocBeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Document.BeginPrint
@@ -188,7 +192,7 @@ Partial Public Class Pnl_D5072_Rev3
             e.Graphics.DrawLine(PrintPen, 10, 265, 190, 265)
             e.Graphics.DrawLine(PrintPen, 10, 275, 190, 275)
 
-            e.Graphics.DrawLine(PrintPen, 100, 265, 100, 265)
+            e.Graphics.DrawLine(PrintPen, 100, 257, 100, 275)
 
             e.Graphics.DrawString("Notes:", PrintFonts(3), Brushes.Black, 13, 245)
             e.Graphics.DrawString("Configured by:", PrintFonts(3), Brushes.Black, 13, 259)
