@@ -111,7 +111,9 @@ Partial Public Class Pnl_D5072_Rev3
                 .Custom_Tmax.ReadFromFile(br)
                 .Custom_TStep.ReadFromFile(br)
                 .Custom_MinSpan.ReadFromFile(br)
-                .Custom_Values.ReadFromFile(br)
+                If br.BaseStream.Position < br.BaseStream.Length Then
+                    .Custom_Values.ReadFromFile(br)
+                End If
             End With
 
         Catch ex As Exception
@@ -430,8 +432,7 @@ Partial Public Class Pnl_D5072_Rev3
     End Sub
 
     Public Function ModuleEepromStore() As Boolean
-        D5072.EepromStore.Write()
-        Return (True)
+        Return D5072.EepromStore.Write()
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()> _
