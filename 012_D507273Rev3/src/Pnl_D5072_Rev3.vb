@@ -103,6 +103,7 @@ Partial Public Class Pnl_D5072_Rev3
         ' The font argument is replaced here, so the caller's font has no effect on this section.
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, CStr(PnlSensors._InputId), "", top)
+        font.Dispose()
 
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         ' Sensors is typed Object, so these members are resolved by name at run time. Each name
@@ -137,6 +138,7 @@ Partial Public Class Pnl_D5072_Rev3
         TextLinePrint(gr, font, "Channel tag", CStr(Sensors.Tag()), top)
         ' A blank row separates this channel from the next section.
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
 
         ' This is set after every channel that is printed.
         General.CfgReport = 1
@@ -151,6 +153,7 @@ Partial Public Class Pnl_D5072_Rev3
         ' follows.
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Common parameters", "", top)
+        font.Dispose()
 
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         ' Only 0 (Slow) and 1 (Fast) are mapped. Any other value prints no speed row.
@@ -162,6 +165,7 @@ Partial Public Class Pnl_D5072_Rev3
         End Select
 
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
 
     End Sub
 
