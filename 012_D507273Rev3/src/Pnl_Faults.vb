@@ -259,9 +259,9 @@ Public Class Pnl_Faults
         End Select
         Select Case CBOX_BurnoOut.CheckState
             Case CheckState.Checked
-                _FaultMask += mask
+                _FaultMask = _FaultMask Or CShort(mask)
             Case CheckState.Unchecked
-                _FaultMask -= mask
+                _FaultMask = _FaultMask And Not CShort(mask)
         End Select
     End Sub
 
@@ -278,9 +278,9 @@ Public Class Pnl_Faults
         End Select
         Select Case CBOX_CJunction.CheckState
             Case CheckState.Checked
-                _FaultMask += mask
+                _FaultMask = _FaultMask Or CShort(mask)
             Case CheckState.Unchecked
-                _FaultMask -= mask
+                _FaultMask = _FaultMask And Not CShort(mask)
         End Select
     End Sub
 
@@ -297,9 +297,9 @@ Public Class Pnl_Faults
         End Select
         Select Case CBOX_CableRes.CheckState
             Case CheckState.Checked
-                _FaultMask += mask
+                _FaultMask = _FaultMask Or CShort(mask)
             Case CheckState.Unchecked
-                _FaultMask -= mask
+                _FaultMask = _FaultMask And Not CShort(mask)
         End Select
     End Sub
 
@@ -316,9 +316,9 @@ Public Class Pnl_Faults
         End Select
         Select Case CBOX_InOutOfSpec.CheckState
             Case CheckState.Checked
-                _FaultMask += mask
+                _FaultMask = _FaultMask Or CShort(mask)
             Case CheckState.Unchecked
-                _FaultMask -= mask
+                _FaultMask = _FaultMask And Not CShort(mask)
         End Select
     End Sub
 
@@ -335,9 +335,9 @@ Public Class Pnl_Faults
         End Select
         Select Case CBOX_OutSaturation.CheckState
             Case CheckState.Checked
-                _FaultMask += mask
+                _FaultMask = _FaultMask Or CShort(mask)
             Case CheckState.Unchecked
-                _FaultMask -= mask
+                _FaultMask = _FaultMask And Not CShort(mask)
         End Select
     End Sub
 
