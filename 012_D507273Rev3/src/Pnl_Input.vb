@@ -232,7 +232,7 @@ Public Class Pnl_Input
                 CB_ColdJunctionSource.Enabled = True
                 TXT_ColdJunctionReference.Enabled = True
             Case Else
-                _ColdJunctionSource = CStr(1)
+                _ColdJunctionSource = SetCJunctSource(0)
                 _ColdJunctionReference = 0.0
                 CB_ColdJunctionSource.Enabled = False
                 TXT_ColdJunctionReference.Enabled = False
@@ -323,7 +323,7 @@ Public Class Pnl_Input
     Public Function GetThresholds() As PointF
         Dim pnt As New Point
         For Each sens As GlobalVars.SensorStruct In GlobalVars.Sensors
-            If CDbl(sens.name) = _SensorType Then
+            If sens.name = CStr(CB_SensorType.SelectedItem) Then
                 pnt.X = CInt(sens.Tmin)
                 pnt.Y = CInt(sens.Tmax)
                 Return pnt
@@ -524,10 +524,12 @@ Public Class Pnl_Input
             CB_SensorConnection.SelectedIndex = value
             SensorConnection = value
             PnlObjects()
-            Select Case _InputId
-                Case "Input 1" : Parent_pnl.Head1_MonitorParameters()
-                Case "Input 2" : Parent_pnl.Head2_MonitorParameters()
-            End Select
+            If Not IsNothing(Parent_pnl) Then
+                Select Case _InputId
+                    Case "Input 1" : Parent_pnl.Head1_MonitorParameters()
+                    Case "Input 2" : Parent_pnl.Head2_MonitorParameters()
+                End Select
+            End If
 
             ' A connection change re-runs the function lists of the output panels for the current
             ' model.
@@ -708,11 +710,13 @@ Public Class Pnl_Input
                 ColdJunctionExternal = value
                 If value.ToString = "Custom" Or CB_SensorType.SelectedItem.ToString.Contains("CUSTOM") Then
                     _Parent.BTN_CUSTOM_SENSOR.Enabled = True
+                ElseIf Ch1Sens = "Custom" Or Ch2Sens = "Custom" Then
                 Else
                     _Parent.BTN_CUSTOM_SENSOR.Enabled = False
                 End If
                 If value.ToString = "Callendar-Van Dusen" Then
                     _Parent.BTN_CALLENDAR_VAN_DUSEN.Enabled = True
+                ElseIf Ch1Sens = "Callendar-Van Dusen" Or Ch2Sens = "Callendar-Van Dusen" Then
                 Else
                     _Parent.BTN_CALLENDAR_VAN_DUSEN.Enabled = False
                 End If
@@ -1032,7 +1036,7 @@ Public Class Pnl_Input
         sign = Math.Sign(value)
         ABS_value = Math.Abs(value)
 
-        integer_part = Convert.ToString(ABS_value).Split(".")(0)
+        integer_part = Convert.ToString(ABS_value, System.Globalization.CultureInfo.InvariantCulture).Split(".")(0)
         If Nmantissa > 0 Then
             Do Until integer_part.Length >= Nmantissa + 1
                 integer_part = "0" & integer_part
