@@ -173,7 +173,7 @@ Public Class Pnl_Output
 
     ''' <summary>
     ''' Default property: Me(OutputValueEnum value) gives X as the lower bound and Y as the upper.
-    ''' Both go through ToStringFormat, so the digits follow the current ChSensorFamily. A Type with
+    ''' Both are the µA values from OUT_I_ranges, independent of ChSensorFamily. A Type with
     ''' no row yields an empty PointF (0, 0).
     ''' </summary>
     Default ReadOnly Property GetRange(ByVal Reference As Object) As PointF
@@ -181,8 +181,8 @@ Public Class Pnl_Output
             Dim _output_structure As New PointF
             For Each I_range As Object In OUT_I_ranges
                 If I_range.Type = Reference Then
-                    _output_structure.X = ToStringFormat(I_range.Lower)
-                    _output_structure.Y = ToStringFormat(I_range.Upper)
+                    _output_structure.X = I_range.Lower
+                    _output_structure.Y = I_range.Upper
                     Return _output_structure
                 End If
             Next
@@ -214,14 +214,14 @@ Public Class Pnl_Output
     End Function
 
     ''' <summary>
-    ''' Bounds pass through FromStringFormat, so they are scaled for the current ChSensorFamily; for
-    ''' TC, 24000 becomes 240000. When no row matches, Lower and Upper keep the caller's values.
+    ''' Bounds pass through FromStringFormatNoSens, the same conversion Txt_Box_Parser applies to the
+    ''' value. When no row matches, Lower and Upper keep the caller's values.
     ''' </summary>
     Private Sub Out_Extract_Ranges(ByRef Lower As Double, ByRef Upper As Double, ByVal Out As OutputValueEnum)
         For Each Out_range As Out_I_RangesStru In OUT_I_ranges
             If Out = Out_range.Type Then
-                Upper = CDbl(FromStringFormat(CStr(Out_range.Upper)))
-                Lower = CDbl(FromStringFormat(CStr(Out_range.Lower)))
+                Upper = CDbl(FromStringFormatNoSens(CStr(Out_range.Upper), 0, 1))
+                Lower = CDbl(FromStringFormatNoSens(CStr(Out_range.Lower), 0, 1))
                 Exit Sub
             End If
         Next
@@ -636,15 +636,18 @@ Public Class Pnl_Output
 
     ''' <summary>
     ''' Runs before _Out_funct is updated, so _Old_Out_funct still names the previous function. The
-    ''' mask is kept in the three cases tested below. In any other case it is reset to 0 and
+    ''' mask is kept when no previous function is recorded and in the three cases tested below.
+    ''' In any other case it is reset to 0 and
     ''' ObjEvents is called on Pnl_Faults.
     ''' </summary>
     Private Sub OutputFunctionChanged()
-        If CB_Output_Functions.Items.Contains("1") And _Old_Out_funct.Contains("1") Then
+        If IsNothing(_Old_Out_funct) Then Exit Sub
+        Dim New_Out_funct As String = CStr(CB_Output_Functions.SelectedItem) & ""
+        If New_Out_funct.Contains("1") And _Old_Out_funct.Contains("1") Then
             Exit Sub
-        ElseIf CB_Output_Functions.Items.Contains("2") And _Old_Out_funct.Contains("2") Then
+        ElseIf New_Out_funct.Contains("2") And _Old_Out_funct.Contains("2") Then
             Exit Sub
-        ElseIf Not CB_Output_Functions.Items.Contains("1") And Not _Old_Out_funct.Contains("1") And Not CB_Output_Functions.Items.Contains("2") And Not _Old_Out_funct.Contains("2") Then
+        ElseIf Not New_Out_funct.Contains("1") And Not _Old_Out_funct.Contains("1") And Not New_Out_funct.Contains("2") And Not _Old_Out_funct.Contains("2") Then
             Exit Sub
         Else
             Pnl_Faults._FaultMask = 0
