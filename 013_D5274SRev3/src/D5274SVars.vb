@@ -36,7 +36,7 @@ Public Class D5274SVars
         Public Function Write() As Boolean
             If instCode.Write(addrSlave) = False Then Return False
             If optCode.Write(addrSlave) = False Then Return False
-            If optCode.Write(addrSlave) = False Then Return False
+            If hwCode.Write(addrSlave) = False Then Return False
             Return True
         End Function
 
@@ -797,7 +797,7 @@ Public Class D5274SVars
             If OutCurrValue.Read(addrSlave) = False Then Return False
             If AlrmA_status.Read(addrSlave) = False Then Return False
             If AlrmB_status.Read(addrSlave) = False Then Return False
-            If OutCurrValue.Read(addrSlave) = False Then Return False
+            If SensRawValue.Read(addrSlave) = False Then Return False
             If CumFault.Read(addrSlave) = False Then Return False
             If CjcRawValue.Read(addrSlave) = False Then Return False
             Return True
