@@ -449,7 +449,7 @@ Public Module GlobalVars
     Friend Sub TXT_Positive_Negative_CVD(ByVal e As System.Windows.Forms.KeyPressEventArgs)
         ' Accepts digits, backspace (8), '-' (45), ',' (44), '.' (46) and 'E'/'e' (69/101), so
         ' exponent notation can be typed. Any other key is swallowed by setting Handled.
-        If Not IsNumeric(e.KeyChar) AndAlso Convert.ToByte(e.KeyChar) <> 8 AndAlso Convert.ToByte(e.KeyChar) <> 45 Then
+        If Not IsNumeric(e.KeyChar) AndAlso AscW(e.KeyChar) <> 8 AndAlso AscW(e.KeyChar) <> 45 Then
             If Not (Asc(e.KeyChar) = 44 Or Asc(e.KeyChar) = 46) And Not (Asc(e.KeyChar) = 69 Or Asc(e.KeyChar) = 101) Then
                 e.Handled = True
             End If
@@ -463,7 +463,7 @@ Public Module GlobalVars
     End Sub
     Friend Sub TXT_Positive_Negative_Numbers(ByVal e As System.Windows.Forms.KeyPressEventArgs)
         ' Same as TXT_Positive_Negative_CVD but without the exponent letters.
-        If Not IsNumeric(e.KeyChar) AndAlso Convert.ToByte(e.KeyChar) <> 8 AndAlso Convert.ToByte(e.KeyChar) <> 45 Then
+        If Not IsNumeric(e.KeyChar) AndAlso AscW(e.KeyChar) <> 8 AndAlso AscW(e.KeyChar) <> 45 Then
             If Not (Asc(e.KeyChar) = 44 Or Asc(e.KeyChar) = 46) Then
                 e.Handled = True
             End If
@@ -478,7 +478,7 @@ Public Module GlobalVars
     Friend Sub TXT_Positive_Numbers(ByVal e As System.Windows.Forms.KeyPressEventArgs)
         ' No minus sign here: digits, backspace, ',' and '.' pass. Enter is not among them, so it
         ' is swallowed too.
-        If Not IsNumeric(e.KeyChar) AndAlso Convert.ToByte(e.KeyChar) <> 8 Then
+        If Not IsNumeric(e.KeyChar) AndAlso AscW(e.KeyChar) <> 8 Then
             If Not (Asc(e.KeyChar) = 44 Or Asc(e.KeyChar) = 46) Then
                 e.Handled = True
             End If
