@@ -547,7 +547,7 @@ Public Class Pnl_Alarm
         End Select
     End Sub
     Private Sub Low_Thr()
-        TXT_LowThreshold.Text = ToStringFormat(TXT_LowThreshold.Text)
+        If Not IsNothing(Parent_pnl) Then TXT_LowThreshold.Text = ToStringFormat(TXT_LowThreshold.Text)
         Select Case SensFamily
             Case GlobalVars.FamilyEnum.TC, FamilyEnum.RTD
 
@@ -568,7 +568,7 @@ Public Class Pnl_Alarm
     End Sub
 
     Private Sub Low_Hyst()
-        TXT_LowHysteresis.Text = ToStringFormat(TXT_LowHysteresis.Text)
+        If Not IsNothing(Parent_pnl) Then TXT_LowHysteresis.Text = ToStringFormat(TXT_LowHysteresis.Text)
         Select Case SensFamily
             Case GlobalVars.FamilyEnum.TC, FamilyEnum.RTD
 
@@ -588,7 +588,7 @@ Public Class Pnl_Alarm
         End Select
     End Sub
     Private Sub High_Thr()
-        TXT_HighThreshold.Text = ToStringFormat(TXT_HighThreshold.Text)
+        If Not IsNothing(Parent_pnl) Then TXT_HighThreshold.Text = ToStringFormat(TXT_HighThreshold.Text)
         Select Case SensFamily
             Case GlobalVars.FamilyEnum.TC, FamilyEnum.RTD
                 If (TemperatureScale = GlobalVars.TemperatureEnum.Celsius) Then
@@ -609,7 +609,7 @@ Public Class Pnl_Alarm
     End Sub
 
     Private Sub High_hyst()
-        TXT_HighHysteresis.Text = ToStringFormat(TXT_HighHysteresis.Text)
+        If Not IsNothing(Parent_pnl) Then TXT_HighHysteresis.Text = ToStringFormat(TXT_HighHysteresis.Text)
         Select Case SensFamily
             Case GlobalVars.FamilyEnum.TC, FamilyEnum.RTD
                 If (TemperatureScale = GlobalVars.TemperatureEnum.Celsius) Then
