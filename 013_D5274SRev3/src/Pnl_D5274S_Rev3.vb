@@ -91,6 +91,7 @@ Partial Public Class Pnl_D5274S_Rev3
 
         TextLinePrint(gr, font, h._InputId, "", _
                       top)
+        font.Dispose()
         font = New Drawing.Font("Arial", 0.889!, _
                        FontStyle.Regular, GraphicsUnit.Millimeter)
 
@@ -141,6 +142,7 @@ Partial Public Class Pnl_D5274S_Rev3
                       top)
         TextLinePrint(gr, font, "", "", _
                      top)
+        font.Dispose()
 
         CfgReport = 1
     End Sub
@@ -155,6 +157,7 @@ Partial Public Class Pnl_D5274S_Rev3
 
         TextLinePrint(gr, font, "Common parameters", "", _
                      top)
+        font.Dispose()
         font = New Drawing.Font("Arial", 0.889!, _
                        FontStyle.Regular, GraphicsUnit.Millimeter)
 
@@ -178,6 +181,7 @@ Partial Public Class Pnl_D5274S_Rev3
 
         TextLinePrint(gr, font, "", "", _
                       top)
+        font.Dispose()
 
     End Sub
 
@@ -196,6 +200,7 @@ Partial Public Class Pnl_D5274S_Rev3
                       FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, h._OutputId, "", _
                       top)
+        font.Dispose()
 
         font = New Drawing.Font("Arial", 0.889!, _
                        FontStyle.Regular, GraphicsUnit.Millimeter)
@@ -245,6 +250,7 @@ Partial Public Class Pnl_D5274S_Rev3
 
         TextLinePrint(gr, font, "Output trimmers enable", val.TrimmEnable, _
                      top)
+        font.Dispose()
         CfgReport = 2
 
     End Sub
@@ -268,6 +274,7 @@ Partial Public Class Pnl_D5274S_Rev3
         top)
         TextLinePrint(gr, font, h._AlarmId, "", _
                      top)
+        font.Dispose()
         font = New Drawing.Font("Arial", 0.889!, _
                        FontStyle.Regular, GraphicsUnit.Millimeter)
 
@@ -305,8 +312,10 @@ Partial Public Class Pnl_D5274S_Rev3
 
         TextLinePrint(gr, font, "Off delay [s]", val.OffDelay, _
                       top)
+        font.Dispose()
         font = New Drawing.Font("Arial", 0.9652!, _
                       FontStyle.Bold, GraphicsUnit.Millimeter)
+        font.Dispose()
 
     End Sub
     Private Sub DocBeginPrint(ByVal sender As Object, _
@@ -498,12 +507,12 @@ Partial Public Class Pnl_D5274S_Rev3
         Me.Enabled = False
 
         ' The blocks are written in this order, and the first failure stops the sequence.
-        If D5274.InConfigInfo.Write = False Then Return False
-        If D5274.OutConfigInfo.Write = False Then Return False
-        If D5274.AlarmConfigInfo.Write = False Then Return False
-        If D5274.TagInfo.Write = False Then Return False
+        If D5274.InConfigInfo.Write = False Then Me.Enabled = True : Return False
+        If D5274.OutConfigInfo.Write = False Then Me.Enabled = True : Return False
+        If D5274.AlarmConfigInfo.Write = False Then Me.Enabled = True : Return False
+        If D5274.TagInfo.Write = False Then Me.Enabled = True : Return False
 
-        If D5274.CommCfgInfo.Write = False Then Return False
+        If D5274.CommCfgInfo.Write = False Then Me.Enabled = True : Return False
 
         Me.Enabled = True
         Return True
@@ -781,7 +790,7 @@ Partial Public Class Pnl_D5274S_Rev3
 
 
     Private Sub OnAnyChange(ByVal sender As Object, _
-          ByVal e As System.EventArgs) Handles Pnl_Output1.OnAnyChange, Pnl_Input1.OnAnyChange, Pnl_Alarm2.OnAnyChange
+          ByVal e As System.EventArgs) Handles Pnl_Output1.OnAnyChange, Pnl_Input1.OnAnyChange, Pnl_Alarm1.OnAnyChange, Pnl_Alarm2.OnAnyChange
         ' The title is flagged as changed only while Star is True. ReadFromModule and
         ' WriteToModule clear Star first, and Load_Module and ReadFromFile set it. Screen updates
         ' made while Star is False do not mark the configuration as changed.
