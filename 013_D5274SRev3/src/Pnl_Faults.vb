@@ -110,18 +110,17 @@ Public Class Pnl_Faults
         CBOX_BurnoOut.Checked = (_FaultMask >> 0) And 1
     End Sub
 
-    Private Sub CBOX_Ch1_BurnoOut_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_BurnoOut.MouseClick
+    Private Sub CBOX_Ch1_BurnoOut_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_BurnoOut.CheckedChanged
 
         ' While the panel is being reset, clicks leave the mask untouched.
         If SkipEvents Then Exit Sub
         Dim Bit As UInt16 = 0
 
-        ' MouseClick fires after the box has toggled, so CheckState is already the new state.
+        ' CheckedChanged fires after the box has toggled, so CheckState is already the new state.
         Select Case CBOX_BurnoOut.CheckState
-            ' Adding or subtracting 1 toggles bit 0 correctly only while the mask matched the box
-            ' before the click.
-            Case CheckState.Checked : _FaultMask += 1 << Bit
-            Case CheckState.Unchecked : _FaultMask -= 1 << Bit
+            ' Setting or clearing bit 0 leaves the other bits of the mask untouched.
+            Case CheckState.Checked : _FaultMask = _FaultMask Or CShort(1 << Bit)
+            Case CheckState.Unchecked : _FaultMask = _FaultMask And Not CShort(1 << Bit)
         End Select
 
     End Sub
