@@ -137,7 +137,7 @@ Public Class Pnl_Input
                 If SensFamily = GlobalVars.FamilyEnum.POT Then
                     GlobalVars.Ch1Sens = "Potentiometer"
                 End If
-                _Parent.BTN_CALLENDAR_VAN_DUSEN.Enabled = False
+                If Not IsNothing(_Parent) Then _Parent.BTN_CALLENDAR_VAN_DUSEN.Enabled = False
             ElseIf ChSensorFamily = GlobalVars.FamilyEnum.TC Or ChSensorFamily = GlobalVars.FamilyEnum.RTD Then
                 SensorType = value
                 CB_SensorType.SelectedIndex = value
@@ -540,7 +540,7 @@ Public Class Pnl_Input
 #Region "Temperature"
     Public Function GetThresholds() As PointF
         For Each s In Sensors
-            If s.name = _SensorType Then
+            If s.name = CStr(CB_SensorType.SelectedItem) Then
                 Return New Point(s.Tmin, s.Tmax)
             End If
         Next
