@@ -279,12 +279,12 @@ Public Class Pnl_Output
     'Extract the minimum and maximum values related to the "output" corresponding range
     Private Sub Out_Extract_Ranges(ByRef Lower As Double, ByRef Upper As Double, ByVal Out As [OutputValueEnum])
 
-        ' Unlike the trim bounds, these bounds pass through FromStringFormat, so their scale
-        ' depends on the current SensFamily.
+        ' Like the trim bounds, these bounds are used as stored, so their scale does not
+        ' depend on the current SensFamily.
         For Each OutputItem In OUT_I_ranges
             If Out = OutputItem.Type Then
-                Upper = FromStringFormat(CStr(OutputItem.Upper))
-                Lower = FromStringFormat(CStr(OutputItem.Lower))
+                Upper = OutputItem.Upper
+                Lower = OutputItem.Lower
                 Exit Sub
             End If
         Next
@@ -872,7 +872,7 @@ Public Class Pnl_Output
     End Function
 
     Private Sub DownScaleCheck()
-        TXT_DownScale.Text = ToStringFormat(TXT_DownScale.Text)
+        If Not IsNothing(Parent_pnl) Then TXT_DownScale.Text = ToStringFormat(TXT_DownScale.Text)
         Select Case SensFamily
             Case FamilyEnum.TC, FamilyEnum.RTD
                 If TemperatureScale = TemperatureEnum.Celsius Then
@@ -894,7 +894,7 @@ Public Class Pnl_Output
     End Sub
 
     Private Sub UpScaleCheck()
-        TXT_UpScale.Text = ToStringFormat(TXT_UpScale.Text)
+        If Not IsNothing(Parent_pnl) Then TXT_UpScale.Text = ToStringFormat(TXT_UpScale.Text)
         Select Case SensFamily
             Case FamilyEnum.TC, FamilyEnum.RTD
                 If TemperatureScale = TemperatureEnum.Celsius Then
