@@ -185,9 +185,10 @@ Partial Public Class Pnl_5263_Rev0
                     ' Start the asynchronous operation.
                     BackgroundWorker_Linearity.RunWorkerAsync("Prova di linearità d'uscita in corso.")
                 End If
+                Dim LinearityOk As Boolean = Output_Linearity()
                 _Exit = True
                 Me.Refresh()
-                If Output_Linearity() = False Then
+                If LinearityOk = False Then
                     Call Test_Failed(Instruction)
                 Else
                     Call Test_Passed()
@@ -518,8 +519,10 @@ Partial Public Class Pnl_5263_Rev0
         Thread.Sleep(2000)
         Value2 = D5264S_InValue()
 
-        ' Only the 75000 reading decides the result: its magnitude must not exceed 50010.
-        If Math.Abs(Value2) > 50010 Then
+        ' The 75000 reading must lie between 49990 and 50010, and must lie midway between the 0
+        ' and 150000 readings within OutputLinearity.
+        If Math.Abs(Value2) > 50010 Or Math.Abs(Value2) < 50010 - 2 * OutputLinearity Or
+            Math.Abs(2 * Value2 - Value1) > 2 * OutputLinearity Then
             Return False
         End If
 
@@ -683,7 +686,7 @@ Partial Public Class Pnl_5263_Rev0
 
         Dim Boxwaiting As New DBOX_Waiting()
 
-        BackgroundWorker_Calibration.WorkerSupportsCancellation = True
+        BackgroundWorker_Linearity.WorkerSupportsCancellation = True
 
 
         Boxwaiting._Msg = e.Argument & Environment.NewLine & "si prega di attendere."
