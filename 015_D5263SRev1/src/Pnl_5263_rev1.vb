@@ -475,10 +475,11 @@ Partial Public Class Pnl_5263_Rev1
                     MeasParameter.value = Dialog_Output.Output_Value()
                     Dialog_Output.Dispose()
                 Case System.Windows.Forms.DialogResult.Cancel
+                    Dialog_Output.Dispose()
                     Return (False)
             End Select
         Else
-
+            Dialog_Output.Dispose()
 
         End If
 
@@ -915,7 +916,7 @@ Partial Public Class Pnl_5263_Rev1
         TmpStru = Global_variables.Params.getField(Name)
         ' Value.Text is a property passed ByRef, so the text the parser corrects (the default or
         ' the clamped bound) is copied back into the box.
-        Txt_Box_Parser(Value.Text, TmpStru.MinValue, TmpStru.MaxValue, TmpStru.MaxValue, True, HideMsg)
+        If Not Txt_Box_Parser(Value.Text, TmpStru.MinValue, TmpStru.MaxValue, TmpStru.MaxValue, True, HideMsg) AndAlso Value.Text.Contains("-") Then Value.Text = TmpStru.MaxValue
         ' The field's range becomes 0 to the entered value, so later checks against this field use
         ' the user's maximum.
         TmpStru.MinValue = 0 '<====Primo Blocco
