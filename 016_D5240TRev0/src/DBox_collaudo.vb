@@ -155,14 +155,20 @@ Public Class DBox_collaudo
     ''' Method called when the user has entered the measured current
     ''' </summary>
     Private Sub TXT_Current_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_Current.LostFocus
-        _MeasCurr = Convert.ToDouble(TXT_Current.Text.Trim)
+        Dim Value As Double
+        If Double.TryParse(TXT_Current.Text.Trim, Value) Then
+            _MeasCurr = Value
+        End If
     End Sub
 
     ''' <summary>
     ''' Method executed when the user has entered the measured voltage
     ''' </summary>
     Private Sub TXT_Voltage_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_Voltage.LostFocus
-        _MeasVolt = Convert.ToDouble(TXT_Voltage.Text.Trim)
+        Dim Value As Double
+        If Double.TryParse(TXT_Voltage.Text.Trim, Value) Then
+            _MeasVolt = Value
+        End If
     End Sub
 
 
