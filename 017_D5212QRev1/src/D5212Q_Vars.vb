@@ -333,7 +333,7 @@ Public Class D5212Q_Vars
             IN3_FORCE_SWITCH = New VarUInt16(539, 539, 0)
             IN3_FORCED_VALUE = New VarInt32(540, 540, 0)
             IN4_FORCE_SWITCH = New VarUInt16(542, 542, 0)
-            IN4_FORCED_VALUE = New VarInt32(544, 544, 0)
+            IN4_FORCED_VALUE = New VarInt32(543, 543, 0)
             ' Each output block is 5 registers: a switch, a two-register forced value and a
             ' two-register virtual value. OUT1 covers 545 to 549 and OUT2 starts at 550.
             OUT1_FORCE_SWITCH = New VarInt16(545, 545, 0)
