@@ -65,6 +65,7 @@ Partial Public Class Pnl_Calibration
     Dim IN2_MeasuredValue As Long = 0
     Dim IN3_MeasuredValue As Long = 0
     Dim IN4_MeasuredValue As Long = 0
+    Private IN_Calib_Done As Boolean = False
     ''' <summary>
     ''' Parent_pnl has no declared type, so it is Object and every call on it binds at run time. It
     ''' must be set through _Parent before either Calibrate button or any step method is used, or
@@ -697,6 +698,7 @@ Partial Public Class Pnl_Calibration
 
     Private Sub BT_Input_calibration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Input_calibration.Click
 
+        IN_Calib_Done = False
         ' Radio buttons in one group box are mutually exclusive, so only one of these branches
         ' runs.
         If (RB_IN1.Checked) Then
@@ -713,9 +715,9 @@ Partial Public Class Pnl_Calibration
         End If
 
 
-        ' ModuleEepromStore is called even when a step was cancelled. A False result only shows a
+        ' ModuleEepromStore is called only when the 20 mA step was completed. A False result only shows a
         ' message, and the read-back below still runs.
-        If (Not Parent_pnl.ModuleEepromStore) Then
+        If IN_Calib_Done AndAlso (Not Parent_pnl.ModuleEepromStore) Then
             ASCII.MsgError("Communication Error")
         End If
 
@@ -807,13 +809,12 @@ Partial Public Class Pnl_Calibration
                     MsgBox("Verificare il valore impostato sul calibratore" & vbCrLf & "Valore misurato : " & v & " [100nA] " & vbCrLf & "Valore minimo  accettato : " & IN_I_Low * 10 & " [100nA] " & vbCrLf & "Valore massimo accettato : 60000 [100nA] " & vbCrLf & "Premere Ok per proseguire", MsgBoxStyle.OkOnly, "Input calibration - 4 mA-")
                     ' The retry re-enters with Current_4mA, so the default pair is not written
                     ' again and Timerstart is not called again. Each rejected reading nests one
-                    ' more call, with no limit other than Cancel or an in-range reading. When the
-                    ' nested call returns, this level still goes on to take its own reading below.
-                    IN_Calibration(Calibration_step.Current_4mA, IN_1st_EXP, IN_1st_Meas, IN_2nd_EXP, IN_2nd_Meas, TXT_IN_FRC, TXT_IN_MEAS, INPUT)
+                    ' more call, with no limit other than Cancel or an in-range reading. The
+                    ' nested call's result is returned from this level.
+                    Return IN_Calibration(Calibration_step.Current_4mA, IN_1st_EXP, IN_1st_Meas, IN_2nd_EXP, IN_2nd_Meas, TXT_IN_FRC, TXT_IN_MEAS, INPUT)
                 End If
-                ' This is a fresh ten-sample average, another 2 s or more. The value stored is
-                ' this one, not the v checked above.
-                TXT_IN_MEAS.Text = GetInput(INPUT)
+                ' The value stored is the v checked above.
+                TXT_IN_MEAS.Text = v
                 ' The low reading is only kept in IN_1st_Meas here. It reaches the device in the
                 ' 20 mA step, together with the high one, so cancelling at 20 mA never sends it.
                 IN_1st_Meas.value = TXT_IN_MEAS.Text
@@ -826,13 +827,14 @@ Partial Public Class Pnl_Calibration
                 ' The window for the 20 mA point is 200000 to 220000 [100nA], that is 20 to 22 mA.
                 If (v < IN_I_High * 10) Or (v > 220000) Then
                     MsgBox("Verificare il valore impostato sul calibratore" & vbCrLf & "Valore misurato : " & v & " [100nA] " & vbCrLf & "Valore minimo  accettato : 200000 [100nA] " & vbCrLf & "Valore massimo accettato : 220000 [100nA] " & vbCrLf & "Premere Ok per proseguire", MsgBoxStyle.OkOnly, "Input calibration - 20 mA-")
-                    IN_Calibration(Calibration_step.Current_20mA, IN_1st_EXP, IN_1st_Meas, IN_2nd_EXP, IN_2nd_Meas, TXT_IN_FRC, TXT_IN_MEAS, INPUT)
+                    Return IN_Calibration(Calibration_step.Current_20mA, IN_1st_EXP, IN_1st_Meas, IN_2nd_EXP, IN_2nd_Meas, TXT_IN_FRC, TXT_IN_MEAS, INPUT)
                 End If
 
-                TXT_IN_MEAS.Text = GetInput(INPUT)
+                TXT_IN_MEAS.Text = v
                 IN_2nd_Meas.value = TXT_IN_MEAS.Text
                 IN_1st_Meas.WriteToSerial()
                 IN_2nd_Meas.WriteToSerial()
+                IN_Calib_Done = True
         End Select
 
         Return True
@@ -973,6 +975,9 @@ Partial Public Class Pnl_Calibration
         WriteCalibration(Output_ID)
         Switch.value = 0
         Switch.WriteToSerial()
+        If (Not Parent_pnl.ModuleEepromStore) Then
+            ASCII.MsgError("Communication Error")
+        End If
 
 
     End Sub
