@@ -93,8 +93,8 @@ Public Class Pnl_Chart
         End Get
         Set(ByVal Value As String)
             Serie_Name = Value
-            ' This renames only the series present now. Series_initialization creates a new series
-            ' and does not copy this name to it.
+            ' This renames the series present now. Series_initialization creates a new series
+            ' and gives this name to it.
             Chart.Series(0).Name = Value
             Refresh()
         End Set
@@ -357,6 +357,7 @@ Public Class Pnl_Chart
     Public Sub Series_initialization(ByVal Y_Data As Integer)
         Chart.Series.Clear()
         Serie = New System.Windows.Forms.DataVisualization.Charting.Series
+        Serie.Name = Serie_Name
         Chart.Series.Add(Serie)
         Serie.Color = Color.Red
         Serie.BorderWidth = 1
