@@ -234,6 +234,7 @@ Public Class Pnl_D5212Q_Rev1
             Dim pnl As Object = GetInputPanel(i)
             font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
             TextLinePrint(gr, font, "Input " & i, " ", top)
+            font.Dispose()
             font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
             ' Only 0 and 1 are printed. Any other _OutOfRange value prints no row.
             Select Case pnl._OutOfRange
@@ -246,6 +247,7 @@ Public Class Pnl_D5212Q_Rev1
             TextLinePrint(gr, font, "High threshold", pnl._HighThr, top)
             TextLinePrint(gr, font, "Tag", pnl._ModuleTag, top)
             TextLinePrint(gr, font, "", " ", top)
+            font.Dispose()
         Next
         ' This moves the report to the outputs page on the next PrintPage.
         CfgReport = 1
@@ -260,6 +262,7 @@ Public Class Pnl_D5212Q_Rev1
             Dim pnl As Object = GetOutputPanel(i)
             font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
             TextLinePrint(gr, font, "Output " & i, " ", top)
+            font.Dispose()
             font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
             Dim label As String
             ' OutputType is matched by its numeric value 0, 1 and 2. Any other value prints no
@@ -327,6 +330,7 @@ Public Class Pnl_D5212Q_Rev1
                         TextLinePrint(gr, font, label, "Input 4", top)
                 End Select
             End If
+            font.Dispose()
         Next
         ' This moves the report to the alarm page on the next PrintPage.
         CfgReport = 2
@@ -340,6 +344,7 @@ Public Class Pnl_D5212Q_Rev1
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Alarm A", "", top)
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         Select Case Pnl_Alarm1._AlarmType
             Case Pnl_Alarm.AlarmType.None
@@ -426,6 +431,7 @@ Public Class Pnl_D5212Q_Rev1
             Case Pnl_Alarm.AlarmFault.GoOff
                 TextLinePrint(gr, font, "In case of fault", "Go off", top)
         End Select
+        font.Dispose()
     End Sub
 
     ''' <summary>
@@ -473,6 +479,7 @@ Public Class Pnl_D5212Q_Rev1
         PrintFonts(2) = New Font("Arial", 1.016F, FontStyle.Regular, GraphicsUnit.Millimeter)
         PrintFonts(3) = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         PrintFonts(4) = New Font("Arial", 0.635F, FontStyle.Regular, GraphicsUnit.Millimeter)
+        CfgReport = 0
     End Sub
 
     ''' <summary>
@@ -1299,8 +1306,8 @@ Public Class Pnl_D5212Q_Rev1
     ''' HideTab calls in Load is kept.
     ''' </summary>
     Private Enum TabEnum As Integer
-        Calibration = 0
-        Debug = 1
+        Calibration = 1
+        Debug = 0
     End Enum
 
 #End Region
