@@ -499,16 +499,16 @@ Public Class Pnl_Debug
 
     ''' <summary>
     ''' Check boxes only. ALR1_FORCED_STATE is sent only through _Alr_FRC_Status, so the state last
-    ''' sent stays on the device. Switching on leaves INACTIVE checked and locked with ACTIVE
-    ''' clickable. Switching off checks INACTIVE and disables both.
+    ''' sent stays on the device. Switching on checks and locks the box of the state last sent and
+    ''' leaves the other clickable. Switching off checks INACTIVE and disables both.
     ''' </summary>
     Private Sub Alr_Enabled(CBOX_Active As CheckBox, CBOX_Inactive As CheckBox, Alr_Status As Boolean)
         Select Case Alr_Status
             Case True
-                CBOX_Inactive.Enabled = Not Alr_Status
-                CBOX_Inactive.Checked = Alr_Status
-                CBOX_Active.Enabled = Alr_Status
-                CBOX_Active.Checked = Not Alr_Status
+                CBOX_Inactive.Checked = (Alr_Sts = 0)
+                CBOX_Inactive.Enabled = Not CBOX_Inactive.Checked
+                CBOX_Active.Enabled = CBOX_Inactive.Checked
+                CBOX_Active.Checked = Not CBOX_Inactive.Checked
 
             Case False
                 CBOX_Inactive.Enabled = Alr_Status
@@ -521,10 +521,10 @@ Public Class Pnl_Debug
     End Sub
 
     ''' <summary>
-    ''' MouseClick is raised after the check box has toggled, so CheckState is already the new
-    ''' state. Toggling with the keyboard raises no MouseClick, so nothing is sent.
+    ''' Click is raised after the check box has toggled, so CheckState is already the new
+    ''' state. Toggling with the keyboard raises Click as well.
     ''' </summary>
-    Private Sub CBOX_LED_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_LED_SWITCH.MouseClick
+    Private Sub CBOX_LED_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_LED_SWITCH.Click
         Select Case CBOX_LED_SWITCH.CheckState
             Case CheckState.Checked
                 _Led_Switch = 1
@@ -671,33 +671,49 @@ Public Class Pnl_Debug
 
     Private Sub TXT_OUT1_FRC_VALUE_TextChanged(sender As Object, e As System.EventArgs) Handles TXT_OUT1_FRC_VALUE.LostFocus
         ' An empty box is left as is. Otherwise CShort limits the text to -32768..32767 and rounds
-        ' fractions (e.g. "007" becomes "7", "12.6" becomes "13"). Text outside that range raises
-        ' OverflowException, and non-numeric text raises InvalidCastException.
+        ' fractions (e.g. "007" becomes "7", "12.6" becomes "13"). Text outside that range and
+        ' non-numeric text are left as typed.
         If TXT_OUT1_FRC_VALUE.Text = "" Then
         Else
             ' This runs on LostFocus despite the handler's name.
-            TXT_OUT1_FRC_VALUE.Text = CInt(CShort(TXT_OUT1_FRC_VALUE.Text))
+            Try
+                TXT_OUT1_FRC_VALUE.Text = CInt(CShort(TXT_OUT1_FRC_VALUE.Text))
+            Catch ex As InvalidCastException
+            Catch ex As OverflowException
+            End Try
         End If
     End Sub
 
     Private Sub TXT_OUT2_FRC_VALUE_TextChanged(sender As Object, e As System.EventArgs) Handles TXT_OUT2_FRC_VALUE.LostFocus
         If TXT_OUT2_FRC_VALUE.Text = "" Then
         Else
-            TXT_OUT2_FRC_VALUE.Text = CInt(CShort(TXT_OUT2_FRC_VALUE.Text))
+            Try
+                TXT_OUT2_FRC_VALUE.Text = CInt(CShort(TXT_OUT2_FRC_VALUE.Text))
+            Catch ex As InvalidCastException
+            Catch ex As OverflowException
+            End Try
         End If
     End Sub
 
     Private Sub TXT_OUT3_FRC_VALUE_TextChanged(sender As Object, e As System.EventArgs) Handles TXT_OUT3_FRC_VALUE.LostFocus
         If TXT_OUT3_FRC_VALUE.Text = "" Then
         Else
-            TXT_OUT3_FRC_VALUE.Text = CInt(CShort(TXT_OUT3_FRC_VALUE.Text))
+            Try
+                TXT_OUT3_FRC_VALUE.Text = CInt(CShort(TXT_OUT3_FRC_VALUE.Text))
+            Catch ex As InvalidCastException
+            Catch ex As OverflowException
+            End Try
         End If
     End Sub
 
     Private Sub TXT_OUT4_FRC_VALUE_TextChanged(sender As Object, e As System.EventArgs) Handles TXT_OUT4_FRC_VALUE.LostFocus
         If TXT_OUT4_FRC_VALUE.Text = "" Then
         Else
-            TXT_OUT4_FRC_VALUE.Text = CInt(CShort(TXT_OUT4_FRC_VALUE.Text))
+            Try
+                TXT_OUT4_FRC_VALUE.Text = CInt(CShort(TXT_OUT4_FRC_VALUE.Text))
+            Catch ex As InvalidCastException
+            Catch ex As OverflowException
+            End Try
         End If
     End Sub
 
