@@ -44,6 +44,7 @@ Public Class Pnl_Fault_on_bus
             FltBusSelector = newValue
             CBox_CheckState()
             Me.Refresh()
+            RaiseEvent OnAnyChange(Me, EventArgs.Empty)
         End Set
     End Property
 
