@@ -29,7 +29,7 @@ Public Class Pnl_strain_calibration
     End Sub
 
     Private Function Reference_acquiring(ByVal msgInfo As String, ByVal User As Boolean, ByVal _MSG As String) As Boolean
-        Dim Ref_frm As New ReferenceCalib()
+        Using Ref_frm As New ReferenceCalib()
         If User = False Then
             Ref_frm.Lbl_Ref_Weight.Visible = False
             Ref_frm.Txt_Reference.Visible = False
@@ -65,6 +65,7 @@ Public Class Pnl_strain_calibration
                     Global_variables.D5264S.CalibInfo.In_Second_Exp.value = CInt((100000 / (Parent_pnl.Range)) * 524287.0)
 
                 End If
+                Global_variables.D5264S.CalibInfo.In_Second_Meas.value = Global_variables.D5264S.CalibInfo.In_Second_Exp.value
                 Global_variables.D5264S.CalibInfo.In_Second_Exp.WriteToSerial()
                 Global_variables.D5264S.CalibInfo.In_Second_Meas.WriteToSerial()
                 Global_variables.D5264S.CalibInfo.In_Second_Meas.value = Samples_acquiring(50)
@@ -73,6 +74,7 @@ Public Class Pnl_strain_calibration
             Case Windows.Forms.DialogResult.Cancel
                 Return (False)
         End Select
+        End Using
         Return (True)
     End Function
     Private Function Zero_acquiring(ByVal msgInfo As String) As Boolean
@@ -129,6 +131,11 @@ Public Class Pnl_strain_calibration
             If Not Parent_pnl.D5264S_Timer.Enabled Then Parent_pnl.D5264S_Timer.Enabled = True
             Global_variables.D5264S.CalibInfo.Read()
             ' Range must be set before acquiring, because the reference conversion divides by it.
+            Dim MaxRange As Double
+            If Not Double.TryParse(TXT_Strain_In_Max_user_range.Text.Trim, MaxRange) OrElse Math.Round(MaxRange) = 0 Then
+                MsgBox("Please enter a valid maximum range.", MsgBoxStyle.OkOnly, "D5264S")
+                Exit Sub
+            End If
             Parent_pnl.Range = TXT_Strain_In_Max_user_range.Text.Trim
             ' CInt throws if the text is not numeric. The minimum is kept as the negative of the
             ' maximum.
@@ -161,6 +168,11 @@ Public Class Pnl_strain_calibration
         Else
             If Not Parent_pnl.D5264S_Timer.Enabled Then Parent_pnl.D5264S_Timer.Enabled = True
             Global_variables.D5264S.CalibInfo.Read()
+            Dim MaxRange As Double
+            If Not Double.TryParse(TXT_Strain_In_Max_user_range.Text.Trim, MaxRange) OrElse Math.Round(MaxRange) = 0 Then
+                MsgBox("Please enter a valid maximum range.", MsgBoxStyle.OkOnly, "D5264S")
+                Exit Sub
+            End If
             Parent_pnl.Range = TXT_Strain_In_Max_user_range.Text.Trim
             Global_variables.D5264S.ConfigInfo.In_Max_Range.value = CInt(TXT_Strain_In_Max_user_range.Text)
             Global_variables.D5264S.ConfigInfo.In_Min_Range.value = Global_variables.D5264S.ConfigInfo.In_Max_Range.value * -1
