@@ -7,7 +7,7 @@ Imports System.Runtime.InteropServices
 Friend Class Chrono
     Private StartTime As ULong
     <DllImport("winmm.dll", EntryPoint:="timeGetTime", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
-    Private Shared Function timeGetTime() As UInt64 ' milliseconds
+    Private Shared Function timeGetTime() As UInt32 ' milliseconds
     End Function
     Friend Sub chronoStart()
         StartTime = timeGetTime()
@@ -21,7 +21,7 @@ Friend Class Chrono
         Else
             ' The counter wrapped between start and stop, so the span is counted across the wrap
             ' instead of subtracting directly.
-            chronoStop = ULong.MaxValue - StartTime + stopTime ' ms: complete to max ulong, then add to 1 (time to go to 0), then add the stopTime
+            chronoStop = CULng(UInteger.MaxValue) - StartTime + 1UL + stopTime ' ms: complete to max uinteger, then add to 1 (time to go to 0), then add the stopTime
         End If
     End Function
 End Class
