@@ -320,7 +320,7 @@ Public Class ModbusMaster
                 If (rxBuf.ItemByte(0) = addrSlave) And _
                     (rxBuf.ItemByte(1) = cmd) And _
                     (rxBuf.ItemByte(2) = Math.Ceiling(nParams / 8)) Then
-                    ReDim rxParams(System.Math.Ceiling(nParams / 8))
+                    ReDim rxParams(System.Math.Ceiling(nParams / 8) - 1)
                     ' Bytes are copied as received; unpacking the bits is left to the caller.
                     For i As Integer = 3 To ((3 + Math.Ceiling(nParams / 8)) - 1)
                         rxParams(i - 3) = rxBuf.ItemByte(i)
