@@ -57,6 +57,7 @@ Public Class ModbusSlave
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error!")
             If SerPort.IsOpen Then SerPort.Close()
             SerPort.Dispose()
+            Return
         End Try
         If Not SerPort Is Nothing Then
             ' Address 0 is refused and no handler is attached, so the slave never answers.
@@ -64,6 +65,7 @@ Public Class ModbusSlave
                 SlaveAddr = SlaveAddress
                 ' Raise DataReceived on the first byte so the quiet-time wait starts at once.
                 SerPort.ReceivedBytesThreshold = 1
+                RemoveHandler SerPort.DataReceived, AddressOf DataReceivedHandler
                 AddHandler SerPort.DataReceived, AddressOf DataReceivedHandler
             Else
                 MsgBox("Slave Address cannot be zero!", MsgBoxStyle.Critical, "Error!")
