@@ -71,6 +71,16 @@ Partial Public Class Pnl_D5060S_Rev0
     End Sub
 
     ''' <summary>
+    ''' Marks the configuration as changed only while Star is True, as the other panels do.
+    ''' </summary>
+    Private Sub OnAnyChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles PnL_Input1.OnAnyChange, PnL_Output1.OnAnyChange, PnL_Alarm1.OnAnyChange, PnL_TAG.OnAnyChange
+        If General.Star AndAlso Not IsNothing(Parent) Then
+            General.AnyChange = True
+            MainForm.UpdateTitle()
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Every _Parent is assigned before any Initialization call runs.
     ''' </summary>
     Private Sub D5060S_init()
