@@ -13,7 +13,7 @@ Public Class ModBus
             ' A file whose key differs is rejected only when its version text, dots removed, is
             ' greater than the key's, so files from older versions are still read. For example,
             ' "1.2.0" becomes "120" before comparing.
-            If (Buffer <> ConfigFileKey) And (Mid(Buffer, 34).Replace(".", "") > Mid(ConfigFileKey, 35).Replace(".", "")) Then 'This is in case of OLD version
+            If (Buffer <> ConfigFileKey) And (Mid(Buffer, 35).Replace(".", "") > Mid(ConfigFileKey, 35).Replace(".", "")) Then 'This is in case of OLD version
                 MsgError("SWC5090 Configuration File Format Incorrect!")
                 RDR.Close()
                 Return False
