@@ -851,6 +851,7 @@ Public Class ASCII_MenuItems
             ' The old panel is taken off the form before the reference is cleared, so it no longer
             ' shows.
             FormMain.Controls.Remove(General.CurrentPanel)
+            If General.CurrentPanel IsNot Nothing Then General.CurrentPanel.Dispose()
             General.CurrentPanel = Nothing
         End If
 
