@@ -241,6 +241,7 @@ Public Class ModBus_MenuItems
         If D5000ModelIndex > 0 Then
             If Not MsgYesNo("Configuration will be reset to " & DeviceName & " Default!" & vbCrLf & " Proceed?") Then Return False
             FormMain.Controls.Remove(CurrentPanel)
+            If CurrentPanel IsNot Nothing Then CurrentPanel.Dispose()
             CurrentPanel = Nothing
         End If
 
