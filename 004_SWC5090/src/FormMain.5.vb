@@ -220,6 +220,7 @@ Partial Public Class FormMain
                     ' disabled below, so their handlers, which use CurrentPanel, cannot be
                     ' reached.
                     Controls.Remove(General.CurrentPanel)
+                    If General.CurrentPanel IsNot Nothing Then General.CurrentPanel.Dispose()
                     General.CurrentPanel = Nothing
                     Refresh()
                     ControlBox = True 'CLOSE BUTTON ON
