@@ -50,10 +50,12 @@ Public Class CC_TextBoxRO
         End Get
         Set(ByVal value As Boolean)
             LB_Color.Visible = value
+            __ColorVisible = value
             ControlResize()
             ControlPaint()
         End Set
     End Property
+    Private __ColorVisible As Boolean = True
 
     ' ----------------------------------------------------------------------------------
     '   Public Property Text
@@ -134,7 +136,7 @@ Public Class CC_TextBoxRO
         Me.LB_Color.Height = Me.ClientSize.Height
 
         '' Label Left
-        If Me.LB_Color.Visible Then
+        If __ColorVisible Then
             ' With the box hidden, both the caption and the value label shift left by 10, since
             ' LB_Text follows LB_Label.Right.
             Me.LB_Label.Left = Me.LB_Color.Right
