@@ -33,6 +33,7 @@ Public Class ModbusSlave
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error!")
             If SerPort.IsOpen Then SerPort.Close()
             SerPort.Dispose()
+            Return
         End Try
 
         If SerPort IsNot Nothing Then
