@@ -830,7 +830,7 @@ Public Class D5072Vars
 
             If Not instCode.Write(GlobalVars.addrSlave) OrElse
             Not optCode.Write(GlobalVars.addrSlave) OrElse
-            Not optCode.Write(GlobalVars.addrSlave) Then
+            Not hwCode.Write(GlobalVars.addrSlave) Then
                 Return False
             End If
 
