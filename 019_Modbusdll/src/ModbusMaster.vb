@@ -60,7 +60,7 @@ Public Class ModbusMaster
     End Function
 
     ''' <summary>
-    ''' An open failure is only shown in a message box; the caller gets no result.
+    ''' An open failure is shown in a message box and then passed on to the caller.
     ''' </summary>
     Public Sub MasterInit(ByVal ComName As String, ByVal _Endian As Endianness)
         If SerPort.IsOpen Then SerPort.Close()
@@ -77,6 +77,7 @@ Public Class ModbusMaster
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error!")
             If SerPort.IsOpen Then SerPort.Close()
             SerPort.Dispose()
+            Throw
         End Try
     End Sub
 
@@ -350,7 +351,7 @@ Public Class ModbusMaster
         Dim txBuf As New byteArr
 
         If subF <> 0 Then
-            rxBuf = Nothing
+            rxParams = Nothing
             Diagnostics = False
             Exit Function
         Else
