@@ -174,8 +174,7 @@ Public Class ModbusSlave
                 Case 8 ' Diagnostics
                     txBuf.AddByte(8)
 
-                    ' Only sub-function 0 adds data. Any other sub-function replies with just the
-                    ' address and 8, plus the CRC.
+                    ' Only sub-function 0 is answered. Any other sub-function gets no reply.
                     Select Case rxBuf.ItemUshort(2) 'SubFunction
                         Case 0 ' Return query data (Loop-Back)
                             txBuf.AddUshort(0)
@@ -184,9 +183,11 @@ Public Class ModbusSlave
                                 txBuf.AddByte(rxBuf.ItemByte(i))
                             Next
                         Case Else
+                            Exit Sub
                     End Select
-                ' Unsupported functions still get a reply holding only the address and CRC.
+                ' Unsupported functions get no reply.
                 Case Else ' others not supported
+                    Exit Sub
             End Select
 
 
