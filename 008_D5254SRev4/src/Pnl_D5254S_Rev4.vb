@@ -24,8 +24,8 @@ Public Class Pnl_D5254S_Rev4
     ''' into Main_Tab.TabPages.
     ''' </summary>
     Private Enum TabEnum
-        Calibration = 0 'Tab for FRC1 command and parameter calibration'
-        Debug = 1 'Tab with all parameter enable to change in debug mode'
+        Calibration = 1 'Tab for FRC1 command and parameter calibration'
+        Debug = 0 'Tab with all parameter enable to change in debug mode'
     End Enum
 
 #Region "Report_printing"
@@ -344,7 +344,9 @@ Public Class Pnl_D5254S_Rev4
 
         ' The logo sits at 15,15 with a size of 68 x 16 mm, inside the top band that ends at y =
         ' 35. The band from 35 to 47 holds the model, serial and date line.
-        e.Graphics.DrawImage(My.Resources.FENDALIO_RGB_01, 15, 15, 68, 16)
+        Using logo As Bitmap = My.Resources.FENDALIO_RGB_01
+            e.Graphics.DrawImage(logo, 15, 15, 68, 16)
+        End Using
         e.Graphics.DrawRectangle(line, 10, 10, 180, 265)
         e.Graphics.DrawLine(line, 10, 35, 190, 35)
         e.Graphics.DrawLine(line, 10, 47, 190, 47)
