@@ -53,10 +53,10 @@ Public Class Pnl_Chart
     End Sub
 
     ''' <summary>
-    ''' This passes the radio button and the mouse arguments straight through to the listener.
+    ''' This passes the radio button that became checked, by mouse or keyboard, to the listener.
     ''' </summary>
-    Public Sub Pnl_OnAnyChange(ByVal sender As Object, ByVal e As EventArgs) Handles RB_Input.MouseClick, RB_Output.MouseClick
-        RaiseEvent MonitoringChange(sender, e)
+    Public Sub Pnl_OnAnyChange(ByVal sender As Object, ByVal e As EventArgs) Handles RB_Input.CheckedChanged, RB_Output.CheckedChanged
+        If CType(sender, RadioButton).Checked Then RaiseEvent MonitoringChange(sender, e)
     End Sub
 
 #Region "Properties"
@@ -411,6 +411,7 @@ Public Class Pnl_Chart
     Public Sub Series_initialization(ByVal Y_Data As Integer)
         Chart.Series.Clear()
         Serie = New DataVisualization.Charting.Series
+        Serie.Name = Serie_Name
         Chart.Series.Add(Serie)
         Serie.Color = Color.Red
         Serie.BorderWidth = 1
