@@ -56,11 +56,10 @@ Public Class Pnl_Chart
         Series_initialization(0)
     End Sub
     ''' <summary>
-    ''' Only mouse clicks raise MonitoringChange. A channel picked with the keyboard does not raise
-    ''' it.
+    ''' This is raised once when a button becomes checked, whether by mouse or keyboard.
     ''' </summary>
-    Public Sub Pnl_OnAnyChange(sender As Object, e As EventArgs) Handles RB_IN4.MouseClick, RB_IN3.MouseClick, RB_IN2.MouseClick, RB_IN1.MouseClick, RB_OUT1.MouseClick, RB_OUT2.MouseClick, RB_OUT3.MouseClick, RB_OUT4.MouseClick
-        RaiseEvent MonitoringChange(sender, e)
+    Public Sub Pnl_OnAnyChange(sender As Object, e As EventArgs) Handles RB_IN4.CheckedChanged, RB_IN3.CheckedChanged, RB_IN2.CheckedChanged, RB_IN1.CheckedChanged, RB_OUT1.CheckedChanged, RB_OUT2.CheckedChanged, RB_OUT3.CheckedChanged, RB_OUT4.CheckedChanged
+        If CType(sender, RadioButton).Checked Then RaiseEvent MonitoringChange(sender, e)
     End Sub
 
 #Region "Properties"
