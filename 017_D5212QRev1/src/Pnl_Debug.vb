@@ -548,31 +548,31 @@ Public Class Pnl_Debug
 
     End Sub
 
-    Private Sub CBOX_GREEN_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_GREEN.MouseClick
+    Private Sub CBOX_GREEN_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_GREEN.Click
         _Led_Green = CBox_CheckState(CBOX_GREEN) * 2
         Led_configuration()
 
     End Sub
 
-    Private Sub CBOX_FAULT1_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_FAULT1.MouseClick
+    Private Sub CBOX_FAULT1_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_FAULT1.Click
         _Led_FLT1 = CBox_CheckState(CBOX_FAULT1) * 4
         Led_configuration()
 
     End Sub
 
-    Private Sub CBOX_FAULT2_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_FAULT2.MouseClick
+    Private Sub CBOX_FAULT2_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_FAULT2.Click
         _Led_FLT2 = CBox_CheckState(CBOX_FAULT2) * 8
         Led_configuration()
 
     End Sub
 
-    Private Sub CBOX_FAULT3_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_FAULT3.MouseClick
+    Private Sub CBOX_FAULT3_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_FAULT3.Click
         _Led_FLT3 = CBox_CheckState(CBOX_FAULT3) * 16
         Led_configuration()
 
     End Sub
 
-    Private Sub CBOX_FAULT4_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_FAULT4.MouseClick
+    Private Sub CBOX_FAULT4_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_FAULT4.Click
         _Led_FLT4 = CBox_CheckState(CBOX_FAULT4) * 32
         Led_configuration()
 
@@ -587,21 +587,21 @@ Public Class Pnl_Debug
 
     End Sub
 
-    Private Sub CBOX_ALARM_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_ALARM.MouseClick
+    Private Sub CBOX_ALARM_MouseClick(sender As Object, e As System.EventArgs) Handles CBOX_ALARM.Click
         _Led_Alr = CBox_CheckState(CBOX_ALARM) * 128
         Led_configuration()
     End Sub
 
     'INPUTS
 
-    Private Sub CB_FRC_ALARM_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_FRC_ALARM_SWITCH.MouseClick
+    Private Sub CB_FRC_ALARM_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_FRC_ALARM_SWITCH.Click
         ' The alarm force switch also resends the current LED mask through Led_configuration.
         _Alr_Switch = CBox_CheckState(CB_FRC_ALARM_SWITCH)
         Led_configuration()
 
     End Sub
 
-    Private Sub CB_ALR_INACTIVE_MouseClick(sender As Object, e As System.EventArgs) Handles CB_ALR_INACTIVE.MouseClick
+    Private Sub CB_ALR_INACTIVE_MouseClick(sender As Object, e As System.EventArgs) Handles CB_ALR_INACTIVE.Click
 
         ' INACTIVE is enabled only while unchecked, so this click always checks it. The state 0 is
         ' sent before the boxes are swapped.
@@ -614,7 +614,7 @@ Public Class Pnl_Debug
 
     End Sub
 
-    Private Sub CB_ALR_ACTIVE_MouseClick(sender As Object, e As System.EventArgs) Handles CB_ALR_ACTIVE.MouseClick
+    Private Sub CB_ALR_ACTIVE_MouseClick(sender As Object, e As System.EventArgs) Handles CB_ALR_ACTIVE.Click
         ' This mirrors the INACTIVE handler with state 1. The pair behaves like two radio buttons.
         _Alr_FRC_Status = 1
         CB_ALR_INACTIVE.Checked = Not CB_ALR_ACTIVE.Checked
@@ -624,35 +624,35 @@ Public Class Pnl_Debug
 
     End Sub
 
-    Private Sub CB_IN1_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_IN1_FRC_SWITCH.MouseClick
+    Private Sub CB_IN1_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_IN1_FRC_SWITCH.Click
         _In1_Switch = CBox_CheckState(CB_IN1_FRC_SWITCH)
     End Sub
 
-    Private Sub CB_IN2_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_IN2_FRC_SWITCH.MouseClick
+    Private Sub CB_IN2_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_IN2_FRC_SWITCH.Click
         _In2_Switch = CBox_CheckState(CB_IN2_FRC_SWITCH)
     End Sub
 
-    Private Sub CB_IN3_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_IN3_FRC_SWITCH.MouseClick
+    Private Sub CB_IN3_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_IN3_FRC_SWITCH.Click
         _In3_Switch = CBox_CheckState(CB_IN3_FRC_SWITCH)
     End Sub
 
-    Private Sub CB_IN4_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_IN4_FRC_SWITCH.MouseClick
+    Private Sub CB_IN4_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_IN4_FRC_SWITCH.Click
         _In4_Switch = CBox_CheckState(CB_IN4_FRC_SWITCH)
     End Sub
 
-    Private Sub CB_OUT1_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_OUT1_FRC_SWITCH.MouseClick
+    Private Sub CB_OUT1_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_OUT1_FRC_SWITCH.Click
         _Out1_Switch = CBox_CheckState(CB_OUT1_FRC_SWITCH)
     End Sub
 
-    Private Sub CB_OUT2_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_OUT2_FRC_SWITCH.MouseClick
+    Private Sub CB_OUT2_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_OUT2_FRC_SWITCH.Click
         _Out2_Switch = CBox_CheckState(CB_OUT2_FRC_SWITCH)
     End Sub
 
-    Private Sub CB_OUT3_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_OUT3_FRC_SWITCH.MouseClick
+    Private Sub CB_OUT3_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_OUT3_FRC_SWITCH.Click
         _Out3_Switch = CBox_CheckState(CB_OUT3_FRC_SWITCH)
     End Sub
 
-    Private Sub CB_OUT4_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_OUT4_FRC_SWITCH.MouseClick
+    Private Sub CB_OUT4_FRC_SWITCH_MouseClick(sender As Object, e As System.EventArgs) Handles CB_OUT4_FRC_SWITCH.Click
         _Out4_Switch = CBox_CheckState(CB_OUT4_FRC_SWITCH)
     End Sub
 
