@@ -364,7 +364,7 @@ Public Class Pnl_Debug
         TXT_COMMUNICATION_ERRORS.Clear()
     End Sub
 
-    Private Sub CBOX_LED_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_LED_SWITCH.MouseClick
+    Private Sub CBOX_LED_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_LED_SWITCH.Click
         Select Case CBOX_LED_SWITCH.CheckState
             Case CheckState.Checked
                 _Led_Switch = 1
@@ -385,64 +385,64 @@ Public Class Pnl_Debug
 
 
     ' green led: 2= BIT1
-    Private Sub CBOX_GREEN_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_GREEN.MouseClick
+    Private Sub CBOX_GREEN_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_GREEN.Click
         ' The product is a Double (0 or 2) and is narrowed implicitly to Byte on assignment.
         _Led_Green = CBox_CheckState(CBOX_GREEN) * 2.0
         Led_configuration()
     End Sub
 
     ' alarm A: 8=BIT3
-    Private Sub CBOX_ALARM_A_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_ALARM_A.MouseClick
+    Private Sub CBOX_ALARM_A_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_ALARM_A.Click
         _Led_Alr_A = CBox_CheckState(CBOX_ALARM_A) * 8.0
         Led_configuration()
     End Sub
 
     'alarm B: 16=BIT4
-    Private Sub CBOX_ALARM_B_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_ALARM_B.MouseClick
+    Private Sub CBOX_ALARM_B_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_ALARM_B.Click
         _Led_Alr_B = CBox_CheckState(CBOX_ALARM_B) * 16.0
         Led_configuration()
     End Sub
     'Alarme A Contact
-    Private Sub CBOX_ALRA_CONTACT_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_ALRA_CONTACT.MouseClick
+    Private Sub CBOX_ALRA_CONTACT_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_ALRA_CONTACT.Click
         _Alr_A_Contact = CBox_CheckState(CBOX_ALRA_CONTACT) * 32.0
         Led_configuration()
     End Sub
     'Alarm B Contact
-    Private Sub CBOX_ALRB_CONTACT_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_ALRB_CONTACT.MouseClick
+    Private Sub CBOX_ALRB_CONTACT_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_ALRB_CONTACT.Click
         _Alr_B_Contact = CBox_CheckState(CBOX_ALRB_CONTACT) * 64.0
         Led_configuration()
     End Sub
 
     ' Fault\ Burnout led: 4=BIT2
-    Private Sub CBOX_FLT_BRN_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_FLT_BRN.MouseClick
+    Private Sub CBOX_FLT_BRN_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBOX_FLT_BRN.Click
         _Led_FLT_BRN = CBox_CheckState(CBOX_FLT_BRN) * 4.0
         Led_configuration()
     End Sub
 
 
     'control panel checkbox for input forced value
-    Private Sub CB_IN_FRC_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_IN_FRC_SWITCH.MouseClick
+    Private Sub CB_IN_FRC_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_IN_FRC_SWITCH.Click
         _In_Switch = CBox_CheckState(CB_IN_FRC_SWITCH)
     End Sub
 
 
     'control panel checkbox for output forced value
-    Private Sub CB_OUT_FRC_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_OUT_FRC_SWITCH.MouseClick
+    Private Sub CB_OUT_FRC_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_OUT_FRC_SWITCH.Click
         _Out_Switch = CBox_CheckState(CB_OUT_FRC_SWITCH)
     End Sub
 
     'control panel checkbox for alarm A forced value
-    Private Sub CB_FRC_ALARM_A_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_FRC_ALARM_A_SWITCH.MouseClick
+    Private Sub CB_FRC_ALARM_A_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_FRC_ALARM_A_SWITCH.Click
         _Alr_A_Switch = CBox_CheckState(CB_FRC_ALARM_A_SWITCH)
     End Sub
 
     'control panel checkbox for alarm B forced value
-    Private Sub CB_FRC_ALARM_B_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_FRC_ALARM_B_SWITCH.MouseClick
+    Private Sub CB_FRC_ALARM_B_SWITCH_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_FRC_ALARM_B_SWITCH.Click
         _Alr_B_Switch = CBox_CheckState(CB_FRC_ALARM_B_SWITCH)
     End Sub
 
     'alarm inactivate control panel
-    Private Sub CB_ALR_A_INACTIVE_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ALR_A_INACTIVE.MouseClick
+    Private Sub CB_ALR_A_INACTIVE_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ALR_A_INACTIVE.Click
         _Alr_A_FRC_Status = Alr_Status.Inactive
         CB_ALR_A_ACTIVE.Checked = Not (CB_ALR_A_INACTIVE.Checked)
         CB_ALR_A_INACTIVE.Enabled = Not (CB_ALR_A_INACTIVE.Checked)
@@ -451,8 +451,8 @@ Public Class Pnl_Debug
     End Sub
 
     'alarm active control panel
-    Private Sub CB_ALR_A_ACTIVE_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ALR_A_ACTIVE.MouseClick
-        ' MouseClick runs after the box has toggled. Disabling the clicked box and enabling its
+    Private Sub CB_ALR_A_ACTIVE_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ALR_A_ACTIVE.Click
+        ' Click runs after the box has toggled. Disabling the clicked box and enabling its
         ' partner makes the pair act like radio buttons, so the forced state cannot be left
         ' unchecked.
         _Alr_A_FRC_Status = Alr_Status.Active
@@ -464,7 +464,7 @@ Public Class Pnl_Debug
     End Sub
 
     'alarm inactivate control panel
-    Private Sub CB_ALR_B_INACTIVE_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ALR_B_INACTIVE.MouseClick
+    Private Sub CB_ALR_B_INACTIVE_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ALR_B_INACTIVE.Click
         _Alr_B_FRC_Status = Alr_Status.Inactive
         CB_ALR_B_ACTIVE.Checked = Not (CB_ALR_B_INACTIVE.Checked)
         CB_ALR_B_INACTIVE.Enabled = Not (CB_ALR_B_INACTIVE.Checked)
@@ -472,7 +472,7 @@ Public Class Pnl_Debug
     End Sub
 
     'alarm active control panel
-    Private Sub CB_ALR_B_ACTIVE_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ALR_B_ACTIVE.MouseClick
+    Private Sub CB_ALR_B_ACTIVE_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_ALR_B_ACTIVE.Click
         _Alr_B_FRC_Status = Alr_Status.Active
         ' ACTIVE is checked at this point, so CInt(Not True) gives 0, which is Unchecked.
         CB_ALR_B_INACTIVE.CheckState = CInt(Not (CB_ALR_B_ACTIVE.Checked))
