@@ -99,7 +99,7 @@ Public Class Pnl_Alarm
     ''' SelectionChangeCommitted fires only on user picks, so values set through the properties are
     ''' not reported to the host. Text boxes report when they lose focus.
     ''' </summary>
-    Public Sub Pnl_OnAnyChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXT_DelayOFF.LostFocus, TXT_DelayON.LostFocus, TXT_HighHysteresis.LostFocus, TXT_HighThreshold.LostFocus, TXT_LowHysteresis.LostFocus, TXT_LowThreshold.LostFocus, CB_InCaseOfFault.SelectionChangeCommitted, CB_Type.SelectionChangeCommitted, CB_Condition.SelectionChangeCommitted, CB_Input_selector.SelectionChangeCommitted, CB_OperationsSelector.SelectionChangeCommitted, CB_Input_B_selector.SelectionChangeCommitted, CBOX_OutOfRange.MouseClick
+    Public Sub Pnl_OnAnyChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXT_DelayOFF.Validated, TXT_DelayON.Validated, TXT_HighHysteresis.Validated, TXT_HighThreshold.Validated, TXT_LowHysteresis.Validated, TXT_LowThreshold.Validated, CB_InCaseOfFault.SelectionChangeCommitted, CB_Type.SelectionChangeCommitted, CB_Condition.SelectionChangeCommitted, CB_Input_selector.SelectionChangeCommitted, CB_OperationsSelector.SelectionChangeCommitted, CB_Input_B_selector.SelectionChangeCommitted, CBOX_OutOfRange.Click, CBox_AlrLock.Click
         RaiseEvent OnAnyChange(sender, e)
     End Sub
 
@@ -491,7 +491,7 @@ Public Class Pnl_Alarm
 
                 Objects_enabled(False, False, True, True, True, True, True, True)
             Case AlarmType.Window
-                Objects_enabled(True, True, True, True, True, True, True, True)
+                Objects_enabled(True, True, True, True, True, True, False, True)
                 _AlarmLock = AlarmLock.Inactive
             Case AlarmType.FaultRepeater
 
@@ -527,7 +527,7 @@ Public Class Pnl_Alarm
 
         CBOX_OutOfRange.Enabled = CB_Enabled
         LB_Faults.Enabled = CB_Enabled
-        CB_InCaseOfFault.Enabled = CB_Enabled
+        CB_InCaseOfFault.Enabled = CB_Enabled And Alr_Flt_Mask = AlarmMask.Active
         LB_InCaseOfFault.Enabled = CB_Enabled
 
     End Sub
