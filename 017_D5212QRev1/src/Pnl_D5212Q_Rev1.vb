@@ -503,7 +503,9 @@ Public Class Pnl_D5212Q_Rev1
         e.Graphics.ScaleTransform(3.937008F, 3.937008F)
         pen = New Pen(Color.Black, 0.1F)
         strFormat.Alignment = StringAlignment.Center
-        e.Graphics.DrawImage(My.Resources.FENDALIO_RGB_01, 15, 15, 68, 16)
+        Using logo As Bitmap = My.Resources.FENDALIO_RGB_01
+            e.Graphics.DrawImage(logo, 15, 15, 68, 16)
+        End Using
         ' The border runs from x 10 to 190 and y 10 to 275 mm. Header rules sit at 35 and 47, and
         ' every section starts its rows at 47.
         e.Graphics.DrawRectangle(pen, 10, 10, 180, 265)
@@ -1201,23 +1203,23 @@ Public Class Pnl_D5212Q_Rev1
     Public Function ModuleEepromStore() As Boolean
         EpromStore = True
         Dim command As Short = 2
-        If Not SerialWriteInt16(464, command) Then Return False
+        If Not SerialWriteInt16(464, command) Then EpromStore = False : Return False
         System.Threading.Thread.Sleep(200)
         If TestPhase Then
             command = 3
-            If Not SerialWriteInt16(464, command) Then Return False
+            If Not SerialWriteInt16(464, command) Then EpromStore = False : Return False
             System.Threading.Thread.Sleep(200)
         End If
         If TestPhase Or DebugMode Then
             command = 4
-            If Not SerialWriteInt16(464, command) Then Return False
+            If Not SerialWriteInt16(464, command) Then EpromStore = False : Return False
             System.Threading.Thread.Sleep(200)
         End If
         command = 8
-        If Not SerialWriteInt16(464, command) Then Return False
+        If Not SerialWriteInt16(464, command) Then EpromStore = False : Return False
         System.Threading.Thread.Sleep(200)
         command = 1
-        If Not SerialWriteInt16(464, command) Then Return False
+        If Not SerialWriteInt16(464, command) Then EpromStore = False : Return False
         System.Threading.Thread.Sleep(1000)
         EpromStore = False
         Return True
