@@ -171,7 +171,9 @@ Partial Public Class Pnl_D5072_Rev3
 
         ' After the scale above, coordinates are millimetres. The 100/25.4 factor turns the
         ' default 1/100-inch page unit into 1 mm, so the border is 180 × 265 mm at a 10 mm offset.
-        e.Graphics.DrawImage(My.Resources.FENDALIO_RGB_01, 15, 15, 68, 16)
+        Using logo As Bitmap = My.Resources.FENDALIO_RGB_01
+            e.Graphics.DrawImage(logo, 15, 15, 68, 16)
+        End Using
 
         'draws a square to indicate the borders of the label
         e.Graphics.DrawRectangle(PrintPen, 10, 10, 180, 265)
@@ -311,9 +313,9 @@ Partial Public Class Pnl_D5072_Rev3
         ' Disabled during the write so the configuration cannot change while it is being sent.
         Me.Enabled = False
         '-----------------------------------------------
-        D5072.ConfigInfo.Write()
+        Dim ok As Boolean = D5072.ConfigInfo.Write()
         '--------------------------------------
         Me.Enabled = True
-        Return True
+        Return ok
     End Function
 End Class
