@@ -182,6 +182,7 @@ Partial Public Class Pnl_D5072_Rev3
 
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, Output._OutputId, "", top)
+        font.Dispose()
 
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Function", OutputCfg.AO_Function, top)
@@ -197,8 +198,10 @@ Partial Public Class Pnl_D5072_Rev3
         TextLinePrint(gr, font, "Damping factor [s]", OutputCfg.DFactor, top)
 
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.9652F, FontStyle.Bold, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Faults conditions", "", top)
+        font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         If OutputCfg.FltMask = 0 Then
             TextLinePrint(gr, font, "No fault condition has been selected", "", top)
@@ -210,6 +213,7 @@ Partial Public Class Pnl_D5072_Rev3
             Next
         End If
         TextLinePrint(gr, font, "", "", top)
+        font.Dispose()
 
         General.CfgReport = 2
     End Sub
