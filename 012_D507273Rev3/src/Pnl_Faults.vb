@@ -223,7 +223,7 @@ Public Class Pnl_Faults
 
     End Sub
 
-    Private Sub CBOX_Ch1_IntFault_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_IntFault.MouseClick
+    Private Sub CBOX_Ch1_IntFault_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_IntFault.Click
         If SkipEvents = True Then Exit Sub
         ' Internal fault is bit 0 whatever the output function.
         Dim mask As UShort = &H0S
@@ -237,16 +237,14 @@ Public Class Pnl_Faults
         End Select
         Select Case CBOX_IntFault.CheckState
             Case CheckState.Checked
-                ' Adding and subtracting only work as set and clear while the box state matches
-                ' the bit. The box must be unchecked with the bit clear before a check, and the
-                ' reverse before an uncheck.
-                _FaultMask += mask
+                ' Setting or clearing bit 0 leaves the other bits of the mask untouched.
+                _FaultMask = _FaultMask Or CShort(mask)
             Case CheckState.Unchecked
-                _FaultMask -= mask
+                _FaultMask = _FaultMask And Not CShort(mask)
         End Select
     End Sub
 
-    Private Sub CBOX_Ch1_BurnoOut_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_BurnoOut.MouseClick
+    Private Sub CBOX_Ch1_BurnoOut_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_BurnoOut.Click
         If SkipEvents = True Then Exit Sub
         Dim mask As UShort = &H0S
         Select Case _OutputFunction
@@ -265,7 +263,7 @@ Public Class Pnl_Faults
         End Select
     End Sub
 
-    Private Sub CBOX_Ch1_CJunction_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_CJunction.MouseClick
+    Private Sub CBOX_Ch1_CJunction_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_CJunction.Click
         If SkipEvents = True Then Exit Sub
         Dim mask As UShort = &H0S
         Select Case _OutputFunction
@@ -284,7 +282,7 @@ Public Class Pnl_Faults
         End Select
     End Sub
 
-    Private Sub CBOX_Ch1_CableRes_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_CableRes.MouseClick
+    Private Sub CBOX_Ch1_CableRes_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_CableRes.Click
         If SkipEvents = True Then Exit Sub
         Dim mask As UShort = &H0S
         Select Case _OutputFunction
@@ -303,7 +301,7 @@ Public Class Pnl_Faults
         End Select
     End Sub
 
-    Private Sub CBOX_Ch1_InOutOfSpec_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_InOutOfSpec.MouseClick
+    Private Sub CBOX_Ch1_InOutOfSpec_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_InOutOfSpec.Click
         If SkipEvents = True Then Exit Sub
         Dim mask As UShort = &H0S
         Select Case _OutputFunction
@@ -322,7 +320,7 @@ Public Class Pnl_Faults
         End Select
     End Sub
 
-    Private Sub CBOX_Ch1_OutSaturation_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_OutSaturation.MouseClick
+    Private Sub CBOX_Ch1_OutSaturation_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOX_OutSaturation.Click
         If SkipEvents = True Then Exit Sub
         Dim mask As UShort = &H0S
         Select Case _OutputFunction
