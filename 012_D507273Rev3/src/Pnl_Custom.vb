@@ -341,7 +341,8 @@ Public Class Pnl_Custom
                 ColIndPrec = I Mod 10
                 RowInd = Math.Truncate((I + 1) / 10)
                 ColInd = (I + 1) Mod 10
-                If Me.dgvCustomC.Rows(RowInd).Cells(ColInd).Value.ToString.Contains(",") Or Me.dgvCustomC.Rows(RowInd).Cells(ColInd).Value.ToString.Contains(".") Then
+                If Convert.ToString(Me.dgvCustomC.Rows(RowInd).Cells(ColInd).Value).Contains(",") Or Convert.ToString(Me.dgvCustomC.Rows(RowInd).Cells(ColInd).Value).Contains(".") Or _
+                    Convert.ToString(Me.dgvCustomC.Rows(RowIndPrec).Cells(ColIndPrec).Value).Contains(",") Or Convert.ToString(Me.dgvCustomC.Rows(RowIndPrec).Cells(ColIndPrec).Value).Contains(".") Then
                     MsgBox("There are some errors in Custom Sensor configuration" & vbNewLine & _
                            "Check the value in the highlighted cell.The Inserted value must be an integer." & vbNewLine & vbNewLine & _
                            "Please verify then retry. ", MsgBoxStyle.Critical, "Custom Sensor")
