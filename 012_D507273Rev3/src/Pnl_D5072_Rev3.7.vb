@@ -42,7 +42,11 @@ Partial Public Class Pnl_D5072_Rev3
             ReadModule = False
             Star = False
             MainForm.UpdateTitle()
-            ReadFromModule()
+            If Not ReadFromModule() Then
+                Btn_Read = False
+                MainForm.ShowWaitingPanel(False)
+                Exit Sub
+            End If
             Btn_Read = False
             MainForm.ShowWaitingPanel(False)
             ' After the read, no unsaved changes or file name are kept, so the title shows
