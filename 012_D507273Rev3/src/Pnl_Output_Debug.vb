@@ -198,11 +198,11 @@ Public Class Pnl_Output_Debug
     Private Sub BT_StoreCalib_Click(sender As Object, e As EventArgs) Handles BT_StoreCalib.Click
         ' The expected values are read from their boxes only here, unlike the measured values,
         ' which are committed on LostFocus.
-        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_1.value = GlobalVars.FromStringFormatNoSens(TXT_Exp_Low_Out1.Text, 1, 0)
-        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_1.value = GlobalVars.FromStringFormatNoSens(TXT_Exp_High_Out1.Text, 1, 0)
+        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_1.value = GlobalVars.FromStringFormatNoSens(TXT_Exp_Low_Out1.Text, 0, 1)
+        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_1.value = GlobalVars.FromStringFormatNoSens(TXT_Exp_High_Out1.Text, 0, 1)
 
-        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_2.value = GlobalVars.FromStringFormatNoSens(TXT_Exp_Low_Out2.Text, 1, 0)
-        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_2.value = GlobalVars.FromStringFormatNoSens(TXT_Exp_High_Out2.Text, 1, 0)
+        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_Low_2.value = GlobalVars.FromStringFormatNoSens(TXT_Exp_Low_Out2.Text, 0, 1)
+        GlobalVars.D5072.CalibInfo.Out_Calib_Expected_High_2.value = GlobalVars.FromStringFormatNoSens(TXT_Exp_High_Out2.Text, 0, 1)
 
         ' The calibration write comes before the store calls, so the store request is issued only
         ' after the edited values have been sent.
