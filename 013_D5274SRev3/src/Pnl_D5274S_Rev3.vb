@@ -363,7 +363,9 @@ Partial Public Class Pnl_D5274S_Rev3
 
         str_format.Alignment = StringAlignment.Center
 
-        e.Graphics.DrawImage(My.Resources.FENDALIO_RGB_01, 15, 15, 68, 16)
+        Using logo As Bitmap = My.Resources.FENDALIO_RGB_01
+            e.Graphics.DrawImage(logo, 15, 15, 68, 16)
+        End Using
 
         e.Graphics.DrawRectangle(pn, 10, 10, 180, 265)
 
@@ -388,7 +390,7 @@ Partial Public Class Pnl_D5274S_Rev3
 
             e.Graphics.DrawLine(pn, 10, 275, 190, 275)
 
-            e.Graphics.DrawLine(pn, 100, 265, 100, 265)
+            e.Graphics.DrawLine(pn, 100, 257, 100, 265)
 
 
             e.Graphics.DrawString("Notes:", PrintFonts(3), Brushes.Black, 13, 243)
