@@ -457,7 +457,7 @@ Public Class Pnl_Input
                 CB_ColdJunctionSource.Enabled = True
                 TXT_ColdJunctionReference.Enabled = True
             Case Else
-                _ColdJunctionSource = 1
+                _ColdJunctionSource = SetCJunctSource(0)
                 _ColdJunctionReference = 0
                 CB_ColdJunctionSource.Enabled = False
                 TXT_ColdJunctionReference.Enabled = False
@@ -892,7 +892,7 @@ Public Class Pnl_Input
         value /= 10 ^ maxDp
         Dim sign As Double = Math.Sign(value)
         Dim temp = Math.Abs(value)
-        Dim myVal = Convert.ToString(temp).Split(".")(0)
+        Dim myVal = Convert.ToString(temp, System.Globalization.CultureInfo.InvariantCulture).Split(".")(0)
         If decPlaces > 0 Then
             Do While myVal.Length < decPlaces + 1
                 myVal = "0" + myVal
