@@ -2019,7 +2019,7 @@ Partial Public Class Pnl_5263_Rev0
 
         ' Value.Text is a property passed ByRef, so VB copies the adjusted string back into the
         ' text box after the call. Non-numeric text becomes the field's MaxValue.
-        Txt_Box_Parser(Value.Text, TmpStru2.MinValue, TmpStru2.MaxValue, TmpStru2.MaxValue, True, HideMsg)
+        If Not Txt_Box_Parser(Value.Text, TmpStru2.MinValue, TmpStru2.MaxValue, TmpStru2.MaxValue, True, HideMsg) AndAlso Value.Text.Contains("-") Then Value.Text = TmpStru2.MaxValue
 
         TmpStru2.MinValue = 0
         ' The field's range is narrowed to run from 0 up to the accepted entry.
