@@ -216,6 +216,10 @@ Public Class Pnl_strain_calibration
             Exit Sub
         End If
         Parent_pnl.FieldUpdating("MaxDivision", TXT_Strain_In_Max_user_range, False)
+        If CLng(TXT_Strain_In_Max_user_range.Text) = 0 Then
+            MsgBox("Please enter a valid maximum range.", vbOKOnly, "D5264S")
+            Exit Sub
+        End If
 
         If Not Parent_pnl.D5264S_Timer.Enabled Then Parent_pnl.D5264S_Timer.Enabled = True
 
