@@ -142,8 +142,8 @@ Public Class Pnl_Faults
         End Select
 
         Select Case CBOX_IntFault.CheckState
-            Case Windows.Forms.CheckState.Checked : _FaultMask += BitMask 'Set-bit: 1 | (old-value) = (mask)
-            Case Windows.Forms.CheckState.Unchecked : _FaultMask -= BitMask ' 0 | (old-value) xOR-Comp(MASK)
+            Case Windows.Forms.CheckState.Checked : _FaultMask = _FaultMask Or BitMask 'Set-bit: 1 | (old-value) = (mask)
+            Case Windows.Forms.CheckState.Unchecked : _FaultMask = _FaultMask And Not CInt(BitMask) ' 0 | (old-value) xOR-Comp(MASK)
         End Select
     End Sub
 
