@@ -125,12 +125,10 @@ Public Class Pnl_Faults
             End Select
             Select Case CBOX_IntFault.CheckState
                 Case System.Windows.Forms.CheckState.Checked
-                    ' Plain addition and subtraction only match setting and clearing a bit if the
-                    ' box already mirrors the mask, so call CheckBoxes_settings after assigning
-                    ' _FaultMask.
-                    _FaultMask = CShort(_FaultMask + Channel)
+                    ' Setting or clearing bit 0 leaves the other bits of the mask untouched.
+                    _FaultMask = _FaultMask Or CShort(Channel)
                 Case System.Windows.Forms.CheckState.Unchecked
-                    _FaultMask = CShort(_FaultMask - Channel)
+                    _FaultMask = _FaultMask And Not CShort(Channel)
             End Select
         End If
     End Sub
