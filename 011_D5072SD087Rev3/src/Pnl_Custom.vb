@@ -359,9 +359,9 @@ Public Class Pnl_Custom
         Dim NumberOfColumns_Visible As UInt16 = 0
         Dim NumberOfPoints_Visible As UInt16 = 0
 
-        For i As UInt16 = 0 To _Tbl_Values.Count - 1
+        For i As Integer = 0 To _Tbl_Values.Count - 1
             ' Fills the grid row-major and divides by 100 to undo the scaling in GetValues. The
-            ' array must hold from 1 to 100 entries, and the grid must already have its 10 rows.
+            ' array must hold at most 100 entries, and the grid must already have its 10 rows.
             dgvCustomC.Rows(NumberOfRows_Visible).Cells(NumberOfColumns_Visible).Value = _Tbl_Values(i) / 100
             NumberOfColumns_Visible = NumberOfColumns_Visible + 1
 
