@@ -204,7 +204,9 @@ Public Class Pnl_D5072SD_087_Rev3
 
         drawFormat.Alignment = StringAlignment.Center
 
-        e.Graphics.DrawImage(My.Resources.Resources.FENDALIO_RGB_01, 15, 15, 68, 16)
+        Using logo As Bitmap = My.Resources.Resources.FENDALIO_RGB_01
+            e.Graphics.DrawImage(logo, 15, 15, 68, 16)
+        End Using
         e.Graphics.DrawRectangle(p, 10, 10, 180, 265)
         e.Graphics.DrawLine(p, 10, 35, 190, 35)
         e.Graphics.DrawLine(p, 10, 47, 190, 47)
@@ -339,7 +341,9 @@ Public Class Pnl_D5072SD_087_Rev3
             D5072.ConfigInfo.Custom_Tmax.ReadFromFile(br)
             D5072.ConfigInfo.Custom_TStep.ReadFromFile(br)
             D5072.ConfigInfo.Custom_MinSpan.ReadFromFile(br)
-            D5072.ConfigInfo.Custom_Values.ReadFromFile(br)
+            If br.BaseStream.Length - br.BaseStream.Position > 40 Then
+                D5072.ConfigInfo.Custom_Values.ReadFromFile(br)
+            End If
             D5072.ConfigInfo.Out1_Speed.ReadFromFile(br)
             D5072.ConfigInfo.Out1_FltMask.ReadFromFile(br)
             D5072.ConfigInfo.Out2_Speed.ReadFromFile(br)
