@@ -241,7 +241,9 @@ Public Class Pnl_D5072SD_096_Rev5
         f.Alignment = Drawing.StringAlignment.Center
 
         'draw logo on page
-        gr.DrawImage(My.Resources.FENDALIO_RGB_01, 15, 15, 68, 16)
+        Using logo As Bitmap = My.Resources.FENDALIO_RGB_01
+            gr.DrawImage(logo, 15, 15, 68, 16)
+        End Using
 
         'draw frame
         gr.DrawRectangle(pen, 10, 10, 180, 265)
@@ -406,7 +408,7 @@ Public Class Pnl_D5072SD_096_Rev5
             D5072.ConfigInfo.Custom_Tmax.ReadFromFile(br)
             D5072.ConfigInfo.Custom_TStep.ReadFromFile(br)
             D5072.ConfigInfo.Custom_MinSpan.ReadFromFile(br)
-            D5072.ConfigInfo.Custom_Values.ReadFromFile(br)
+            If br.BaseStream.Length - br.BaseStream.Position > 4 Then D5072.ConfigInfo.Custom_Values.ReadFromFile(br)
             D5072.ConfigInfo.InTOAO2.ReadFromFile(br)
 
         Catch ex As Exception
@@ -616,9 +618,7 @@ Public Class Pnl_D5072SD_096_Rev5
 
     Public Function ModuleEepromStore() As Boolean
 
-        D5072.EepromStore.Write()
-
-        Return True
+        Return D5072.EepromStore.Write()
 
     End Function
 
@@ -723,9 +723,9 @@ Public Class Pnl_D5072SD_096_Rev5
 
 
         Pnl_Input1.Enabled = _Status
-        Pnl_Input2.Enabled = _Status
+        Pnl_Input2.Enabled = _Status And Not CBox_OutDuplicator.Checked
         Pnl_Output1.Enabled = _Status
-        Pnl_Output2.Enabled = _Status
+        Pnl_Output2.Enabled = _Status And Not CBox_OutDuplicator.Checked
         GB_COMMON_PARAMETERS.Enabled = _Status
         Me.Refresh()
     End Sub
@@ -1366,7 +1366,11 @@ Public Class Pnl_D5072SD_096_Rev5
             ReadModule = False
             Star = False
             MainForm.UpdateTitle()
-            ReadFromModule()
+            If Not ReadFromModule() Then
+                Btn_Read = False
+                MainForm.ShowWaitingPanel(False)
+                Exit Sub
+            End If
             Btn_Read = False
             MainForm.ShowWaitingPanel(False)
             AnyChange = False
