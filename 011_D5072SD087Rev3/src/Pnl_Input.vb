@@ -465,7 +465,7 @@ Public Class Pnl_Input
         value = value / (10 ^ roundoff)
         sign = Math.Sign(value)                                                 ' sign
         integral_part = Math.Abs(value)
-        result = Convert.ToString(integral_part).Split(".")(0)
+        result = Convert.ToString(integral_part, System.Globalization.CultureInfo.InvariantCulture).Split(".")(0)
 
         If decimals > 0 Then
             While result.Length < (decimals + 1)
