@@ -181,7 +181,9 @@ Public Class Pnl_D5700_Rev2
         ' Draw logo
         frmSF.Alignment = StringAlignment.Center
 
-        e.Graphics.DrawImage(My.Resources.FENDALIO_RGB_01, 15, 15, 68, 16)
+        Using logo As Bitmap = My.Resources.FENDALIO_RGB_01
+            e.Graphics.DrawImage(logo, 15, 15, 68, 16)
+        End Using
         e.Graphics.DrawRectangle(pn, 10, 10, 180, 265)
         e.Graphics.DrawLine(pn, 10, 35, 190, 35)
         e.Graphics.DrawLine(pn, 10, 47, 190, 47)
