@@ -49,9 +49,9 @@ Public Class D5254D5212Tests
         Return CType(root.Controls.Find(name, True)(0), T)
     End Function
 
-    ''' <summary>Raises a control's Click, as the operator's click does.</summary>
-    Private Shared Sub Click(ByVal root As Control, ByVal name As String)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(root, name), {EventArgs.Empty})
+    ''' <summary>Raises a control's Click (or another On... event), as the operator does.</summary>
+    Private Shared Sub Click(ByVal root As Control, ByVal name As String, Optional ByVal raise As String = "OnClick")
+        GetType(Control).GetMethod(raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(root, name), {EventArgs.Empty})
     End Sub
 
     ''' <summary>
@@ -98,6 +98,9 @@ Public Class D5254D5212Tests
 
         Private Sub OnTick(ByVal sender As Object, ByVal e As EventArgs) Handles Tick.Tick
             For Each dlg In Application.OpenForms.OfType(Of DBOX_Calibration).Where(Function(f) f.DialogResult = DialogResult.None).ToArray()
+                ' Before the last reading the module's store command is cleared, so that the test
+                ' sees whether the measured points are stored after it.
+                If Readings.Count = 1 Then Assert.True(New VarUInt16(464, 0, 0).WriteToSerial())
                 dlg.Controls("TXT_MEAS").Text = Readings.Dequeue()
                 dlg.DialogResult = DialogResult.OK
             Next
@@ -172,9 +175,23 @@ Public Class D5254D5212Tests
                          Using New CalibrationOperator("40210", "199500")
                              Click(pnl, "BT_Output_calibration")
                          End Using
-                         Assert.Equal({40210L, 199500L, 200000L, 0L}, {Word(384), Word(388), Word(537), Word(536, True)})
+                         Assert.Equal({40210L, 199500L, 200000L, 0L, 1L}, {Word(384), Word(388), Word(537), Word(536, True), Word(464, True)})
                          Assert.Equal(40210L, Find(Of D5254S_Rev4.Pnl_Calibration)(pnl, "Pnl_Calibration")._OUT_Meas_Low)
                      End Sub, debug:=True)
+    End Sub
+
+    ''' <summary>
+    ''' An output value typed above the output's range (0 to 240000) is clamped to it when the
+    ''' operator leaves the box, and the clamped value is the one kept.
+    ''' </summary>
+    <Fact>
+    Public Sub D5254S_OutputAboveItsRangeIsClamped()
+        Dim pnl = D5254S()
+        Find(Of TextBox)(pnl, "TXT_OverRange").Text = "250000"
+        Using New Dialogs(DialogResult.OK)
+            Click(pnl, "TXT_OverRange", "OnLeave")
+        End Using
+        Assert.Equal({"240000", "240000"}, {Find(Of TextBox)(pnl, "TXT_OverRange").Text, Find(Of D5254S_Rev4.Pnl_Output)(pnl, "Pnl_Output")._OutputOverRange})
     End Sub
 
     <Fact>
@@ -240,7 +257,7 @@ Public Class D5254D5212Tests
                          Using New CalibrationOperator("40120", "199800")
                              Click(pnl.Pnl_Calibration, "BT_Output_calibration")
                          End Using
-                         Assert.Equal({40120L, 199800L, 200000L, 0L}, {Word(384), Word(388), Word(546), Word(545, True)})
+                         Assert.Equal({40120L, 199800L, 200000L, 0L, 1L}, {Word(384), Word(388), Word(546), Word(545, True), Word(464, True)})
                      End Sub, debug:=True)
     End Sub
 

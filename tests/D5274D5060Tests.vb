@@ -141,6 +141,35 @@ Public Class D5274D5060Tests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The operator picks a D5060S output type, which marks the configuration changed, then types an
+    ''' alarm delay of 2 s: the module gets 2000 ms.
+    ''' </summary>
+    <Fact>
+    Public Sub D5060SEditMarksChangeAndStoresDelay()
+        Using m As New StandIn("modbus1", inst:=21), d As New Dialogs
+            m.OpenModbus()
+            Dim p = Panel(21)
+            General.Star = True
+            General.AnyChange = False
+            Dim pick = CType(CType(p, Control).Controls.Find("CB_Output_Type", True)(0), ComboBox)
+            pick.SelectedIndex = 0
+            Raise(pick, "OnSelectionChangeCommitted")
+            Assert.True(General.AnyChange)
+            Dim delay = CType(p, Control).Controls.Find("TXT_DelayON", True)(0)
+            delay.Text = "2"
+            Raise(delay, "OnLostFocus")
+            Assert.True(p.WriteToModule())
+            Dim v As New Modbus_Vars.VarULong(904, 0, ModbusServices.Cmd_enum.ReadInputRegisters)
+            Assert.True(v.Read(1))
+            Assert.Equal(2000UI, v.value)
+        End Using
+    End Sub
+
+    Private Shared Sub Raise(ByVal c As Control, ByVal name As String)
+        c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     <Fact>
     Public Sub D5274ShowsFahrenheitWhenSelected()
         Dim p = Panel(20)

@@ -238,6 +238,7 @@ Public Class SettingsJobsTests
     <InlineData("212", "2.1.2", "A new version is available")>
     <InlineData("211", "2.1.1", "The current version is the latest available")>
     <InlineData(Nothing, "", "Error retrieving information from GalleVel Server")>
+    <InlineData("2x1", "", "Error retrieving information from GalleVel Server")>
     Public Sub UpdatesSayWhetherANewerVersionExists(ByVal latest As String, ByVal shown As String, ByVal answer As String)
         Dim main As FormMain = MainWindow()
         Dim port As Integer
@@ -262,12 +263,12 @@ Public Class SettingsJobsTests
                     Return True
                 End Function)
                 Click(main.MN_Main.Items, "MN_Updates")
-                If latest Is Nothing Then Assert.Contains(answer, u.Texts.Single())
+                If shown = "" Then Assert.Contains(answer, u.Texts.Single())
             End Using
         Finally
             If server IsNot Nothing Then server.Kill() : server.WaitForExit(5000) : server.Dispose()
         End Try
-        If latest IsNot Nothing Then Assert.StartsWith(shown & " " & answer, texts)
+        If shown <> "" Then Assert.StartsWith(shown & " " & answer, texts)
     End Sub
 
     <Fact>
