@@ -19,7 +19,7 @@ Public Enum DateTimeIntervalType
 End Enum
 
 ''' <summary>A chart's list of areas, series, legends or titles: any change repaints the chart.</summary>
-Public Class ElementCollection(Of T)
+Public Class ChartNamedElementCollection(Of T)
     Inherits Collection(Of T)
     Private ReadOnly Owner As Control
 
@@ -117,16 +117,16 @@ Public Class Chart
     Inherits Control
     Implements ISupportInitialize
 
-    Public ReadOnly Property ChartAreas As ElementCollection(Of ChartArea)
-    Public ReadOnly Property Legends As ElementCollection(Of Legend)
-    Public ReadOnly Property Series As ElementCollection(Of Series)
-    Public ReadOnly Property Titles As ElementCollection(Of Title)
+    Public ReadOnly Property ChartAreas As ChartNamedElementCollection(Of ChartArea)
+    Public ReadOnly Property Legends As ChartNamedElementCollection(Of Legend)
+    Public ReadOnly Property Series As ChartNamedElementCollection(Of Series)
+    Public ReadOnly Property Titles As ChartNamedElementCollection(Of Title)
 
     Public Sub New()
-        ChartAreas = New ElementCollection(Of ChartArea)(Me)
-        Legends = New ElementCollection(Of Legend)(Me)
-        Series = New ElementCollection(Of Series)(Me)
-        Titles = New ElementCollection(Of Title)(Me)
+        ChartAreas = New ChartNamedElementCollection(Of ChartArea)(Me)
+        Legends = New ChartNamedElementCollection(Of Legend)(Me)
+        Series = New ChartNamedElementCollection(Of Series)(Me)
+        Titles = New ChartNamedElementCollection(Of Title)(Me)
         SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
     End Sub
 
