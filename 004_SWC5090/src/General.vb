@@ -113,7 +113,7 @@ Public Module General
 
     Public Function MODBUS_SupportedModelType_Group1() As Boolean
         Select Case ModbusInfo2.instCode.value
-            Case 3, 4, 5, 6, 9, 10, 16, 17, 20, 21
+            Case ModelTypes.D5072S, ModelTypes.D5072D, ModelTypes.D5273S, ModelTypes.D5231E, ModelTypes.D5263S, ModelTypes.D5264S, ModelTypes.D5232Q, ModelTypes.D5233Q, ModelTypes.D5274S, ModelTypes.D5060S
                 Return True
         End Select
         Return False

@@ -116,7 +116,7 @@ Public Module ASCII
         Catch ex As Exception
             Return False
         End Try
-        Return rx.CrcVerify AndAlso rx.ItemByte(1) = 4 AndAlso rx.ItemUshort(3) = 18253
+        Return rx.CrcVerify AndAlso rx.ItemByte(1) = ModbusServices.Cmd_enum.ReadInputRegisters AndAlso rx.ItemUshort(3) = 18253
     End Function
 
     Private Function ReadWord(ByVal code As Integer, ByRef word As Integer) As Boolean
