@@ -221,6 +221,12 @@ Public Class D5263D5264Tests
         End Using
         panel.Pnl_strain_calibration._load()
         Assert.Equal("500", Box(strain, "TXT__Strain_Reference").Text)
+        ' A zero range is refused before the reference is taken: the reference divides by it.
+        Box(strain, "TXT_Strain_In_Max_user_range").Text = "0"
+        Using d As New Dialogs
+            Click(strain, "BTN_Aquire_Reference")
+            Assert.Contains("valid maximum range", String.Join("|", d.Texts))
+        End Using
     End Sub
 
     <Fact>
