@@ -174,14 +174,15 @@ Public Class SettingsJobsTests
 
     ''' <summary>
     ''' Settings > Modbus shows the module's address, baud rate and format as the read brought them,
-    ''' and OK writes the ones chosen to the module (ASCII: a D5254S; Modbus group 1: a D5072S).
+    ''' and OK writes the ones chosen to the module (ASCII: a D5254S; Modbus group 1: a D5072S, and a D5274S, which also shows the termination and byte order).
     ''' </summary>
     <Theory>
     <InlineData("ascii", 11, 0)>
     <InlineData("modbus1", 3, 5)>
+    <InlineData("modbus1", 20, 1)>
     Public Sub ModbusSettingsReadAndWriteTheModule(ByVal protocol As String, ByVal inst As Integer, ByVal sw As Integer)
         Dim main As FormMain = MainWindow()
-        Dim shown As String = ""
+        Dim shown As String = "", ends As Integer = 0
         Using m As New StandIn(protocol, inst, 0, sw, 1)
             LoadFromDevice(main, inst)
             Using u As New User(Of FormModbus)(
@@ -190,6 +191,11 @@ Public Class SettingsJobsTests
                     Find(Of TextBox)(f, "TX_Address").Text = "7"
                     Find(Of ComboBox)(f, "CB_Baud").SelectedIndex = 2
                     Find(Of ComboBox)(f, "CB_Format").SelectedIndex = 2
+                    If Find(Of ComboBox)(f, "CB_Termination_Resistance").Visible Then
+                        Find(Of ComboBox)(f, "CB_Termination_Resistance").SelectedIndex = 1
+                        Find(Of ComboBox)(f, "CB_BigLittleEndian").SelectedIndex = 1
+                        ends = 12
+                    End If
                     Find(Of Button)(f, "BT_Ok").PerformClick()
                     Return True
                 End Function)
@@ -201,7 +207,7 @@ Public Class SettingsJobsTests
             Dim settings = If(protocol = "ascii", CObj(ModbusInfo), CObj(ModbusCfg))
             settings.address.value = 0 : settings.baudrate.value = 0 : settings.format.value = 0
             Assert.True(settings.ReadSerial())
-            Assert.Equal({7, 2, 2}, {CInt(settings.address.value), CInt(settings.baudrate.value), CInt(settings.format.value And 3)})
+            Assert.Equal({7, 2, 2 + ends}, {CInt(settings.address.value), CInt(settings.baudrate.value), CInt(settings.format.value And 15)})
         End Using
     End Sub
 
