@@ -132,8 +132,6 @@ Public Module General
         User = Administrator
     End Enum
 
-    Public Const SI16_MAX As Int16 = Int16.MaxValue
-    Public Const SI16_MIN As Int16 = Int16.MinValue
     Public Const SI32_MAX As Int32 = Int32.MaxValue
     Public Const SI32_MIN As Int32 = Int32.MinValue
 
