@@ -67,11 +67,7 @@ Module DownloadUpdates
             webClientObj.DownloadFileAsync(uriAddress, fName)
             '
         Catch ex As System.Exception
-            If Not IsNothing(webClientObj) Then
-                RemoveHandler webClientObj.DownloadFileCompleted, AddressOf DownloadFileCallback
-                RemoveHandler webClientObj.DownloadProgressChanged, AddressOf DownloadProgressCallback
-                webClientObj.Dispose()
-            End If
+            If Not IsNothing(webClientObj) Then webClientObj.Dispose()
             ASCII.MsgError(ex.Message)
             UpdateDone = UpdateDoneTypes.UpdateError
         End Try
@@ -94,12 +90,7 @@ Module DownloadUpdates
             UpdateDone = UpdateDoneTypes.UpdateDone
         End If
         '
-        Dim client As WebClient = TryCast(sender, WebClient)
-        If Not IsNothing(client) Then
-            RemoveHandler client.DownloadFileCompleted, AddressOf DownloadFileCallback
-            RemoveHandler client.DownloadProgressChanged, AddressOf DownloadProgressCallback
-            client.Dispose()
-        End If
+        CType(sender, WebClient).Dispose()
     End Sub
     '
     Friend Function UpdateSoftware() As Boolean
