@@ -642,7 +642,7 @@ Public Class Pnl_Output
     ''' </summary>
     Private Sub OutputFunctionChanged()
         If IsNothing(_Old_Out_funct) Then Exit Sub
-        Dim New_Out_funct As String = CStr(CB_Output_Functions.SelectedItem) & ""
+        Dim New_Out_funct As String = Convert.ToString(CB_Output_Functions.SelectedItem)
         If New_Out_funct.Contains("1") And _Old_Out_funct.Contains("1") Then
             Exit Sub
         ElseIf New_Out_funct.Contains("2") And _Old_Out_funct.Contains("2") Then
