@@ -49,9 +49,9 @@ Public Class D5254D5212Tests
         Return CType(root.Controls.Find(name, True)(0), T)
     End Function
 
-    ''' <summary>Raises a control's Click (or another On... event), as the operator does.</summary>
-    Private Shared Sub Click(ByVal root As Control, ByVal name As String, Optional ByVal raise As String = "OnClick")
-        GetType(Control).GetMethod(raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(root, name), {EventArgs.Empty})
+    ''' <summary>Raises a control's Click, as the operator's click does.</summary>
+    Private Shared Sub Click(ByVal root As Control, ByVal name As String)
+        D5274D5060Tests.Raise(Find(Of Control)(root, name), "OnClick")
     End Sub
 
     ''' <summary>
@@ -189,7 +189,7 @@ Public Class D5254D5212Tests
         Dim pnl = D5254S()
         Find(Of TextBox)(pnl, "TXT_OverRange").Text = "250000"
         Using New Dialogs(DialogResult.OK)
-            Click(pnl, "TXT_OverRange", "OnLeave")
+            D5274D5060Tests.Raise(Find(Of TextBox)(pnl, "TXT_OverRange"), "OnLeave")
         End Using
         Assert.Equal({"240000", "240000"}, {Find(Of TextBox)(pnl, "TXT_OverRange").Text, Find(Of D5254S_Rev4.Pnl_Output)(pnl, "Pnl_Output")._OutputOverRange})
     End Sub

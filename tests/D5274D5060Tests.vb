@@ -166,7 +166,8 @@ Public Class D5274D5060Tests
         End Using
     End Sub
 
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String)
+    ''' <summary>Raises a control's event through its protected On... method, as the operator does.</summary>
+    Friend Shared Sub Raise(ByVal c As Control, ByVal name As String)
         c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
