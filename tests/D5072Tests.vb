@@ -139,6 +139,50 @@ Public Class D5072Tests
         End Using
     End Sub
 
+    ''' <summary>A user's pick in a combo: the item, then SelectionChangeCommitted.</summary>
+    Private Shared Sub Pick(ByVal root As Control, ByVal name As String, ByVal index As Integer)
+        Dim box As ComboBox = root.Controls.Find(name, True)(0)
+        box.SelectedIndex = index
+        D5274D5060Tests.Raise(box, "OnSelectionChangeCommitted")
+    End Sub
+
+    ''' <summary>
+    ''' Output 1's cable resistance fault, ticked for a 3-wire RTD on input 1, is cleared on the
+    ''' screen and in the fault mask once input 1 becomes a thermocouple (it stayed ticked and set).
+    ''' </summary>
+    <Fact>
+    Public Sub D5072SFaultTheSensorRulesOutIsCleared()
+        Dim p = Panel(12)
+        Dim faults As Object = CType(p.Pnl_Output1, Control).Controls.Find("Pnl_Faults", True)(0)
+        Dim cable As CheckBox = faults.Controls.Find("CBOX_CableRes", True)(0)
+        Pick(p.Pnl_Input1, "CB_SensorFamily", 1)
+        Pick(p.Pnl_Input1, "CB_SensorConnection", 1)
+        Pick(p.Pnl_Input1, "CB_SensorType", 0)
+        D5274D5060Tests.Raise(cable, "OnClick")
+        Assert.Equal({True, &H40}, {cable.Checked, faults._FaultMask And &H40})
+        Pick(p.Pnl_Input1, "CB_SensorFamily", 0)
+        Pick(p.Pnl_Input1, "CB_SensorType", 0)
+        Assert.Equal({False, 0}, {cable.Checked, faults._FaultMask And &H40})
+    End Sub
+
+    ''' <summary>
+    ''' A Callendar-Van Dusen box left empty or holding only a sign keeps the value stored and shows
+    ''' it again when it loses focus (the conversion threw).
+    ''' </summary>
+    <Fact>
+    Public Sub CallendarVanDusenBoxLeftEmptyKeepsItsValue()
+        Dim cvd As Control = Panel(12).Pnl_CallendarVanDusen
+        For Each name In {"TXT_CVD_COEFF_A", "TXT_CVD_COEFF_R0", "TXT_CVD_MINSPAN"}
+            Dim box = cvd.Controls.Find(name, True)(0)
+            box.Text = "12"
+            D5274D5060Tests.Raise(box, "OnLostFocus")
+            Dim shown = box.Text
+            box.Text = If(name.EndsWith("_A"), "-", "")
+            D5274D5060Tests.Raise(box, "OnLostFocus")
+            Assert.Equal(shown, box.Text)
+        Next
+    End Sub
+
     <Theory, InlineData(12), InlineData(11), InlineData(1)>
     Public Sub ReadFromModuleWithoutModuleFails(ByVal part As Integer)
         Dim p = Panel(part)

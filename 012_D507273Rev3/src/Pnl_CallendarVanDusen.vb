@@ -97,23 +97,23 @@ Public Class Pnl_CallendarVanDusen
     ' CVD coeff A[°C ^-1] 
     '*******************************************************************************************************************
     Private Sub TXT_CVD_COEFF_A_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_CVD_COEFF_A.LostFocus
-        ' Runs on LostFocus despite its name. The implicit conversion uses the current culture and
-        ' throws on empty or non-numeric text, so the stored value stays unchanged.
-        _A_CVD = TXT_CVD_COEFF_A.Text
+        ' Runs on LostFocus despite its name. The conversion uses the current culture; empty or
+        ' non-numeric text keeps the stored value and shows it again.
+        _A_CVD = If(IsNumeric(TXT_CVD_COEFF_A.Text), CSng(TXT_CVD_COEFF_A.Text), A_CVD)
     End Sub
 
     '*******************************************************************************************************************
     ' CVD coeff B[°C ^-2] 
     '*******************************************************************************************************************
     Private Sub TXT_CVD_COEFF_B_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_CVD_COEFF_B.LostFocus
-        _B_CVD = TXT_CVD_COEFF_B.Text
+        _B_CVD = If(IsNumeric(TXT_CVD_COEFF_B.Text), CSng(TXT_CVD_COEFF_B.Text), B_CVD)
     End Sub
 
     '*******************************************************************************************************************
     ' CVD coeff C[°C ^-4] 
     '*******************************************************************************************************************
     Private Sub TXT_CVD_COEFF_C_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_CVD_COEFF_C.LostFocus
-        _C_CVD = TXT_CVD_COEFF_C.Text
+        _C_CVD = If(IsNumeric(TXT_CVD_COEFF_C.Text), CSng(TXT_CVD_COEFF_C.Text), C_CVD)
     End Sub
 
     '*******************************************************************************************************************
@@ -122,7 +122,7 @@ Public Class Pnl_CallendarVanDusen
     Private Sub TXT_CVD_COEFF_R0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_CVD_COEFF_R0.LostFocus
         ' Same LostFocus rule as the coefficient boxes; the text then goes through the UInt32
         ' conversion in _R0.
-        _R0 = TXT_CVD_COEFF_R0.Text
+        _R0 = If(IsNumeric(TXT_CVD_COEFF_R0.Text), CUInt(TXT_CVD_COEFF_R0.Text), R0)
     End Sub
 
     '*******************************************************************************************************************
@@ -143,7 +143,7 @@ Public Class Pnl_CallendarVanDusen
     ' Min span[°C] 
     '*******************************************************************************************************************
     Private Sub TXT_CVD_MINSPAN_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_CVD_MINSPAN.LostFocus
-        _MinSpan = TXT_CVD_MINSPAN.Text
+        _MinSpan = If(IsNumeric(TXT_CVD_MINSPAN.Text), CSng(TXT_CVD_MINSPAN.Text), _MinSpan)
     End Sub
 
     ''' <summary>

@@ -94,19 +94,19 @@ Public Class Pnl_Faults
                 ' _SensorFamily and _SensorConnection. When it is Nothing, nothing is updated.
                 If Not IsNothing(_Parent) Then
                     family = _Parent.Pnl_Input1._SensorFamily
-                    In_Sens_Family(family, _Parent.Pnl_Input1._SensorConnection)
                     CBox_Ch()
+                    In_Sens_Family(family, _Parent.Pnl_Input1._SensorConnection)
                 End If
             Case ChannelEnum.Ch2
                 If Not IsNothing(_Parent) Then
                     family = _Parent.Pnl_Input2._SensorFamily
-                    In_Sens_Family(family, _Parent.Pnl_Input2._SensorConnection)
                     CBox_Ch()
+                    In_Sens_Family(family, _Parent.Pnl_Input2._SensorConnection)
                 End If
             Case ChannelEnum.Both
                 If Not IsNothing(_Parent) Then
-                    In1_In2_Sens_Family(_Parent.Pnl_Input1._SensorFamily, _Parent.Pnl_Input2._SensorFamily, _Parent.Pnl_Input1._SensorConnection, _Parent.Pnl_Input2._SensorConnection)
                     CBox_Both()
+                    In1_In2_Sens_Family(_Parent.Pnl_Input1._SensorFamily, _Parent.Pnl_Input2._SensorFamily, _Parent.Pnl_Input1._SensorConnection, _Parent.Pnl_Input2._SensorConnection)
                 End If
 
         End Select
@@ -153,9 +153,10 @@ Public Class Pnl_Faults
             Case GlobalVars.FamilyEnum.TC
                 CBOX_CJunction.Enabled = True
                 CBOX_CableRes.Enabled = False
-                ' Setting Checked in code raises no MouseClick, so FaultMask keeps this bit. Only
-                ' user clicks update the mask.
+                ' Setting Checked in code raises no Click, so the Click handler is called to take
+                ' the bits out of the mask. CheckBoxes_settings shows the mask before this runs.
                 CBOX_CableRes.Checked = False
+                CBOX_Ch1_CableRes_CheckedChanged(CBOX_CableRes, EventArgs.Empty)
             Case GlobalVars.FamilyEnum.RTD, GlobalVars.FamilyEnum.RES
                 ' Cable resistance is offered only when the connection value is 1.
                 If sensConn = 1 Then
@@ -163,14 +164,18 @@ Public Class Pnl_Faults
                 Else
                     CBOX_CableRes.Enabled = False
                     CBOX_CableRes.Checked = False
+                    CBOX_Ch1_CableRes_CheckedChanged(CBOX_CableRes, EventArgs.Empty)
                 End If
                 CBOX_CJunction.Enabled = False
                 CBOX_CJunction.Checked = False
+                CBOX_Ch1_CJunction_CheckedChanged(CBOX_CJunction, EventArgs.Empty)
             Case Else
                 CBOX_CableRes.Enabled = False
                 CBOX_CJunction.Enabled = False
                 CBOX_CableRes.Checked = False
+                CBOX_Ch1_CableRes_CheckedChanged(CBOX_CableRes, EventArgs.Empty)
                 CBOX_CJunction.Checked = False
+                CBOX_Ch1_CJunction_CheckedChanged(CBOX_CJunction, EventArgs.Empty)
         End Select
 
         Select Case Family
@@ -178,6 +183,7 @@ Public Class Pnl_Faults
             Case GlobalVars.FamilyEnum.POT
                 CBOX_InOutOfSpec.Enabled = False
                 CBOX_InOutOfSpec.Checked = False
+                CBOX_Ch1_InOutOfSpec_CheckedChanged(CBOX_InOutOfSpec, EventArgs.Empty)
             Case Else
                 CBOX_InOutOfSpec.Enabled = True
         End Select
@@ -196,6 +202,7 @@ Public Class Pnl_Faults
             CBOX_CJunction.Enabled = True
             CBOX_CableRes.Enabled = False
             CBOX_CableRes.Checked = False
+            CBOX_Ch1_CableRes_CheckedChanged(CBOX_CableRes, EventArgs.Empty)
 
         End If
         If (In1 + In2 = 1) Then
@@ -210,6 +217,7 @@ Public Class Pnl_Faults
             CBOX_CJunction.Enabled = False
             CBOX_CableRes.Enabled = True
             CBOX_CJunction.Checked = False
+            CBOX_Ch1_CJunction_CheckedChanged(CBOX_CJunction, EventArgs.Empty)
         End If
 
         ' Cable resistance also needs at least one input whose connection value is 1.
@@ -218,6 +226,7 @@ Public Class Pnl_Faults
             Else
                 CBOX_CableRes.Enabled = False
                 CBOX_CableRes.Checked = False
+                CBOX_Ch1_CableRes_CheckedChanged(CBOX_CableRes, EventArgs.Empty)
             End If
         End If
 
