@@ -74,6 +74,25 @@ Public Class D5700Tests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' In debug mode (SelectedPwd 1) Store to device writes a debug field as typed: the primary
+    ''' variable code set to 7 reads back as 7 (the boxes were refilled from the module first).
+    ''' </summary>
+    <Fact>
+    Public Sub DebugModeWriteStoresDebugFields()
+        Using m As New StandIn("modbus2", inst:=13, sw:=2, hw:=1)
+            m.OpenModbus()
+            General.SelectedPwd = 1
+            Dim panel = NewPanel()
+            Assert.True(panel.ReadFromModule())
+            Ctl(panel, "TXT_IN_PRI_VAR").Text = "7"
+            Assert.True(panel.WriteToModule())
+            Dim again = NewPanel()
+            Assert.True(again.ReadFromModule())
+            Assert.Equal("7", Ctl(again, "TXT_IN_PRI_VAR").Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub MappingPacksFieldsBothWays()
         Dim map As New MemoryMapping

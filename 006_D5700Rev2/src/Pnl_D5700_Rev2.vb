@@ -872,9 +872,9 @@ Public Class Pnl_D5700_Rev2
     End Sub
 
     ''' <summary>
-    ''' Reads ModuleInfo from the device again and refills every debug and device box from Addr1000.
-    ''' Descriptor, long tag and message are left out, so the text typed in those three survives for
-    ''' WritePartialVars.
+    ''' Reads ModuleInfo from the device again and, in user mode, refills every debug and device box
+    ''' from Addr1000. Descriptor, long tag and message are left out, so the text typed in those three
+    ''' survives for WritePartialVars.
     ''' </summary>
     Private Sub VirtualMapping2()
         Dim FlgingAsyNum As Short = -1
@@ -911,32 +911,35 @@ Public Class Pnl_D5700_Rev2
         MappingVars.SetIndex()
         MappingVars.setValue(GetUshortFromBytes(HMux5700.ModuleInfo.Addr1000.value))
 
-        TXT_CFG_CHG_CNT.Text = MappingVars.getValue("pCFG_CHG_CNT")
-        CB_PM_CFG_CHG_FLG.SelectedIndex = MappingVars.getValue("pPM_CFG_CHG_FLG")
-        CB_SM_CFG_CHG_FLG.SelectedIndex = MappingVars.getValue("pSM_CFG_CHG_FLG")
-        CB_LOP_CUR_MOD.SelectedIndex = MappingVars.getValue("pLOP_CUR_MOD")
+        ' In debug mode the boxes keep what was read and typed, so the debug edits are packed.
+        If ModeType = ModeTypeEnum.User Then
+            TXT_CFG_CHG_CNT.Text = MappingVars.getValue("pCFG_CHG_CNT")
+            CB_PM_CFG_CHG_FLG.SelectedIndex = MappingVars.getValue("pPM_CFG_CHG_FLG")
+            CB_SM_CFG_CHG_FLG.SelectedIndex = MappingVars.getValue("pSM_CFG_CHG_FLG")
+            CB_LOP_CUR_MOD.SelectedIndex = MappingVars.getValue("pLOP_CUR_MOD")
 
-        'Retrieve the bytes from the package
-        TXT_CFG_DAY.Text = (MappingVars.getValue("pDAT") And &HFF)
-        TXT_CFG_MONTH.Text = (MappingVars.getValue("pDAT") >> 8) And &HFF
-        TXT_CFG_YEAR.Text = (MappingVars.getValue("pDAT") >> 16 And &HFF) + 1900
-        AsyNumFin = MappingVars.getValue("pFIN_ASYS_NUM") And &HFFFF
-        AsyNumRev = (MappingVars.getValue("pFIN_ASYS_NUM") >> 16) And &HFF
-        TXT_ASY_NUMBER.Text = CStr(AsyNumFin) + "-" + CStr(AsyNumRev)
+            'Retrieve the bytes from the package
+            TXT_CFG_DAY.Text = (MappingVars.getValue("pDAT") And &HFF)
+            TXT_CFG_MONTH.Text = (MappingVars.getValue("pDAT") >> 8) And &HFF
+            TXT_CFG_YEAR.Text = (MappingVars.getValue("pDAT") >> 16 And &HFF) + 1900
+            AsyNumFin = MappingVars.getValue("pFIN_ASYS_NUM") And &HFFFF
+            AsyNumRev = (MappingVars.getValue("pFIN_ASYS_NUM") >> 16) And &HFF
+            TXT_ASY_NUMBER.Text = CStr(AsyNumFin) + "-" + CStr(AsyNumRev)
 
-        TXT_DEV_ID.Text = MappingVars.getValue("pUNQ_DEV_IDN")
-        TXT_TRANSD_S_N.Text = MappingVars.getValue("pTRANSD_S_N")
-        TXT_IN_PRI_VAR.Text = MappingVars.getValue("pIN_PRI_VAR")
-        TXT_IN_SEC_VAR.Text = MappingVars.getValue("pIN_SEC_VAR")
-        TXT_IN_TER_VAR.Text = MappingVars.getValue("pIN_TER_VAR")
-        TXT_IN_QUA_VAR.Text = MappingVars.getValue("pIN_QUAR_VAR")
-        TXT_OUT_1ST_EXP_DFL.Text = MappingVars.getValue("pOUT_1ST_EXP_DFL")
-        TXT_OUT_2ND_EXP_DFL.Text = MappingVars.getValue("pOUT_2ND_EXP_DFL")
-        CB_WRT_PRT_COD.SelectedIndex = MappingVars.getValue("pWRT_PTR_COD")
-        TXT_HW_REV.Text = MappingVars.getValue("pHW_REV_LEV")
-        TXT_EXP_DEV_TYP.Text = MappingVars.getValue("pEXP_DEV_TYP")
-        TXT_MAN_ID_COD.Text = MappingVars.getValue("pMAN_ID_COD")
-        TXT_PRV_LAB_DST_COD.Text = MappingVars.getValue("pPRV_LAB_DST_COD")
+            TXT_DEV_ID.Text = MappingVars.getValue("pUNQ_DEV_IDN")
+            TXT_TRANSD_S_N.Text = MappingVars.getValue("pTRANSD_S_N")
+            TXT_IN_PRI_VAR.Text = MappingVars.getValue("pIN_PRI_VAR")
+            TXT_IN_SEC_VAR.Text = MappingVars.getValue("pIN_SEC_VAR")
+            TXT_IN_TER_VAR.Text = MappingVars.getValue("pIN_TER_VAR")
+            TXT_IN_QUA_VAR.Text = MappingVars.getValue("pIN_QUAR_VAR")
+            TXT_OUT_1ST_EXP_DFL.Text = MappingVars.getValue("pOUT_1ST_EXP_DFL")
+            TXT_OUT_2ND_EXP_DFL.Text = MappingVars.getValue("pOUT_2ND_EXP_DFL")
+            CB_WRT_PRT_COD.SelectedIndex = MappingVars.getValue("pWRT_PTR_COD")
+            TXT_HW_REV.Text = MappingVars.getValue("pHW_REV_LEV")
+            TXT_EXP_DEV_TYP.Text = MappingVars.getValue("pEXP_DEV_TYP")
+            TXT_MAN_ID_COD.Text = MappingVars.getValue("pMAN_ID_COD")
+            TXT_PRV_LAB_DST_COD.Text = MappingVars.getValue("pPRV_LAB_DST_COD")
+        End If
         WriteAllVars()
     End Sub
 
@@ -982,7 +985,7 @@ Public Class Pnl_D5700_Rev2
 
         WritePartialVars()
 
-        ' Debug fields are packed into the mapping only when ModeType is nonzero.
+        ' WriteAllVars, in VirtualMapping2, already packed the debug boxes; DebugValues reads the same.
         If ModeType <> 0 Then
             DebugValues()
             ' For a nonzero ModeType this replaces the scanEnabled value taken from CB_ScanMode
