@@ -261,6 +261,24 @@ Public Class D5254D5212Tests
                      End Sub, debug:=True)
     End Sub
 
+    ''' <summary>
+    ''' Alarm 1's input B holds the input its list shows: at start (A and B both set to Input 1, and
+    ''' the list without Input 1) and after A is picked as the input B held.
+    ''' </summary>
+    <Fact>
+    Public Sub D5212Q_AlarmInputBIsTheOneShown()
+        Dim alarm = Find(Of D5212Q_Rev1.Pnl_Alarm)(Shown(Function(f) New D5212Q_Rev1.Pnl_D5212Q_Rev1(f)), "Pnl_Alarm1")
+        Dim a = Find(Of ComboBox)(alarm, "CB_Input_selector"), b = Find(Of ComboBox)(alarm, "CB_Input_B_selector")
+        Dim held = Function() alarm._Alr_IN_B_Selector.ToString.Replace("_", " ")
+        Assert.Equal(b.Text, held())
+        b.SelectedIndex = 1
+        D5274D5060Tests.Raise(b, "OnSelectionChangeCommitted")
+        Assert.Equal("Input 3", held())
+        a.SelectedIndex = 2
+        D5274D5060Tests.Raise(a, "OnSelectionChangeCommitted")
+        Assert.Equal({"Input 1", "Input 1"}, {b.Text, held()})
+    End Sub
+
     <Fact>
     Public Sub D5212Q_WriteRefusedByThresholdCheck()
         OnModule(12, Sub()

@@ -165,7 +165,7 @@ Public Class Pnl_Alarm
             Alr_IN_A_Selector = value
             ' The B list is rebuilt with all four inputs and then the one chosen for A is removed,
             ' so B can never offer the same input as A. For example, A = Input_3 leaves Input 1,
-            ' Input 2 and Input 4, and index 0 then shows Input 1.
+            ' Input 2 and Input 4, and index 0 then shows Input 1, which B then holds.
             CB_Arl_IN_B_selector_init()
             ' Only Input_1 to Input_4 have an item here. InputSelector.None is 4 and has no
             ' matching index.
@@ -182,6 +182,7 @@ Public Class Pnl_Alarm
                     CB_Input_B_selector.Items.RemoveAt(3)
             End Select
             CB_Input_B_selector.SelectedIndex = 0
+            CB_Input_B_selector_SelectionChangeCommitted(CB_Input_B_selector, EventArgs.Empty)
             Refresh()
         End Set
 
@@ -193,8 +194,10 @@ Public Class Pnl_Alarm
         Set(ByVal value As InputSelector)
             Alr_IN_B_Selector = value
             ' After the removal above, list positions no longer equal enum values, so the item is
-            ' found by text: Input_3 becomes "Input 3".
+            ' found by text: Input_3 becomes "Input 3". An input the list lacks (the one A holds)
+            ' leaves the item shown, and B holds that item.
             CB_Input_B_selector.Text = Alr_IN_B_Selector.ToString.Replace("_", " ")
+            Alr_IN_B_Selector = [Enum].Parse(GetType(InputSelector), CB_Input_B_selector.Text.Replace(" ", "_"))
             Refresh()
         End Set
     End Property
