@@ -229,8 +229,8 @@ Public Class FileJobsTests
     End Sub
 
     ''' <summary>
-    ''' A file that is not a configuration is refused, and the configuration loaded keeps its link
-    ''' and its file, the one Save then writes.
+    ''' A file that is not a configuration, or one that can't be opened (held by another program),
+    ''' is refused, and the configuration loaded keeps its link and its file, the one Save then writes.
     ''' </summary>
     <Fact>
     Public Sub OpenRefusesAFileThatIsNotAConfiguration()
@@ -240,6 +240,10 @@ Public Class FileJobsTests
         IO.File.WriteAllText(notes, "Readings of pump 1, taken by hand on Monday: 4.2 mA, 11.9 mA, 19.8 mA.")
         Dim texts = FileMenu("MN_FileOpen", "OpenFileDialog1", notes)
         Assert.Contains(texts, Function(t) t.StartsWith("Error:"))
+        FileMenu("MN_FileOpen", "OpenFileDialog1", file)
+        Using IO.File.Open(file, FileMode.Open, FileAccess.Read, FileShare.None)
+            FileMenu("MN_FileOpen", "OpenFileDialog1", file)
+        End Using
         Assert.Equal(SWC5090.General.CommunicationEnum.ModBus_Group1, SWC5090.General.CommunicationType)
         Assert.Equal(file, ModuleFileName)
         Using d As New Dialogs()

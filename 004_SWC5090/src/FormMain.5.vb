@@ -753,7 +753,7 @@ Partial Public Class FormMain
             '****************************************************************
             Try
                 ' FileMode.Open requires an existing file. An open or read error is shown as a
-                ' message box.
+                ' message box, and the file is then refused as below.
                 reader = New BinaryReader(File.Open(FileName, FileMode.Open))
                 ' When the header is rejected, the screen returns to the model's setup and nothing
                 ' else is loaded.
@@ -764,6 +764,9 @@ Partial Public Class FormMain
                 End If
             Catch Excep As Exception
                 MsgBox(Excep.Message)
+                General.CommunicationType = LoadedLink
+                MainPanelSetup()
+                Exit Sub
             End Try
 
             ' The Select branches on CommunicationType as it stands after the header read.
