@@ -469,12 +469,11 @@ Public Class Pnl_Output_Debug
     End Sub
 
     ''' <summary>
-    ''' This handler is wired to BT_Out_StoreCalib, the same button as BT_Out_StoreCalib_Click. One
-    ''' press of the output store button therefore runs both handlers, and every input text box is
-    ''' read into CalibInfo along with the output ones. BT_InStoreCalib_Click below has the same
-    ''' body and is wired to BT_InStoreCalib.
+    ''' Wired to no button: the output store button runs BT_Out_StoreCalib_Click alone, so it leaves
+    ''' the input calibration as it is. BT_InStoreCalib_Click below has the same body and is wired
+    ''' to BT_InStoreCalib.
     ''' </summary>
-    Private Sub BT_StoreCalib_Click(sender As Object, e As EventArgs) Handles BT_Out_StoreCalib.Click
+    Private Sub BT_StoreCalib_Click(sender As Object, e As EventArgs)
 
         D5072.CalibInfo.VLT_Std_Calib_Expected_Low_1.value = GlobalVars.FromStringFormatNoSens(TXT_IN1_VLT_STD_EXP_LOW.Text, 0, 3)
         D5072.CalibInfo.VLT_Std_Calib_Expected_High_1.value = GlobalVars.FromStringFormatNoSens(TXT_IN1_VLT_STD_EXP_HIGH.Text, 0, 3)
