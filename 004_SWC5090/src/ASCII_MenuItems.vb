@@ -2,11 +2,11 @@ Public Class ASCII_MenuItems
 
     Public Sub ASCII_D5072S(ByVal sender As Object)
 
-        ' Star and AnyChange are cleared before OffLine_Cfg asks, so they stay cleared even if the
-        ' user declines the reset.
-        CommonDll.General.Star = False
-        CommonDll.General.AnyChange = False
+        ' Star and AnyChange are cleared once the user accepts the reset, so a declined reset keeps
+        ' the unsaved-change mark.
         If OffLine_Cfg("D5072S\D6072S", sender, CommonDll.General.ModelTypes.D5072S, New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain), 2) Then
+            CommonDll.General.Star = False
+            CommonDll.General.AnyChange = False
             General.CurrentPanel.Load_ModuleD5072S()
             CommonDll.General.ReadModule = True
             FormMain.ModuleInfo_Standard(CommonDll.General.ModelTypes.D5072S, 2, 0, 2)
@@ -29,9 +29,9 @@ Public Class ASCII_MenuItems
 
     Public Sub ASCII_D5072D(ByVal sender As Object)
 
-        CommonDll.General.Star = False
-        CommonDll.General.AnyChange = False
         If OffLine_Cfg("D5072D\D6072D", sender, CommonDll.General.ModelTypes.D5072D, New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain), 2) Then
+            CommonDll.General.Star = False
+            CommonDll.General.AnyChange = False
             General.CurrentPanel.Load_ModuleD5072D()
             CommonDll.General.ReadModule = True
             FormMain.ModuleInfo_Standard(CommonDll.General.ModelTypes.D5072D, 2, 0, 2)
@@ -49,9 +49,9 @@ Public Class ASCII_MenuItems
 
     Public Sub ASCII_D5273S(ByVal sender As Object)
 
-        CommonDll.General.Star = False
-        CommonDll.General.AnyChange = False
         If OffLine_Cfg("D5273S\D6273S", sender, CommonDll.General.ModelTypes.D5273S, New D5072_73_Rev3.Pnl_D5072_Rev3(FormMain), 2) Then
+            CommonDll.General.Star = False
+            CommonDll.General.AnyChange = False
             General.CurrentPanel.Load_ModuleD5273S()
             CommonDll.General.ReadModule = True
             FormMain.ModuleInfo_Standard(CommonDll.General.ModelTypes.D5273S, 2, 0, 2)
