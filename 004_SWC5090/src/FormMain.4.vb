@@ -226,7 +226,7 @@ Partial Public Class FormMain
                 Select Case Temp(0)
                     Case "pwd"
                         Select Case Temp(1)
-                            Case "r&d"
+                            Case My.Settings.DebugPwd
                                 CommonDll.General.TestPhase = False
                                 CommonDll.General.SelectedPwd = 2
                                 CommonDll.General.DebugMode = True
