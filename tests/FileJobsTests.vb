@@ -255,6 +255,43 @@ Public Class FileJobsTests
     End Sub
 
     ''' <summary>
+    ''' An edit's unsaved-change mark stays, and later edits still set it, when File > Save as... or
+    ''' File > Open is cancelled.
+    ''' </summary>
+    <Fact>
+    Public Sub CancelledSaveAsAndOpenKeepTheUnsavedMark()
+        SelectOffline("MN_ModuleModelD5072S")
+        Dim burnout As ComboBox = CType(SWC5090.General.CurrentPanel.Pnl_Input1, Control).Controls.Find("CB_BURNOUT", True)(0)
+        burnout.SelectedIndex = 1
+        D5274D5060Tests.Raise(burnout, "OnSelectionChangeCommitted")
+        Assert.True(AnyChange)
+        Using d As New Dialogs(DialogResult.Cancel)
+            Menu(Main(), "MN_FileSaveAs").PerformClick()
+            Menu(Main(), "MN_FileOpen").PerformClick()
+        End Using
+        Assert.Equal({True, True}, {AnyChange, Star})
+    End Sub
+
+    ''' <summary>
+    ''' Save as... on the HART multiplexer writes the file alone: the module connected gets no store
+    ''' command (10 at 200; the save wrote the screen to the module and stored it).
+    ''' </summary>
+    <Fact>
+    Public Sub SaveAsOnTheHartMultiplexerLeavesItsModule()
+        SelectOffline("MN_ModuleModel5700")
+        Using m As New StandIn("modbus2", inst:=13, sw:=2, hw:=1)
+            m.OpenModbus()
+            Dim file = Path.GetTempFileName()
+            FileMenu("MN_FileSaveAs", "SaveFileDialog1", file)
+            Dim store As New Modbus_Vars.VarUshort(200, 0, ModbusServices.Cmd_enum.ReadHoldingRegisters)
+            Assert.True(store.Read(1))
+            Assert.Equal(0US, store.value)
+            Assert.True(New FileInfo(file).Length > 0)
+            IO.File.Delete(file)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Store to device writes the panel to the module the scan finds (the D5254S tag at code 548,
     ''' its output downscale at 160); a module of another model is refused and nothing is written.
     ''' </summary>

@@ -715,14 +715,6 @@ Partial Public Class FormMain
 
         Dim reader As BinaryReader = Nothing
 
-        ' These flags are cleared before the dialog opens. A cancelled dialog exits with them
-        ' cleared and Btn_Read left True.
-        AnyChange = False
-
-        Btn_Read = True
-        ReadModule = False
-        Star = False
-
         ' The trailing wildcard also matches any extension that starts with cfg.
         OpenFileDialog1.Filter = "(*.cfg*)|*.cfg*"
         OpenFileDialog1.FileName = ""
@@ -740,6 +732,14 @@ Partial Public Class FormMain
         '  or when DefaultSettings is true
         '***************************************************************************************************************
         If D5000ModelIndex <= 0 OrElse General.DefaultSettings OrElse General.AskModuleReload("Module Configuration will be reloaded from File!") Then
+
+            ' These flags are cleared once the load goes ahead, so a cancelled dialog or a declined
+            ' reload keeps the unsaved-change mark.
+            AnyChange = False
+
+            Btn_Read = True
+            ReadModule = False
+            Star = False
 
             '****************************************************************
             ' Evaluate the desired Comunication type with the instrument or file
@@ -851,8 +851,10 @@ Partial Public Class FormMain
                 General.MODBUS_Panel.Pnl_Write_Group2("File")
         End Select
 
-        General.CurrentPanel.VarsFromScreen()
-        ConfigFileSaveAs()
+        ' The HART multiplexer's VarsFromScreen writes to its module; the file takes the screen alone.
+        If D5000ModelIndex = ModelTypes.HartMux5700 Then General.CurrentPanel.VarsFromScreenFile() Else General.CurrentPanel.VarsFromScreen()
+        ' A cancelled dialog or a refused panel leaves the unsaved-change mark.
+        If Not ConfigFileSaveAs() Then Exit Sub
         AnyChange = False
         UpdateTitle()
         MainPanelSetup()
@@ -875,7 +877,7 @@ Partial Public Class FormMain
                 General.MODBUS_Panel.Pnl_Write_Group2("File")
         End Select
 
-        General.CurrentPanel.VarsFromScreen()
+        If D5000ModelIndex = ModelTypes.HartMux5700 Then General.CurrentPanel.VarsFromScreenFile() Else General.CurrentPanel.VarsFromScreen()
         AnyChange = False
         ConfigFileSave()
         AnyChange = False
