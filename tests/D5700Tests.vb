@@ -153,6 +153,24 @@ Public Class D5700Tests
         Assert.False(loaded.ReadFromFile(New BinaryReader(New MemoryStream(New Byte() {1, 2}))))
     End Sub
 
+    ''' <summary>
+    ''' Store to device after the module read has gone reports the error (the write's result was
+    ''' dropped), with Retry on busy left empty too (its conversion threw).
+    ''' </summary>
+    <Fact>
+    Public Sub WriteWithoutModuleReportsError()
+        Dim panel = NewPanel()
+        Using m As New StandIn("modbus2", inst:=13, sw:=2, hw:=1)
+            m.OpenModbus()
+            Assert.True(panel.ReadFromModule())
+        End Using
+        Ctl(panel, "TXT_RtrOnBusy").Text = ""
+        Using d As New Dialogs()
+            Assert.False(panel.WriteToModule())
+            Assert.Contains("Communication Error", d.Texts(0))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ReadWithoutModuleReportsError()
         Dim panel = NewPanel()

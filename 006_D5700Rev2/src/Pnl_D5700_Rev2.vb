@@ -95,7 +95,7 @@ Public Class Pnl_D5700_Rev2
 
         TextLinePrint(gr, font, "Master type ", CB_MasterType.SelectedItem.ToString, top)
 
-        TextLinePrint(gr, font, "Baud rate ", CB_BaudRate.SelectedValue.ToString, top)
+        TextLinePrint(gr, font, "Baud rate ", CB_BaudRate.Text, top)
         TextLinePrint(gr, font, "", "", top)
 
         font.Dispose()
@@ -290,12 +290,12 @@ Public Class Pnl_D5700_Rev2
     End Function
 
     Public Function WriteToSerial() As Boolean
-        ' Input is blocked while ModuleInfo and CalibInfo are written. The result is always True;
-        ' failures surface only as exceptions.
+        ' Input is blocked while ModuleInfo and CalibInfo are written. A write the module does not
+        ' answer returns False.
         Me.Enabled = False
         Try
-            HMux5700.ModuleInfo.Write()
-            HMux5700.CalibInfo.Write()
+            If Not HMux5700.ModuleInfo.Write() Then Return False
+            If Not HMux5700.CalibInfo.Write() Then Return False
         Finally
             Me.Enabled = True
         End Try
@@ -974,11 +974,11 @@ Public Class Pnl_D5700_Rev2
         HMux5700.ModuleInfo.scanEnabled.value = Convert.ToUInt16(CB_ScanMode.SelectedIndex)
 
         HMux5700.ModuleInfo.srcType.value = Convert.ToUInt16(CB_Search_mode.SelectedIndex)
-        HMux5700.ModuleInfo.retryOnBsy.value = TXT_RtrOnBusy.Text.Trim.ToString
-        HMux5700.ModuleInfo.retryOnErr.value = TXT_RtrOnError.Text.Trim.ToString
+        HMux5700.ModuleInfo.retryOnBsy.value = If(IsNumeric(TXT_RtrOnBusy.Text), CUShort(TXT_RtrOnBusy.Text), HMux5700.ModuleInfo.retryOnBsy.value)
+        HMux5700.ModuleInfo.retryOnErr.value = If(IsNumeric(TXT_RtrOnError.Text), CUShort(TXT_RtrOnError.Text), HMux5700.ModuleInfo.retryOnErr.value)
         HMux5700.ModuleInfo.masterType.value = Convert.ToUInt16(CB_MasterType.SelectedIndex)
 
-        HMux5700.ModuleInfo.nPreamblesSlave2Master.value = TXT_preS2M.Text.Trim.ToString
+        HMux5700.ModuleInfo.nPreamblesSlave2Master.value = If(IsNumeric(TXT_preS2M.Text), CUShort(TXT_preS2M.Text), HMux5700.ModuleInfo.nPreamblesSlave2Master.value)
         ' Six packed bytes hold the 8 characters TXT_TAG allows. Packed ASCII has no lower case,
         ' hence ToUpper before packing.
         HMux5700.ModuleInfo.Tag.value = getUShort2Store(PreparePackedAscii(TXT_TAG.Text.Trim.ToUpper, 6))
@@ -1009,11 +1009,11 @@ Public Class Pnl_D5700_Rev2
         HMux5700.ModuleInfo.scanEnabled.value = Convert.ToUInt16(CB_ScanMode.SelectedIndex)
 
         HMux5700.ModuleInfo.srcType.value = Convert.ToUInt16(CB_Search_mode.SelectedIndex)
-        HMux5700.ModuleInfo.retryOnBsy.value = TXT_RtrOnBusy.Text.Trim.ToString
-        HMux5700.ModuleInfo.retryOnErr.value = TXT_RtrOnError.Text.Trim.ToString
+        HMux5700.ModuleInfo.retryOnBsy.value = If(IsNumeric(TXT_RtrOnBusy.Text), CUShort(TXT_RtrOnBusy.Text), HMux5700.ModuleInfo.retryOnBsy.value)
+        HMux5700.ModuleInfo.retryOnErr.value = If(IsNumeric(TXT_RtrOnError.Text), CUShort(TXT_RtrOnError.Text), HMux5700.ModuleInfo.retryOnErr.value)
         HMux5700.ModuleInfo.masterType.value = Convert.ToUInt16(CB_MasterType.SelectedIndex)
 
-        HMux5700.ModuleInfo.nPreamblesSlave2Master.value = TXT_preS2M.Text.Trim.ToString
+        HMux5700.ModuleInfo.nPreamblesSlave2Master.value = If(IsNumeric(TXT_preS2M.Text), CUShort(TXT_preS2M.Text), HMux5700.ModuleInfo.nPreamblesSlave2Master.value)
         HMux5700.ModuleInfo.Tag.value = getUShort2Store(PreparePackedAscii(TXT_TAG.Text.Trim.ToUpper, 6))
 
     End Sub
