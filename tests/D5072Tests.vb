@@ -183,6 +183,31 @@ Public Class D5072Tests
         Next
     End Sub
 
+    ''' <summary>Input 1's cable resistance and multiplier boxes left empty count as 0 (their check threw).</summary>
+    <Theory, InlineData(12), InlineData(11)>
+    Public Sub EmptiedInputBoxCountsAsZero(ByVal part As Integer)
+        Dim input As Control = Panel(part).Pnl_Input1
+        For Each name In {"TXT_CABLE_RESISTANCE", "TXT_MULTIPLIER"}
+            input.Controls.Find(name, True)(0).Text = ""
+            D5274D5060Tests.Raise(input.Controls.Find(name, True)(0), "OnLostFocus")
+        Next
+        Assert.Equal(0.0F, CSng(CType(input, Object)._Multiplier))
+    End Sub
+
+    ''' <summary>Debug mode's forced input on a D5072S-096 takes a value below zero [mV] and writes it (1702).</summary>
+    <Fact>
+    Public Sub D5072S096ForcedInputBelowZeroIsWritten()
+        Dim p As Control = Panel(1)
+        Using m = OnModule(1)
+            Dim debug As Control = p.GetType().GetProperty("Pnl_Output_Debug", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p)
+            debug.Controls.Find("TXT_Forced_In1", True)(0).Text = "-1.5"
+            D5274D5060Tests.Raise(debug.Controls.Find("BTN_In1_Forced", True)(0), "OnClick")
+            Dim forced As New Modbus_Vars.VarSLong(1702, 0, ModbusServices.Cmd_enum.ReadHoldingRegisters)
+            Assert.True(forced.Read(1))
+            Assert.Equal(-1500L, forced.value)
+        End Using
+    End Sub
+
     <Theory, InlineData(12), InlineData(11), InlineData(1)>
     Public Sub ReadFromModuleWithoutModuleFails(ByVal part As Integer)
         Dim p = Panel(part)

@@ -159,6 +159,11 @@ Public Class D5274D5060Tests
             Dim delay = CType(p, Control).Controls.Find("TXT_DelayON", True)(0)
             delay.Text = "2"
             Raise(delay, "OnLostFocus")
+            ' A damping factor box left empty counts as 0 (its check threw).
+            Dim damping = CType(p, Control).Controls.Find("TXT_OUT_DFACTOR", True)(0)
+            damping.Text = ""
+            Raise(damping, "OnLostFocus")
+            Assert.Equal("0", damping.Text)
             Assert.True(p.WriteToModule())
             Dim v As New Modbus_Vars.VarULong(904, 0, ModbusServices.Cmd_enum.ReadInputRegisters)
             Assert.True(v.Read(1))

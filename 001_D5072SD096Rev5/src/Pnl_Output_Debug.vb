@@ -133,25 +133,24 @@ Public Class Pnl_Output_Debug
     End Property
 
     ''' <summary>
-    ''' The getter converts the stored value with CType to ULong. Under VB's default overflow
-    ''' checking, that conversion throws if the stored value is negative.
+    ''' Signed, as the register is: a forced input below zero [mV] is a value like any other.
     ''' </summary>
-    Public Property _In1Forced_Value() As ULong
+    Public Property _In1Forced_Value() As Long
         Get
-            Return CType(D5072.DebugInfo.SensFrcValHead_1.value, ULong)
+            Return CType(D5072.DebugInfo.SensFrcValHead_1.value, Long)
         End Get
-        Set(ByVal value As ULong)
+        Set(ByVal value As Long)
             D5072.DebugInfo.SensFrcValHead_1.value = value
             TXT_Forced_In1.Text = GlobalVars.ToStringFormatNoSens(D5072.DebugInfo.SensFrcValHead_1.value, 3, 0)
         End Set
     End Property
 
 
-    Public Property _In2Forced_Value() As ULong
+    Public Property _In2Forced_Value() As Long
         Get
-            Return CType(D5072.DebugInfo.SensFrcValHead_2.value, ULong)
+            Return CType(D5072.DebugInfo.SensFrcValHead_2.value, Long)
         End Get
-        Set(ByVal value As ULong)
+        Set(ByVal value As Long)
             D5072.DebugInfo.SensFrcValHead_2.value = value
             TXT_Forced_In2.Text = GlobalVars.ToStringFormatNoSens(D5072.DebugInfo.SensFrcValHead_2.value, 3, 0)
         End Set
@@ -437,9 +436,7 @@ Public Class Pnl_Output_Debug
 
 
     ''' <summary>
-    ''' _In1Forced_Value is ULong, so the parsed value must not be negative. With VB's default
-    ''' overflow checking, a negative number raises OverflowException in the conversion instead of
-    ''' wrapping, and Write is never reached.
+    ''' The value typed [mV], negative ones included, is stored and then written.
     ''' </summary>
     Private Sub BTN_In1_Forced_Click(sender As Object, e As EventArgs) Handles BTN_In1_Forced.Click
         _In1Forced_Value = GlobalVars.FromStringFormatNoSens(TXT_Forced_In1.Text, 0, 3)
@@ -461,7 +458,7 @@ Public Class Pnl_Output_Debug
     End Sub
 
     ''' <summary>
-    ''' Same ULong rule as input 1: a negative entry throws before SensFrcValHead_2 is written.
+    ''' Same as input 1, with SensFrcValHead_2.
     ''' </summary>
     Private Sub BTN_In2_Forced_Click(sender As Object, e As EventArgs) Handles BTN_In2_Forced.Click
         _In2Forced_Value = GlobalVars.FromStringFormatNoSens(TXT_Forced_In2.Text, 0, 3)

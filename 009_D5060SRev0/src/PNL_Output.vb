@@ -499,9 +499,9 @@ Public Class PNL_Output
 
         Dim Value As Object
 
-        ' The comma becomes a dot so that either decimal mark reaches the 0 to 30 check. The
-        ' designer limits this box to two characters.
-        Value = TXT_OUT_DFACTOR.Text.Replace(",", ".")
+        ' The comma becomes a dot so that either decimal mark reaches the 0 to 30 check; an empty
+        ' box counts as 0. The designer limits this box to two characters.
+        Value = Val(TXT_OUT_DFACTOR.Text.Replace(",", "."))
         Limits_check(Value, 0, 30, True)
         _DFactor = Value
     End Sub

@@ -377,8 +377,8 @@ Public Class Pnl_Input
     End Sub
     Private Sub TXT_Multiplier_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_MULTIPLIER.LostFocus
         Dim x
-        ' Either decimal separator is accepted.
-        x = TXT_MULTIPLIER.Text.Replace(",", ".")
+        ' Either decimal separator is accepted; an empty box counts as 0.
+        x = Val(TXT_MULTIPLIER.Text.Replace(",", "."))
         Limits_check(x, 0, 100, True)                                                  ' limits checks
         _Multiplier = x
     End Sub
@@ -388,8 +388,8 @@ Public Class Pnl_Input
 
     Private Sub TXT_CABLE_RESISTANCE_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_CABLE_RESISTANCE.LostFocus
         Dim x
-        ' Either decimal separator is accepted before the 0 to 50 check.
-        x = TXT_CABLE_RESISTANCE.Text.Replace(",", ".")
+        ' Either decimal separator is accepted before the 0 to 50 check; an empty box counts as 0.
+        x = Val(TXT_CABLE_RESISTANCE.Text.Replace(",", "."))
         Limits_check(x, 0, 50.0, True)                                                  ' limits checks
         _Offset = FromStringFormatNoSens(x, 1, 2)
     End Sub

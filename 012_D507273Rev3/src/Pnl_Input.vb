@@ -756,7 +756,7 @@ Public Class Pnl_Input
 
     Private Sub TXT_CABLE_RESISTANCE_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles TXT_CABLE_RESISTANCE.LostFocus
-        Dim Value As Object = TXT_CABLE_RESISTANCE.Text.Replace(",", ".")
+        Dim Value As Object = Val(TXT_CABLE_RESISTANCE.Text.Replace(",", "."))
         Call Limits_check(Value, 0, 50.0, True)
         _Offset = GlobalVars.FromStringFormatNoSens(Value, 1, 2)
     End Sub
@@ -773,7 +773,7 @@ Public Class Pnl_Input
 
     Private Sub TXT_Multiplier_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles TXT_MULTIPLIER.LostFocus
-        Dim Value As Object = TXT_MULTIPLIER.Text.Replace(",", ".")
+        Dim Value As Object = Val(TXT_MULTIPLIER.Text.Replace(",", "."))
         Call Limits_check(Value, 0, 100, True)
         _Multiplier = CSng(Value)
     End Sub
