@@ -92,11 +92,11 @@ Public Class Pnl_D5072SD_096_Rev5
         font.Dispose()
         font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "In\Out function", InputConfiguration.InOutFunction, top)
-        ' Buronut 0 prints Active and 1 prints Inactive. Any other value prints no burnout row.
+        ' Buronut False prints Active and True prints Inactive.
         Select Case InputConfiguration.Buronut
-            Case 0
+            Case False
                 TextLinePrint(gr, font, "Burnout", "Active", top)
-            Case 1
+            Case True
                 TextLinePrint(gr, font, "Burnout", "Inactive", top)
         End Select
         ' A Boolean compared with input_x (True): the cold junction rows appear only when the
@@ -150,9 +150,8 @@ Public Class Pnl_D5072SD_096_Rev5
             font = New Font("Arial", 0.889F, FontStyle.Regular, GraphicsUnit.Millimeter)
 
 
-            ' Bit layout of FltMask: channel 1 uses bit 0 for internal fault and bit 2 for
-            ' burnout, and channel 2 uses bit 1 and bit 3. For example, FltMask = 5 prints both
-            ' rows for channel 1 but neither row for channel 2, even though the mask is not zero.
+            ' Bit layout of FltMask, as Pnl_Faults sets it: internal fault is bit 0 for either
+            ' channel, and burnout is bit 2 for channel 1 and bit 3 for channel 2.
             Select Case OutputsConfiguration.FltMask
 
                 Case 0
@@ -174,7 +173,7 @@ Public Class Pnl_D5072SD_096_Rev5
 
                     ElseIf ch = 2 Then
 
-                        If OutputsConfiguration.FltMask >> 1 And 1 Then
+                        If OutputsConfiguration.FltMask >> 0 And 1 Then
                             TextLinePrint(gr, font, "Internal fault", "Active", top)
                         End If
 

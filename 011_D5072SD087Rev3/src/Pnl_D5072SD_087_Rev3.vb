@@ -78,12 +78,11 @@ Public Class Pnl_D5072SD_087_Rev3
         font = New Font("Arial", 0.889, FontStyle.Regular, GraphicsUnit.Millimeter)
         TextLinePrint(gr, font, "Sensor connection", InputCfg.SensConnection, top)
         TextLinePrint(gr, font, "In\Out function", InputCfg.InOutFunction, top)
-        ' Burnout code 0 prints "Active" and 1 prints "Inactive". Any other code prints no burnout
-        ' line.
+        ' Burnout False prints "Active" and True prints "Inactive".
         Select Case InputCfg.Buronut
-            Case 0
+            Case False
                 TextLinePrint(gr, font, "Burnout", "Active", top)
-            Case 1
+            Case True
                 TextLinePrint(gr, font, "Burnout", "Inactive", top)
         End Select
 
@@ -142,9 +141,8 @@ Public Class Pnl_D5072SD_087_Rev3
             Else
 
                 If ch = 1 Then
-                    ' In FltMask, channel 1 uses bit 0 for internal fault and bit 2 for burnout,
-                    ' while channel 2 uses bits 1 and 3. For example, a mask of 5 (binary 0101)
-                    ' prints both conditions for channel 1 and none for channel 2.
+                    ' In FltMask, as Pnl_Faults sets it, internal fault is bit 0 for either
+                    ' channel, and burnout is bit 2 for channel 1 and bit 3 for channel 2.
                     If ((OutputCfg.FltMask >> 0) And &H1) Then
                         TextLinePrint(gr, font, "Internal fault", "Active", top)
                     End If
@@ -154,7 +152,7 @@ Public Class Pnl_D5072SD_087_Rev3
                     End If
 
                 ElseIf ch = 2 Then
-                    If ((OutputCfg.FltMask >> 1) And &H1) Then
+                    If ((OutputCfg.FltMask >> 0) And &H1) Then
                         TextLinePrint(gr, font, "Internal fault", "Active", top)
                     End If
                     If ((OutputCfg.FltMask >> 3) And &H1) Then

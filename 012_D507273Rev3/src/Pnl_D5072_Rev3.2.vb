@@ -59,9 +59,9 @@ Partial Public Class Pnl_D5072_Rev3
         If strType.FltMask = 0 Then
             TextLinePrint(gr, font, "No fault condition has been selected", "", top)
         Else
-            ' Bits are split by channel. Temp1/Value1 read the even bits 0, 2, … 10, and
-            ' Temp2/Value2 read the odd bits 1, 3, … 11. For example, FltMask = &H5 (bits 0 and 2)
-            ' prints Internal fault and Burnout for Temp1 but nothing for Temp2.
+            ' Bits are split by channel, as Pnl_Faults sets them: internal fault is bit 0 for
+            ' both, then Temp1/Value1 read the even bits 2, 4, … 10 and Temp2/Value2 the odd bits
+            ' 3, 5, … 11.
             Select Case strType.AlrmFunction
                 Case "Temp1", "Value1"
                     If ((strType.FltMask >> 0) And &H1) Then
@@ -84,7 +84,7 @@ Partial Public Class Pnl_D5072_Rev3
                     End If
 
                 Case "Temp2", "Value2"
-                    If ((strType.FltMask >> 1) And &H1) Then
+                    If ((strType.FltMask >> 0) And &H1) Then
                         TextLinePrint(gr, font, "Internal fault", "Active", top)
                     End If
                     If ((strType.FltMask >> 3) And &H1) Then

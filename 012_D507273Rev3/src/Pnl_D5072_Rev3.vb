@@ -112,11 +112,11 @@ Partial Public Class Pnl_D5072_Rev3
         TextLinePrint(gr, font, "Sensor family", CStr(Sensors.SenorFamily()), top)
         TextLinePrint(gr, font, "Sensor connection", CStr(Sensors.SensConnection()), top)
         TextLinePrint(gr, font, "Sensor type", CStr(Sensors.SensType()), top)
-        ' Only 0 and 1 are mapped. Any other value prints no burnout row.
+        ' False prints Active and True prints Inactive.
         Select Case Sensors.Buronut
-            Case Is = 0
+            Case False
                 TextLinePrint(gr, font, "Burnout", "Active", top)
-            Case Is = 1
+            Case True
                 TextLinePrint(gr, font, "Burnout", "Inactive", top)
         End Select
         ' The extra rows follow the panel's _SensorFamily, not the family text printed above.

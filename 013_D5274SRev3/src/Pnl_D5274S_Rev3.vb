@@ -101,12 +101,12 @@ Partial Public Class Pnl_D5274S_Rev3
                       top)
         TextLinePrint(gr, font, "Sensor type", val.SensType, _
                       top)
-        ' 0 prints Active and 1 prints Inactive. Any other value prints no Burnout row.
+        ' False prints Active and True prints Inactive.
         Select Case val.Buronut
-            Case 0
+            Case False
                 TextLinePrint(gr, font, "Burnout", "Active", _
                               top)
-            Case 1
+            Case True
                 TextLinePrint(gr, font, "Burnout", "Inactive", _
                               top)
         End Select
