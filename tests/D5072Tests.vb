@@ -140,7 +140,7 @@ Public Class D5072Tests
     End Sub
 
     ''' <summary>A user's pick in a combo: the item, then SelectionChangeCommitted.</summary>
-    Private Shared Sub Pick(ByVal root As Control, ByVal name As String, ByVal index As Integer)
+    Friend Shared Sub Pick(ByVal root As Control, ByVal name As String, ByVal index As Integer)
         Dim box As ComboBox = root.Controls.Find(name, True)(0)
         box.SelectedIndex = index
         D5274D5060Tests.Raise(box, "OnSelectionChangeCommitted")
@@ -188,8 +188,9 @@ Public Class D5072Tests
     Public Sub EmptiedInputBoxCountsAsZero(ByVal part As Integer)
         Dim input As Control = Panel(part).Pnl_Input1
         For Each name In {"TXT_CABLE_RESISTANCE", "TXT_MULTIPLIER"}
-            input.Controls.Find(name, True)(0).Text = ""
-            D5274D5060Tests.Raise(input.Controls.Find(name, True)(0), "OnLostFocus")
+            Dim box = input.Controls.Find(name, True)(0)
+            box.Text = ""
+            D5274D5060Tests.Raise(box, "OnLostFocus")
         Next
         Assert.Equal(0.0F, CSng(CType(input, Object)._Multiplier))
     End Sub

@@ -268,14 +268,12 @@ Public Class D5254D5212Tests
     <Fact>
     Public Sub D5212Q_AlarmInputBIsTheOneShown()
         Dim alarm = Find(Of D5212Q_Rev1.Pnl_Alarm)(Shown(Function(f) New D5212Q_Rev1.Pnl_D5212Q_Rev1(f)), "Pnl_Alarm1")
-        Dim a = Find(Of ComboBox)(alarm, "CB_Input_selector"), b = Find(Of ComboBox)(alarm, "CB_Input_B_selector")
+        Dim b = Find(Of ComboBox)(alarm, "CB_Input_B_selector")
         Dim held = Function() alarm._Alr_IN_B_Selector.ToString.Replace("_", " ")
         Assert.Equal(b.Text, held())
-        b.SelectedIndex = 1
-        D5274D5060Tests.Raise(b, "OnSelectionChangeCommitted")
+        D5072Tests.Pick(alarm, "CB_Input_B_selector", 1)
         Assert.Equal("Input 3", held())
-        a.SelectedIndex = 2
-        D5274D5060Tests.Raise(a, "OnSelectionChangeCommitted")
+        D5072Tests.Pick(alarm, "CB_Input_selector", 2)
         Assert.Equal({"Input 1", "Input 1"}, {b.Text, held()})
     End Sub
 

@@ -261,9 +261,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub CancelledSaveAsAndOpenKeepTheUnsavedMark()
         SelectOffline("MN_ModuleModelD5072S")
-        Dim burnout As ComboBox = CType(SWC5090.General.CurrentPanel.Pnl_Input1, Control).Controls.Find("CB_BURNOUT", True)(0)
-        burnout.SelectedIndex = 1
-        D5274D5060Tests.Raise(burnout, "OnSelectionChangeCommitted")
+        D5072Tests.Pick(SWC5090.General.CurrentPanel.Pnl_Input1, "CB_BURNOUT", 1)
         Assert.True(AnyChange)
         Using d As New Dialogs(DialogResult.Cancel)
             Menu(Main(), "MN_FileSaveAs").PerformClick()
