@@ -152,9 +152,7 @@ Public Class D5274D5060Tests
             Dim p = Panel(21)
             General.Star = True
             General.AnyChange = False
-            Dim pick = CType(CType(p, Control).Controls.Find("CB_Output_Type", True)(0), ComboBox)
-            pick.SelectedIndex = 0
-            Raise(pick, "OnSelectionChangeCommitted")
+            D5072Tests.Pick(p, "CB_Output_Type", 0)
             Assert.True(General.AnyChange)
             Dim delay = CType(p, Control).Controls.Find("TXT_DelayON", True)(0)
             delay.Text = "2"
